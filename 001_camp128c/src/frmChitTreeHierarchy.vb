@@ -1,0 +1,49 @@
+Imports cmplib01
+Imports FMPLib01
+
+Partial Public Class frmChitTreeHierarchy
+    Inherits System.Windows.Forms.Form
+
+    Private ptrSelectedChit As ChitUnitTypeMember
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+    End Sub
+
+    ''' <summary>
+    ''' The tree is built before the modal call, since ShowDialog does not return until the form is
+    ''' hidden.
+    ''' </summary>
+    Public Overloads Sub ShowDialog(ByRef Chit As ChitUnitTypeMember)
+        ' store ref to selected chit
+        ptrSelectedChit = Chit
+
+        ' fill the treeview
+        BuildTree()
+
+        ' display the form
+        MyBase.ShowDialog()
+    End Sub
+
+    Private Sub BuildTree()
+        Try
+
+        Catch ex As Exception
+            ModUnexpectedExceptionHandler.HandleException( _
+                "frmChitTreeHierarchy.BuildTree", ex)
+        End Try
+    End Sub
+
+
+    ''' <summary>
+    ''' Hiding ends the modal ShowDialog call.
+    ''' </summary>
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        ' hide dialog
+        Me.Hide()
+    End Sub
+End Class

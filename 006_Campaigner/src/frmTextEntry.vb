@@ -1,0 +1,49 @@
+Public Class frmTextEntry
+    ''' <summary>
+    ''' Only Cancel sets this and nothing here clears it, so it stays True if the instance is shown
+    ''' again.
+    ''' </summary>
+    Private _cancelled As Boolean = False
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        ' Hide, not Close, keeps the form alive so the caller can still read InputText.
+        Me.Hide()
+    End Sub
+
+    Private Sub txtInputText_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtInputText.KeyUp
+        ' Enter accepts like OK, leaving Cancelled as it was.
+        If (e.KeyCode = Keys.Enter) Then
+            Me.Hide()
+        End If
+    End Sub
+
+    Public Property HeaderText() As String
+        Get
+            Return Me.lblHeader.Text
+        End Get
+        Set(ByVal Value As String)
+            Me.lblHeader.Text = Value
+        End Set
+    End Property
+
+    Public Property InputText() As String
+        Get
+            Return Me.txtInputText.Text
+        End Get
+        Set(ByVal Value As String)
+            Me.txtInputText.Text = Value
+        End Set
+    End Property
+
+    Public ReadOnly Property Cancelled() As Boolean
+        Get
+            Return Me._cancelled
+        End Get
+    End Property
+
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        Me._cancelled = True
+        Me.Hide()
+    End Sub
+
+End Class
