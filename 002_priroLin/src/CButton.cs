@@ -94,6 +94,14 @@ namespace priroLin
             translateMatrix.Translate(hc.X, hc.Y);
             textPath.Transform(translateMatrix);
         }
+
+        private void CreateBorderPath()
+        {
+            rect = new Rectangle(_location, _buttonSize);
+            borderPath = new GraphicsPath();
+            borderPath.AddRectangle(rect);
+            _reg = new Region(borderPath);
+        }
         #endregion
 
         #region "PROPERTIES"
@@ -134,6 +142,52 @@ namespace priroLin
                 _enabled = value;
             }
 
+        }
+        public string fontStyle
+        {
+            get
+            {
+                return _fontStyle;
+            }
+            set
+            {
+                _fontStyle = value;
+            }
+        }
+        public float textSize
+        {
+            get
+            {
+                return _textSize;
+            }
+            set
+            {
+                _textSize = value;
+            }
+        }
+        public Point location
+        {
+            get
+            {
+                return _location;
+            }
+            set
+            {
+                _location = value;
+                CreateBorderPath();
+            }
+        }
+        public Size buttonSize
+        {
+            get
+            {
+                return _buttonSize;
+            }
+            set
+            {
+                _buttonSize = value;
+                CreateBorderPath();
+            }
         }
 
         #endregion
