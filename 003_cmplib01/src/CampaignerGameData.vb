@@ -584,7 +584,7 @@ Public Class CampaignerGameData
     ''' <remarks></remarks>
     Public Property ReinforcementRange() As Short
         Get
-            Return 50
+            Return m_ReinforcementRange
         End Get
         Set(ByVal value As Short)
             m_ReinforcementRange = value
@@ -752,6 +752,7 @@ Public Class CampaignerGameData
 
 
             serializer.Serialize(sstream, sGameTemplate)
+            sstream.Close()
         Catch ex As IO.IOException
             Dim er As System.IO.IOException = ex
             Kill(Filepath)
@@ -761,6 +762,7 @@ Public Class CampaignerGameData
 
 
             serializer.Serialize(sstream, sGameTemplate)
+            sstream.Close()
         Catch ex As Exception
             Dim er As System.Exception = ex
             Throw ex
@@ -797,11 +799,12 @@ Public Class CampaignerGameData
         Dim holdgame As New CampaignerGameData
 
         holdgame = CType(formatter.Deserialize(sstream), CampaignerGameData)
+        sstream.Close()
         'make game compliant
         holdgame.DeploymentZones_g.SetPointsToPath()
         holdgame.Boundaries.SetPointsToPath()
         holdgame.AreaObjectives.SetPointsToPath()
-        SetToHighestDeployedPointValue()
+        holdgame.SetToHighestDeployedPointValue()
         Return holdgame
     End Function
 
@@ -929,7 +932,7 @@ Public Class CampaignerGameData
         targetGame.Orders_g.Add(sdigin, sdigin.Key)
     End Sub
     Private Sub InsertOOB(ByRef fac14 As Faction14, ByRef oldfac As Faction)
-        For Each sChitType As GroundChitType In oldfac.OrderOfBattle
+        For Each sChitType As IChitMember In oldfac.OrderOfBattle
             fac14.OrderOfBattle.add(sChitType)
         Next
     End Sub
@@ -1123,7 +1126,7 @@ Public Class CampaignerGameData
     Private Sub SetToHighestDeployedPointValue()
         m_MaxPointValueDeployed = 0
         For Each c As ChitMember In _chits
-            If Not c.UnitType = GroundChitClass_cgd.Objective Then
+            If c.UnitType = GroundChitClass_cgd.Battlegroup Then
                 If CType(c, BattlegroupChit).CurrentPV > m_MaxPointValueDeployed Then _
                        m_MaxPointValueDeployed = CType(c, BattlegroupChit).CurrentPV
 

@@ -105,8 +105,8 @@ Imports System.Drawing.Drawing2D
 
     ''' <summary>
     ''' Needs at least three points, otherwise returns Nothing. Throws if boundaryPoints was never
-    ''' filled. Lines join consecutive points up to the second-to-last: four points give segments
-    ''' 0-1 and 1-2. Each call builds a new path.
+    ''' filled. Lines join consecutive points up to the last: four points give segments 0-1, 1-2
+    ''' and 2-3. Each call builds a new path.
     ''' </summary>
     Public ReadOnly Property BoundaryGraphicsPath() As Drawing.Drawing2D.GraphicsPath
         Get
@@ -114,7 +114,7 @@ Imports System.Drawing.Drawing2D
             If Me.boundaryPoints.GetUpperBound(0) <= 1 Then
                 Return Nothing
             End If
-            For i As Integer = 1 To Me.boundaryPoints.GetUpperBound(0) - 1
+            For i As Integer = 1 To Me.boundaryPoints.GetUpperBound(0)
                 Dim p1 As PointF = Me.boundaryPoints(i - 1)
                 Dim p2 As PointF = Me.boundaryPoints(i)
                 ReturnValue.AddLine(p1, p2)

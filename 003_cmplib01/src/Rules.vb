@@ -217,7 +217,7 @@ End Class
             MaxUses = mvarMaxUses
         End Get
         Set(ByVal Value As Short)
-            mvarMaxUses = 1
+            mvarMaxUses = Value
         End Set
     End Property
 

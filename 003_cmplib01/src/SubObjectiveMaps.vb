@@ -72,7 +72,7 @@ End Class
 
 	Private mCol As New Hashtable
 
-	Function Item(ByVal sKey As String) As DeploymentZone
+	Function Item(ByVal sKey As String) As SubObjectiveMap
 		' A missing key yields Nothing, and a Nothing key throws and is caught, so both read as
 		' Nothing.
 		Try
@@ -82,7 +82,7 @@ End Class
 		End Try
 	End Function
 
-	Sub Add(ByVal Item As DeploymentZone, ByVal sKey As String)
+	Sub Add(ByVal Item As SubObjectiveMap, ByVal sKey As String)
 		' Hashtable.Add throws on a duplicate key.
 		mCol.Add(sKey, Item)
 	End Sub

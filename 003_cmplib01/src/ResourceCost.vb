@@ -1,0 +1,25 @@
+''' <summary>
+''' An amount of one resource type that a use costs.
+''' </summary>
+<Serializable()> Public Class ResourceCost
+    Public Property ResourceCost As Integer
+    Public Property ResourceTypeID As Integer
+    Public Property ResourceTypeName As String = ""
+End Class
+
+<Serializable()> Public Class ResourceCosts
+    Inherits CollectionBase
+
+    Default Public Property Item(ByVal index As Integer) As ResourceCost
+        Get
+            Return CType(InnerList.Item(index), ResourceCost)
+        End Get
+        Set(ByVal Value As ResourceCost)
+            InnerList.Item(index) = Value
+        End Set
+    End Property
+
+    Public Sub Add(ByVal value As ResourceCost)
+        InnerList.Add(value)
+    End Sub
+End Class
