@@ -17,6 +17,7 @@ Public Class GameDataTests
         Dim c As New InstallationChit
         c.OwningFaction = owner
         c.PreciseLocation = New PointF(x, y)
+        c.Name = owner.FactionName & " depot"
         Return c
     End Function
 

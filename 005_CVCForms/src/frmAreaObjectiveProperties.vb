@@ -94,7 +94,7 @@ Public Class frmAreaObjectiveProperties
 
             ' add all installations not owned by us
             For Each C In ptrGameData.Chits
-                If C.UnitType = GroundChitClass_cgd.INSTALLATION AndAlso C.OwningFaction.FactionID <> _
+                If C.UnitType = GroundChitClass_cgd.Objective AndAlso C.OwningFaction.FactionID <> _
                     ptrGameData.selectedFaction.FactionID Then
                     ' add it
                     cboAreaObjective.Items.Add(C)
