@@ -366,7 +366,7 @@ Public Class CBuilder
         ' the array it holds.
         Dim dm As Byte() = CType(Me.currentGame.SystemValue("datamap"), Byte())
         dm(221) = 0 ' don't force a player by default
-        Me.currentGame.TurnLength = TurnLength_cgd.OneWeekPerTurn
+        Me.currentGame.TurnLength = TurnLength_cgd.Week
         Me.currentGame.MaxTurns = 60
         Me.currentGame.GameName = "New Game"
         Me.fmvMap.ShowMapOnly = False
@@ -816,7 +816,7 @@ Public Class CBuilder
         dz.MaxTotalDeploy = 3000
         dz.Active = True
         dz.Capturable = True
-        dz.CaptureEvent = CaptureEvent_cgd.Flip
+        dz.CaptureEvent = CaptureEvent_cgd.ChangeOwnership
         dz.FactionID = Me.currentGame.selectedFaction.FactionID
         ' time to clean up the zone a little.
         Dim frm As New Campaigner.frmDeploymentZone(dz, Me.currentGame)

@@ -4,7 +4,7 @@ Inherits System.Windows.Forms.ListViewItem
     ''' <summary>
     ''' Starts as Timer, so an item never given a type reads as Timer.
     ''' </summary>
-    Private _type As cmplib01.CampaignerObjectType_cot = cmplib01.CampaignerObjectType_cot.Timer
+    Private _type As cmplib01.CampaignerObjectType_cot = cmplib01.CampaignerObjectType_cot.noItem
     ''' <summary>
     ''' Held as Object; nothing here checks that it matches the type tag.
     ''' </summary>

@@ -460,7 +460,7 @@ Public Class FlexMapViewCampaignBuilder
 
             Next
             ' draw Objective Rule Ranges for selected objective, if it is an installation.
-            If m_ShowSelectedObjectiveRuleRanges AndAlso Not m_SelectedChit Is Nothing AndAlso m_SelectedChit.UnitType = GroundChitClass_cgd.di_cgd_ChitClass_Installation Then
+            If m_ShowSelectedObjectiveRuleRanges AndAlso Not m_SelectedChit Is Nothing AndAlso m_SelectedChit.UnitType = GroundChitClass_cgd.Objective Then
                 DrawRuleRange(g, m_SelectedChit)
             End If
 
@@ -483,7 +483,7 @@ Public Class FlexMapViewCampaignBuilder
         pnt = GChit.Location
 
         'draw each rule range
-        If GChit.UnitType = GroundChitClass_cgd.di_cgd_ChitClass_Installation Then
+        If GChit.UnitType = GroundChitClass_cgd.Objective Then
             For Each Rule In CType(DirectCast(GChit, InstallationChit).ptrInstallation, GroundChitType).GCRules
                 DrawBorderedCircle(g, pnt, Rule.BasicRange * pxmile, m_RuleColor(i), Color.Black)
                 i = i + 1
@@ -573,12 +573,12 @@ Public Class FlexMapViewCampaignBuilder
 
             If Chit.OwningFaction.FactionID = ptrCurrentGameData.selectedFaction.FactionID Then
                 Try
-                    If Chit.UnitType = GroundChitClass_cgd.di_cgd_ChitClass_Battlegroup Then ' battlegroup
+                    If Chit.UnitType = GroundChitClass_cgd.Battlegroup Then ' battlegroup
                         g.DrawImage(CType(Chit, BattlegroupChit).icon, pnt.X, pnt.Y, m_iconWidth, m_iconHeight)
 
-                    ElseIf Chit.UnitType = GroundChitClass_cgd.di_cgd_ChitClass_Installation Then 'installation
+                    ElseIf Chit.UnitType = GroundChitClass_cgd.Objective Then 'installation
                         g.DrawImage( _
-                                    CType(Chit, InstallationChit).ptrInstallation.Icon(0), pnt.X, pnt.Y, m_iconWidth, m_iconHeight)
+                                    CType(Chit, InstallationChit).ptrInstallation.Icon("Owner"), pnt.X, pnt.Y, m_iconWidth, m_iconHeight)
                     End If
 
                 Catch
@@ -590,12 +590,12 @@ Public Class FlexMapViewCampaignBuilder
             Else
                 ' draw a red border around an opposing chit
                 Try
-                    If Chit.UnitType = GroundChitClass_cgd.di_cgd_ChitClass_Battlegroup Then ' battlegroup
+                    If Chit.UnitType = GroundChitClass_cgd.Battlegroup Then ' battlegroup
                         g.DrawImage(CType(Chit, BattlegroupChit).icon, pnt.X, pnt.Y, m_iconWidth, m_iconHeight)
 
-                    ElseIf Chit.UnitType = GroundChitClass_cgd.di_cgd_ChitClass_Installation Then 'installation
+                    ElseIf Chit.UnitType = GroundChitClass_cgd.Objective Then 'installation
                         g.DrawImage( _
-                                    CType(Chit, InstallationChit).ptrInstallation.Icon(0), _
+                                    CType(Chit, InstallationChit).ptrInstallation.Icon("Owner"), _
                                     pnt.X, pnt.Y, m_iconWidth, m_iconHeight)
                     End If
                     ' The red frame comes after the icon so it stays visible; if drawing the icon

@@ -120,7 +120,7 @@ Public Class ctlObjectDisplay
                    itmX = New CampaignerListViewItem()
                    itmX.Text = objective.Name
                    itmX.obj = objective
-                   itmX.CampaignerObjectType = cmplib01.CampaignerObjectType_cot.ecotObjective
+                   itmX.CampaignerObjectType = cmplib01.CampaignerObjectType_cot.objective
                    ' Icon indexes point into imlFilterIcons, the same list Load puts on the
                    ' filter buttons, so an item's icon matches its toggle.
                    itmX.ImageIndex = 0 'world
@@ -155,7 +155,7 @@ Public Class ctlObjectDisplay
                    itmX = New CampaignerListViewItem()
                    itmX.Text = unit.TypeName
                    itmX.obj = unit
-                   itmX.CampaignerObjectType = cmplib01.CampaignerObjectType_cot.ecotUnit
+                   itmX.CampaignerObjectType = cmplib01.CampaignerObjectType_cot.unit
                    ' Index 1 is also the units toggle image.
                    itmX.ImageIndex = 1 'unit icon
                    lstObjects.Items.Add(itmX)
@@ -198,7 +198,7 @@ Public Class ctlObjectDisplay
                    itmX = New CampaignerListViewItem()
                    itmX.Text = Rule.RuleName
                    itmX.obj = Rule
-                   itmX.CampaignerObjectType = cmplib01.CampaignerObjectType_cot.ecotRule
+                   itmX.CampaignerObjectType = cmplib01.CampaignerObjectType_cot.rule
                    ' Index 3 is also the rules toggle image.
                    itmX.ImageIndex = 3
                    lstObjects.Items.Add(itmX)
@@ -229,7 +229,7 @@ Public Class ctlObjectDisplay
                itmX = New CampaignerListViewItem()
                itmX.Text = Resource.ResourceName
                itmX.obj = Resource
-               itmX.CampaignerObjectType = cmplib01.CampaignerObjectType_cot.ecotResource
+               itmX.CampaignerObjectType = cmplib01.CampaignerObjectType_cot.resource
                ' Index 4 is also the resources toggle image.
                itmX.ImageIndex = 4
                lstObjects.Items.Add(itmX)
@@ -251,7 +251,7 @@ Public Class ctlObjectDisplay
                itmX = New CampaignerListViewItem()
                itmX.Text = order.OrderName
                itmX.obj = order
-               itmX.CampaignerObjectType = cmplib01.CampaignerObjectType_cot.ecotOrder
+               itmX.CampaignerObjectType = cmplib01.CampaignerObjectType_cot.order
                itmX.ImageIndex = 5
                lstObjects.Items.Add(itmX)
            Next

@@ -1,5 +1,5 @@
 #Region " IMPORTS "
-Imports Campaigner.cmplib01
+Imports cmplib01
 #End Region
 
 #Region " frmAddNewResourceType "

@@ -1,5 +1,5 @@
 #Region " IMPORTS "
-Imports Campaigner.cmplib01
+Imports cmplib01
 #End Region
 
 #Region " frmAssignRules "
@@ -76,7 +76,7 @@ Public Class frmAssignRules
         If lstAvailable.SelectedItem Is Nothing Then
             Return
         Else
-            _objective.GCRules.Add(CType(lstAvailable.SelectedItem, Campaigner.cmplib01.RuleType))
+            _objective.GCRules.Add(CType(lstAvailable.SelectedItem, cmplib01.RuleType))
             ' The same RuleType object goes into both lists and stays in the available list.
             lstSelected.Items.Add(lstAvailable.SelectedItem)
         End If

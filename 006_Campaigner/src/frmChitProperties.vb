@@ -167,7 +167,7 @@ Public Class frmChitProperties
                 Else
                     Me.cboUsesZOC.Text = "No"
                 End If
-                Me.picOwner.Image = CType(.Icon(0), System.Drawing.Image)
+                Me.picOwner.Image = CType(.Icon("Owner"), System.Drawing.Image)
             End With
         Catch ex As Exception
             HandleException("modCampaignerCommon", ex)
@@ -553,7 +553,7 @@ Public Class frmChitProperties
         mvarCancelled = False
 
         'Preliminary Validation
-        If CType(ptrItem, cmplib01.ChitType).Icon(0) Is Nothing Then
+        If CType(ptrItem, cmplib01.ChitType).Icon("Owner") Is Nothing Then
             MessageBox.Show("You must select and image to represent this item. Please set the item's image before continuing.", "Set Image")
             Exit Sub
         End If
@@ -592,7 +592,7 @@ Public Class frmChitProperties
         CType(ptrItem, cmplib01.ChitType).Description = Me.txtDescription.Text.ToString
         ptrItem.TypeName = Me.txtTypeName.Text
 
-        CType(ptrItem, cmplib01.ChitType).Icon(0) = CType(picOwner.Image, System.Drawing.Bitmap)
+        CType(ptrItem, cmplib01.ChitType).Icon("Owner") = CType(picOwner.Image, System.Drawing.Bitmap)
 
 
         Try
@@ -675,8 +675,8 @@ Public Class frmChitProperties
 
         ' A property passed ByRef is written back after the call, so the chosen bitmap lands in
         ' the item before the next line reads it.
-        SetIcon(ptrItem.Icon(cmplib01.IconImageIndex_cgd.IconCommon))
-        Me.picOwner.Image = CType(CType(ptrItem, cmplib01.ChitType).Icon(CStr(0)), System.Drawing.Image)
+        SetIcon(ptrItem.Icon("Owner"))
+        Me.picOwner.Image = CType(CType(ptrItem, cmplib01.ChitType).Icon("Owner"), System.Drawing.Image)
     End Sub
 
     ''' <summary>

@@ -42,9 +42,9 @@ Public Class frmDeploymentZone
             ' Any other CaptureEvent value leaves the combo on its designer default, "Changes
             ' Ownership".
             Select Case ptrDeploymentZone.CaptureEvent
-                Case CaptureEvent_cgd.changeOwner : cboCaptureEvent.Text = "Changes Ownership"
+                Case CaptureEvent_cgd.ChangeOwnership : cboCaptureEvent.Text = "Changes Ownership"
                 Case CaptureEvent_cgd.hold : cboCaptureEvent.Text = "Hold"
-                Case CaptureEvent_cgd.objectDestroyed : cboCaptureEvent.Text = "Destroyed"
+                Case CaptureEvent_cgd.Destroyed : cboCaptureEvent.Text = "Destroyed"
             End Select
 
             ' Setting Checked raises optCapturable_CheckedChanged, which writes the same
@@ -86,9 +86,9 @@ Public Class frmDeploymentZone
                 ' Only text that exactly matches one of the three combo items changes
                 ' CaptureEvent; any other typed text leaves it as it was.
                 Select Case cboCaptureEvent.Text
-                    Case "Changes Ownership" : .CaptureEvent = CaptureEvent_cgd.changeOwner
+                    Case "Changes Ownership" : .CaptureEvent = CaptureEvent_cgd.ChangeOwnership
                     Case "Hold" : .CaptureEvent = CaptureEvent_cgd.hold
-                    Case "Destroyed" : .CaptureEvent = CaptureEvent_cgd.objectDestroyed
+                    Case "Destroyed" : .CaptureEvent = CaptureEvent_cgd.Destroyed
                 End Select
             End With
         Catch ex As Exception

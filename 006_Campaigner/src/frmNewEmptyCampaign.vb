@@ -396,21 +396,21 @@ Public Class frmNewEmptyCampaign
             Dim path As String
             Try
                 path = loc & "basicobjective.bmp"
-                objt.Icon(0) = Bitmap.FromFile(path)
+                objt.Icon("Owner") = Bitmap.FromFile(path)
                 path = loc & "basicobjectiveenemy.bmp"
-                objt.Icon(1) = Bitmap.FromFile(path)
+                objt.Icon("Enemy") = Bitmap.FromFile(path)
                 path = loc & "basicobjectivesamefaction.bmp"
-                objt.Icon(2) = Bitmap.FromFile(path)
+                objt.Icon("SameFaction") = Bitmap.FromFile(path)
             Catch ex As Exception
-                objt.Icon(0) = Nothing
-                objt.Icon(1) = Nothing
-                objt.Icon(2) = Nothing
+                objt.Icon("Owner") = Nothing
+                objt.Icon("Enemy") = Nothing
+                objt.Icon("SameFaction") = Nothing
             End Try
 
             objt.Description = "New Installation Type"
             objt.TypeName = "New Installation Type"
             objt.Name = "New Installation Type"
-            objt.GroundChitClass = cmplib01.GroundChitClass_cgd.Objective_GC
+            objt.GroundChitClass = cmplib01.GroundChitClass_cgd.Objective
 
             Dim frmcp As New frmChitProperties(frmChitProperties.OpenMode.ObjectiveType, ptrCGD, objt, mClassTypes, False, False)
 
@@ -450,21 +450,21 @@ Public Class frmNewEmptyCampaign
         ' Same rule as for installations: one failed bitmap clears all three icons.
         Try
             path = loc & "basicunit.bmp"
-            objt.Icon(0) = Bitmap.FromFile(path)
+            objt.Icon("Owner") = Bitmap.FromFile(path)
             path = loc & "basicunitenemy.bmp"
-            objt.Icon(1) = Bitmap.FromFile(path)
+            objt.Icon("Enemy") = Bitmap.FromFile(path)
             path = loc & "basicunitsamefaction.bmp"
-            objt.Icon(2) = Bitmap.FromFile(path)
+            objt.Icon("SameFaction") = Bitmap.FromFile(path)
         Catch ex As Exception
-            objt.Icon(0) = Nothing
-            objt.Icon(1) = Nothing
-            objt.Icon(2) = Nothing
+            objt.Icon("Owner") = Nothing
+            objt.Icon("Enemy") = Nothing
+            objt.Icon("SameFaction") = Nothing
         End Try
 
         objt.Description = "New Unit Type"
         objt.TypeName = "New Unit Type"
         objt.Name = "New Unit Type"
-        objt.GroundChitClass = cmplib01.GroundChitClass_cgd.Unit_GC
+        objt.GroundChitClass = cmplib01.GroundChitClass_cgd.Unit
 
         Dim frmcp As New frmChitProperties(frmChitProperties.OpenMode.UnitType, ptrCGD, objt, mClassTypes, False, False)
 
@@ -593,21 +593,21 @@ Public Class frmNewEmptyCampaign
             Dim type As cmplib01.CampaignerObjectType_cot = dspDefined.DisplayedObject.CampaignerObjectType
 
             Select Case type
-                Case cmplib01.CampaignerObjectType_cot.Faction_cot
+                Case cmplib01.CampaignerObjectType_cot.faction
                     Exit Sub ' Not implemented
 
-                Case cmplib01.CampaignerObjectType_cot.Installation_cot
+                Case cmplib01.CampaignerObjectType_cot.objective
                     EditObjectiveType(CType(dspDefined.DisplayedObject.obj, cmplib01.ObjectiveType))
 
-                Case cmplib01.CampaignerObjectType_cot.Unit_cot
+                Case cmplib01.CampaignerObjectType_cot.unit
                     EditUnitType(CType(dspDefined.DisplayedObject.obj, cmplib01.UnitType))
 
-                Case cmplib01.CampaignerObjectType_cot.Rule_cot
+                Case cmplib01.CampaignerObjectType_cot.rule
                     ' Rules and resources are reopened by name key, so RuleName and ResourceName
                     ' must match the keys they were added under.
                     EditRuleType(CType(dspDefined.DisplayedObject.obj, cmplib01.RuleType).RuleName)
 
-                Case cmplib01.CampaignerObjectType_cot.Resource_cot
+                Case cmplib01.CampaignerObjectType_cot.resource
                     EditResourceType(CType(dspDefined.DisplayedObject.obj, cmplib01.ResourceType).ResourceName)
             End Select
             dspDefined.ListItems()
@@ -650,21 +650,21 @@ Public Class frmNewEmptyCampaign
                     Exit Sub
                 End If
                 Select Case citem.CampaignerObjectType
-                    Case cmplib01.CampaignerObjectType_cot.Faction_cot
+                    Case cmplib01.CampaignerObjectType_cot.faction
                         Exit Sub ' Not implemented
 
-                    Case cmplib01.CampaignerObjectType_cot.Installation_cot
+                    Case cmplib01.CampaignerObjectType_cot.objective
                         ptrCGD.ObjectiveTypes.remove(CType(citem.obj, cmplib01.ObjectiveType))
 
-                    Case cmplib01.CampaignerObjectType_cot.Unit_cot
+                    Case cmplib01.CampaignerObjectType_cot.unit
                         ptrCGD.UnitTypes.remove(citem.obj)
 
-                    Case cmplib01.CampaignerObjectType_cot.Rule_cot
+                    Case cmplib01.CampaignerObjectType_cot.rule
 
                         ' Rules and resources are removed by the list item's Text, so the
                         ' displayed text must equal the collection key.
                         ptrCGD.RuleTypes_g.HT.Remove(citem.Text)
-                    Case cmplib01.CampaignerObjectType_cot.Resource_cot
+                    Case cmplib01.CampaignerObjectType_cot.resource
                         ptrCGD.Resources_g.HT.Remove(citem.Text)
                 End Select
             Catch ex As Exception
@@ -677,20 +677,20 @@ Public Class frmNewEmptyCampaign
     Private Function IsValidToDeleteObject(ByRef citem As CampaignerListViewItem) As Boolean
         Try
             Select Case citem.CampaignerObjectType
-                Case cmplib01.CampaignerObjectType_cot.Resource_cot
+                Case cmplib01.CampaignerObjectType_cot.resource
                     Return IsResourceValidToDelete(CType(citem.obj, cmplib01.ResourceType))
-                Case cmplib01.CampaignerObjectType_cot.Rule_cot
+                Case cmplib01.CampaignerObjectType_cot.rule
                     Return IsRuleValidToDelete(CType(citem.obj, cmplib01.RuleType))
 
-                Case cmplib01.CampaignerObjectType_cot.Installation_cot
+                Case cmplib01.CampaignerObjectType_cot.objective
                     Return IsInstallationValidToDelete(CType(citem.obj, cmplib01.ObjectiveType))
 
-                Case cmplib01.CampaignerObjectType_cot.Unit_cot
+                Case cmplib01.CampaignerObjectType_cot.unit
                     ' Unit types are deleted without a dependency check.
                     Return True
-                Case cmplib01.CampaignerObjectType_cot.Token_cot
+                Case cmplib01.CampaignerObjectType_cot.token
 
-                Case cmplib01.CampaignerObjectType_cot.Faction_cot
+                Case cmplib01.CampaignerObjectType_cot.faction
                     ' this cant be deleted
             End Select
         Catch ex As Exception
@@ -758,7 +758,7 @@ Public Class frmNewEmptyCampaign
 
                 f = ptrCGD.Faction_g.Item(sKey2)
                 For Each vc As cmplib01.IVictoryCondition In f.FactionVictoryConditions
-                    If vc.VCType = VictoryConditionClass_cgd.HoldResources_VC Then
+                    If vc.VCType = VictoryConditionClass_cgd.Resource Then
                         With CType(vc, ResourceVictoryCondition)
                             If .TargetResourceType.Equals(res) Then
                                 Return False
@@ -780,7 +780,7 @@ Public Class frmNewEmptyCampaign
     Private Function IsInstallationValidToDelete(ByRef inst As cmplib01.ObjectiveType) As Boolean
         Try
             For Each ch As ChitMember In ptrCGD.Chits
-                If ch.UnitType = GroundChitClass_cgd.Objective_GC Then
+                If ch.UnitType = GroundChitClass_cgd.Objective Then
                     If CType(ch, InstallationChit).ptrInstallation.Equals(inst) Then
                         Return False
                     End If

@@ -32,17 +32,17 @@ Public Class frmOOBBG
             For Each mbr In ptrBG.members
                 ' Only ground unit-type members become nodes. OK rebuilds ptrBG.members from the
                 ' top-level nodes alone.
-                If mbr.UnitType = GroundChitClass_cgd.gccUnitType Then
+                If mbr.UnitType = GroundChitClass_cgd.Unit Then
                     node = New CampaignerItemTreeNode
                     node.Item = mbr
-                    node.ItemType = CampaignerItem_cgd.UIgrpElement
+                    node.ItemType = CampaignerItem_cgd.ElementGroup
                     node.Text = CType(CType(mbr, ChitUnitTypeMember).ptrUnitType, GroundChitType).TypeName
                     node.ImageIndex = imageIndexByTypeName(CType(CType(mbr, ChitUnitTypeMember).ptrUnitType, GroundChitType).TypeName)
                     node.SelectedImageIndex = node.ImageIndex
                     For Each element As Element In CType(mbr, ChitUnitTypeMember).elements
                         Dim grpnode As New CampaignerItemTreeNode
                         grpnode.Item = element
-                        grpnode.ItemType = CampaignerItem_cgd.UIelement
+                        grpnode.ItemType = CampaignerItem_cgd.Element
                         grpnode.Text = element.ElementTypeName
                         If element.Count > 1 Then
                             ' A count of 3 and a cost of 10 shows as "3x Name [10]". A single
@@ -109,7 +109,7 @@ Public Class frmOOBBG
         Try
             For Each UT In ptrGame.UnitTypes
                 lstUnitTypes.Items.Add(UT)
-                imlIcons.Images.Add(UT.Icon(0))
+                imlIcons.Images.Add(UT.Icon("Owner"))
             Next
         Catch ex As Exception
             HandleException("frmOOBBG.ListUnitTypes", ex)
@@ -138,7 +138,7 @@ Public Class frmOOBBG
             ' edits were already made on those same objects.
             ptrBG.members.Clear()
             For Each node As CampaignerItemTreeNode In tvwBG.Nodes
-                If node.ItemType = CampaignerItem_cgd.UIgrpElement Then
+                If node.ItemType = CampaignerItem_cgd.ElementGroup Then
                     ptrBG.members.add(node.Item)
                 End If
             Next
@@ -183,7 +183,7 @@ Public Class frmOOBBG
             Dim newnode As New CampaignerItemTreeNode
             newnode.Text = newtype.Name
             newnode.Item = newtype
-            newnode.ItemType = CampaignerItem_cgd.UIgrpElement
+            newnode.ItemType = CampaignerItem_cgd.ElementGroup
             tvwBG.Nodes.Add(newnode)
             ' The +1 matches the offset used by imageIndexByTypeName, since image 0 is the element
             ' icon.
@@ -212,7 +212,7 @@ Public Class frmOOBBG
 
         ' An element node must also be removed from its parent unit's element list. The tree alone
         ' does not feed the totals or the saved members.
-        If CType(tvwBG.SelectedNode, CampaignerItemTreeNode).ItemType = CampaignerItem_cgd.UIelement Then
+        If CType(tvwBG.SelectedNode, CampaignerItemTreeNode).ItemType = CampaignerItem_cgd.Element Then
             Dim node As TreeNode = tvwBG.SelectedNode.Parent
             With CType(node, CampaignerItemTreeNode)
                 CType(.Item, ChitUnitTypeMember).elements.Remove( _
@@ -233,11 +233,11 @@ Public Class frmOOBBG
         Try
 
             For Each node In tvwBG.Nodes
-                If node.ItemType = CampaignerItem_cgd.UIgrpElement Then
+                If node.ItemType = CampaignerItem_cgd.ElementGroup Then
                     unit = CType(node.Item, ChitUnitTypeMember)
                     ' A unit costs its type's suggested value plus count times base cost for each
                     ' element. For example, 50 + 3 x 10 = 80.
-                    points += CType(unit.ptrUnitType, GroundChitType).SuggestedPointValue
+                    points += CType(unit.ptrUnitType, UnitType).SuggestedPointValue
                     For Each member In unit.elements
                         points += (member.Count * member.ElementBaseCost)
                     Next
@@ -317,9 +317,9 @@ Public Class frmOOBBG
             ' With an element node selected, work goes to its parent unit. Any other node type
             ' leaves selecteditem as Nothing, and nothing happens.
             Select Case CType(tvwBG.SelectedNode, CampaignerItemTreeNode).ItemType
-                Case CampaignerItem_cgd.UIelement
+                Case CampaignerItem_cgd.Element
                     selecteditem = tvwBG.SelectedNode.Parent
-                Case CampaignerItem_cgd.UIgrpElement
+                Case CampaignerItem_cgd.ElementGroup
                     selecteditem = tvwBG.SelectedNode
             End Select
             If selecteditem Is Nothing Then Exit Sub
@@ -333,7 +333,7 @@ Public Class frmOOBBG
             For Each element As GroupableElement In unitt.elements
                 Dim newele As New CampaignerItemTreeNode
                 newele.Item = element
-                newele.ItemType = CampaignerItem_cgd.UIelement
+                newele.ItemType = CampaignerItem_cgd.Element
                 If element.Count > 1 Then
                     newele.Text = CStr(element.Count) & "x " & element.ElementTypeName & " [" & element.ElementBaseCost & "]"
                 Else
@@ -355,9 +355,9 @@ Public Class frmOOBBG
         Try
 
             Select Case CType(tvwBG.SelectedNode, CampaignerItemTreeNode).ItemType
-                Case CampaignerItem_cgd.UIelement
+                Case CampaignerItem_cgd.Element
                     selecteditem = tvwBG.SelectedNode.Parent
-                Case CampaignerItem_cgd.UIgrpElement
+                Case CampaignerItem_cgd.ElementGroup
                     selecteditem = tvwBG.SelectedNode
             End Select
             If selecteditem Is Nothing Then Exit Sub
@@ -366,7 +366,7 @@ Public Class frmOOBBG
             Dim ele As New GroupableElement(CType(CType(sender, ToolStripMenuItem).Tag, ElementType), 1)
             Dim newele As New CampaignerItemTreeNode
             newele.Item = ele
-            newele.ItemType = CampaignerItem_cgd.UIelement
+            newele.ItemType = CampaignerItem_cgd.Element
             newele.Text = ele.ElementTypeName & " [" & ele.ElementBaseCost & "]"
             newele.ImageIndex = 0
             newele.SelectedImageIndex = 0

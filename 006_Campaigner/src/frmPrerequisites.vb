@@ -141,7 +141,7 @@ Public Class frmPrerequisites
             For Each unt As ChitMember In ptrCGD.Chits
                 ' Only chits of the Installation class are cast to InstallationChit; other chit
                 ' types are skipped.
-                If unt.UnitType = GroundChitClass_cgd.Installation Then
+                If unt.UnitType = GroundChitClass_cgd.Objective Then
                     Dim inob As InstallationChit = unt
                     If inob.ptrInstallation.Equals(inst) Then
                         drawLines.Add(New line(tmploc, listLoc, Color.Blue))
@@ -224,7 +224,7 @@ Public Class frmPrerequisites
                 For Each vc As IVictoryCondition In fact.FactionVictoryConditions
                     ' The cast to ResourceVictoryCondition is only made after VCType confirms the
                     ' kind.
-                    If vc.VCType = VictoryConditionClass_cgd.ResourceVC Then
+                    If vc.VCType = VictoryConditionClass_cgd.Resource Then
                         Dim rvc As ResourceVictoryCondition = CType(vc, ResourceVictoryCondition)
                         If rvc.TargetResourceType.ResourceName = res.ResourceName Then
                             drawLines.Add(New line(tmploc, listLoc, Color.Blue))

@@ -48,7 +48,7 @@ Public Class frmResourceConsumption
             Dim rie As ResourceItemEntry
             For Each chit In ptrGame.Chits
                 If chit.OwningFaction.Equals(ptrFact) Then
-                    If chit.UnitType = GroundChitClass_cgd.InstallationChit Then
+                    If chit.UnitType = GroundChitClass_cgd.Objective Then
                         ' owned by current faction, and it's an installation
                         instChit = CType(chit, InstallationChit)
                         For Each rp In instChit.Resources
@@ -73,7 +73,7 @@ Public Class frmResourceConsumption
                                     ' cost only toward maxUse. For example, a start-of-batch rule
                                     ' costing 5 and another rule costing 3 give maxUse 8 and
                                     ' constUse 5.
-                                    If srule.AppliesDuring = RuleApplies_cgd.StartOfOrderBatch Then
+                                    If srule.AppliesDuring = RuleApplies_cgd.Constant Then
                                         rie.maxUse += rcc.ResourceCost
                                         rie.constUse += rcc.ResourceCost
                                     Else

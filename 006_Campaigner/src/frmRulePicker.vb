@@ -202,14 +202,14 @@ Public Class frmRulePicker
         Try
             Me.ptrNewRuleType.AppliesDuring = CType(Me.cboAppliesDuring.SelectedIndex, cmplib01.RuleApplies_cgd)
         Catch ex As Exception
-            Me.ptrNewRuleType.AppliesDuring = cmplib01.RuleApplies_cgd.rapAlways
+            Me.ptrNewRuleType.AppliesDuring = cmplib01.RuleApplies_cgd.Constant
         End Try
 
         ' Core rule
         Try
             Me.ptrNewRuleType.CoreRule = CType(Me.cboCoreRule.SelectedIndex, cmplib01.CoreRules_cgd)
         Catch ex As Exception
-            Me.ptrNewRuleType.CoreRule = cmplib01.CoreRules_cgd.crNone
+            Me.ptrNewRuleType.CoreRule = cmplib01.CoreRules_cgd.None
         End Try
 
         ' General attributes

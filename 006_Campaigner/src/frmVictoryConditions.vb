@@ -114,16 +114,16 @@ Public Class frmVictoryConditions
         Dim vc As cmplib01.IVictoryCondition = CType(lstVictoryConditions.SelectedItem, cmplib01.IVictoryCondition)
         ' An unmatched type opens no dialog, but the list is still reloaded.
         Select Case vc.VCType
-            Case cmplib01.VictoryConditionClass_cgd.AREA_OBJECTIVE_VC
+            Case cmplib01.VictoryConditionClass_cgd.AreaObjective
                 Dim vcForm As New CVCForms.frmAreaObjectiveProperties(vc, ptrGameData)
                 vcForm.ShowDialog()
-            Case cmplib01.VictoryConditionClass_cgd.ATTRITION_VC
+            Case cmplib01.VictoryConditionClass_cgd.AttritionObjective
                 Dim vcForm As New CVCForms.frmAttritionVictoryCondition(vc, ptrGameData)
                 vcForm.ShowDialog()
-            Case cmplib01.VictoryConditionClass_cgd.CHIT_DESTRUCTION_VC
+            Case cmplib01.VictoryConditionClass_cgd.ChitDestruction
                 Dim vcForm As New CVCForms.frmAreaObjectiveProperties(vc, ptrGameData)
                 vcForm.ShowDialog()
-            Case cmplib01.VictoryConditionClass_cgd.RESOURCE_VC
+            Case cmplib01.VictoryConditionClass_cgd.Resource
                 Dim vcForm As New CVCForms.frmResourceVictoryCondition(vc, ptrGameData)
                 vcForm.ShowDialog()
         End Select

@@ -137,23 +137,23 @@ Module modCommon
         ' keeps a partial set.
         Try
             sPath = sIconLocation & "basicobjective.bmp"
-            iObjType.Icon(ChitType.ChitSides.Neutral) = Image.FromFile(sPath)
+            iObjType.Icon("Owner") = Image.FromFile(sPath)
             sPath = sIconLocation & "basicobjectiveenemy.bmp"
-            iObjType.Icon(ChitType.ChitSides.Enemy) = Image.FromFile(sPath)
+            iObjType.Icon("Enemy") = Image.FromFile(sPath)
             sPath = sIconLocation & "basicobjectivesamefaction.bmp"
-            iObjType.Icon(ChitType.ChitSides.SameFaction) = Image.FromFile(sPath)
+            iObjType.Icon("SameFaction") = Image.FromFile(sPath)
         Catch iconEx
-            iObjType.Icon(ChitType.ChitSides.Neutral) = Nothing
-            iObjType.Icon(ChitType.ChitSides.Enemy) = Nothing
-            iObjType.Icon(ChitType.ChitSides.SameFaction) = Nothing
+            iObjType.Icon("Owner") = Nothing
+            iObjType.Icon("Enemy") = Nothing
+            iObjType.Icon("SameFaction") = Nothing
         End Try
 
         iObjType.Description = "New Installation Type"
         iObjType.TypeName = "New Installation Type"
         iObjType.Name = "New Installation Type"
-        iObjType.GroundChitClass = GroundChitClass_cgd.ObjectiveChit
+        iObjType.GroundChitClass = GroundChitClass_cgd.Objective
 
-        ctf = New frmChitProperties(frmChitProperties.OpenMode.InsertObjectiveChit, ptrCGD, iObjType, mClassTypes, "units", False)
+        ctf = New frmChitProperties(frmChitProperties.OpenMode.ObjectiveType, ptrCGD, iObjType, mClassTypes, "units", False)
         ctf.ShowDialog()
         Try
             bFinished = False
@@ -209,23 +209,23 @@ Module modCommon
 
         Try
             sPath = sIconLocation & "basicunit.bmp"
-            iUnitType.Icon(ChitType.ChitSides.Neutral) = Image.FromFile(sPath)
+            iUnitType.Icon("Owner") = Image.FromFile(sPath)
             sPath = sIconLocation & "basicunitenemy.bmp"
-            iUnitType.Icon(ChitType.ChitSides.Enemy) = Image.FromFile(sPath)
+            iUnitType.Icon("Enemy") = Image.FromFile(sPath)
             sPath = sIconLocation & "basicunitsamefaction.bmp"
-            iUnitType.Icon(ChitType.ChitSides.SameFaction) = Image.FromFile(sPath)
+            iUnitType.Icon("SameFaction") = Image.FromFile(sPath)
         Catch iconEx
-            iUnitType.Icon(ChitType.ChitSides.Neutral) = Nothing
-            iUnitType.Icon(ChitType.ChitSides.Enemy) = Nothing
-            iUnitType.Icon(ChitType.ChitSides.SameFaction) = Nothing
+            iUnitType.Icon("Owner") = Nothing
+            iUnitType.Icon("Enemy") = Nothing
+            iUnitType.Icon("SameFaction") = Nothing
         End Try
 
         iUnitType.Description = "New Unit Type"
         iUnitType.TypeName = "New Unit Type"
         iUnitType.Name = "New Unit Type"
-        iUnitType.GroundChitClass = GroundChitClass_cgd.UnitChit
+        iUnitType.GroundChitClass = GroundChitClass_cgd.Unit
 
-        ctf = New frmChitProperties(frmChitProperties.OpenMode.InsertUnitChit, ptrCGD, iUnitType, mClassTypes, "units", False)
+        ctf = New frmChitProperties(frmChitProperties.OpenMode.UnitType, ptrCGD, iUnitType, mClassTypes, "units", False)
         ctf.ShowDialog()
         Try
             bFinished = False
@@ -282,22 +282,22 @@ Module modCommon
 
         Try
             sPath = sIconLocation & "basictoken.bmp"
-            iTokenType.Icon(ChitType.ChitSides.Neutral) = Image.FromFile(sPath)
+            iTokenType.Icon("Owner") = Image.FromFile(sPath)
             sPath = sIconLocation & "basictokenenemy.bmp"
-            iTokenType.Icon(ChitType.ChitSides.Enemy) = Image.FromFile(sPath)
+            iTokenType.Icon("Enemy") = Image.FromFile(sPath)
             sPath = sIconLocation & "basictokensamefaction.bmp"
-            iTokenType.Icon(ChitType.ChitSides.SameFaction) = Image.FromFile(sPath)
+            iTokenType.Icon("SameFaction") = Image.FromFile(sPath)
         Catch iconEx
-            iTokenType.Icon(ChitType.ChitSides.Neutral) = Nothing
-            iTokenType.Icon(ChitType.ChitSides.Enemy) = Nothing
-            iTokenType.Icon(ChitType.ChitSides.SameFaction) = Nothing
+            iTokenType.Icon("Owner") = Nothing
+            iTokenType.Icon("Enemy") = Nothing
+            iTokenType.Icon("SameFaction") = Nothing
         End Try
 
         iTokenType.MovementClassID = 2
         iTokenType.Description = "New Token Type"
         iTokenType.TypeName = "New Token Type"
         iTokenType.Name = "New Token Type"
-        iTokenType.GroundChitClass = GroundChitClass_cgd.TokenChit
+        iTokenType.GroundChitClass = GroundChitClass_cgd.Token
 
         'Pick the first rule type found in the rule collection:
         i = ptrCGD.RuleTypes_g.HT.GetEnumerator()
@@ -308,7 +308,7 @@ Module modCommon
             Exit While
         End While
 
-        ctf = New frmChitProperties(frmChitProperties.OpenMode.InsertTokenChit, ptrCGD, iTokenType, mClassTypes, "units", False)
+        ctf = New frmChitProperties(frmChitProperties.OpenMode.TokenType, ptrCGD, iTokenType, mClassTypes, "units", False)
         ctf.ShowDialog()
         Try
             bFinished = False
