@@ -119,8 +119,8 @@ Public Class frmNewEmptyCampaign
     End Sub
 
     ''' <summary>
-    ''' Returns the text from the last backslash on, keeping that backslash. With "C:\maps\a.fmp"
-    ''' the last slash is at 7, giving "\a.fmp". With no backslash, lastslashpos stays 0 and the
+    ''' Returns the text from the last backslash or slash on, keeping it. With "C:\maps\a.fmp"
+    ''' the last slash is at 7, giving "\a.fmp". With no slash, lastslashpos stays 0 and the
     ''' whole path is returned.
     ''' </summary>
     Private Function FMPNameFromFile(ByVal filepath As String) As String
@@ -129,7 +129,7 @@ Public Class frmNewEmptyCampaign
 
         For Each chr In filepath
             lastcharpos = lastcharpos + 1
-            If chr = "\"c Then
+            If chr = "\"c OrElse chr = "/"c Then
                 If lastcharpos > lastslashpos Then
                     lastslashpos = lastcharpos
                 End If
