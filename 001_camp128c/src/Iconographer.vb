@@ -36,7 +36,7 @@ Public Class Iconographer
 
             If forEnemy Then
                 'replay or live
-                If chit.Status = GroundUnitStatus_cgd.killed Then 'crossed swords
+                If chit.Status = GroundUnitStatus_cgd.Dead Then 'crossed swords
                     Dim t As Bitmap = mapper.CampaignerImages.deadEnemy
                     ' Magenta pixels become transparent in the shared library bitmap itself, not
                     ' in a copy.
@@ -47,18 +47,18 @@ Public Class Iconographer
                     ' already includes DetectionByPlayerforFaction, so the later Is >= case only
                     ' catches higher levels.
                     Select Case detectionStatus
-                        Case ChitDetectionLevel_cdl.KilledInExecutePhase
+                        Case ChitDetectionLevel_cdl.Dead
                             Return mapper.CampaignerImages.deadEnemy
-                        Case ChitDetectionLevel_cdl.notDetected,
-                        ChitDetectionLevel_cdl.notdetectedInvisArmor
+                        Case ChitDetectionLevel_cdl.Undetected,
+                        ChitDetectionLevel_cdl.Undetected
                             Return Nothing 'don't show this unit
-                        Case 1 To ChitDetectionLevel_cdl.DetectionByPlayerforFaction 'the red eye
+                        Case 1 To ChitDetectionLevel_cdl.Detected 'the red eye
                             Return mapper.CampaignerImages.spottedEnemy
 
 
-                        Case Is >= ChitDetectionLevel_cdl.DetectionByPlayerforFaction 'the normal bg
-                            If chit.UnitType = GroundChitClass_cgd.installation Then
-                                Return CType(chit, InstallationChit).ptrInstallation.Icon("NORMAL")
+                        Case Is >= ChitDetectionLevel_cdl.Detected 'the normal bg
+                            If chit.UnitType = GroundChitClass_cgd.Objective Then
+                                Return CType(chit, InstallationChit).ptrInstallation.Icon("Owner")
                             Else
                                 Return chit.icon
                             End If
@@ -68,13 +68,13 @@ Public Class Iconographer
                 End If
             Else 'the chit is for us
                 ' Friendly chits are always shown, whatever their detection level.
-                If chit.Status = GroundUnitStatus_cgd.killed Then 'crossed swords
+                If chit.Status = GroundUnitStatus_cgd.Dead Then 'crossed swords
                     Dim t As Bitmap = mapper.CampaignerImages.deadFriendly
                     t.MakeTransparent(Color.Magenta)
                     Return t
                 Else
-                    If chit.UnitType = GroundChitClass_cgd.installation Then
-                        Return CType(chit, InstallationChit).ptrInstallation.Icon("NORMAL")
+                    If chit.UnitType = GroundChitClass_cgd.Objective Then
+                        Return CType(chit, InstallationChit).ptrInstallation.Icon("Owner")
                     Else
                         Return chit.icon
                     End If

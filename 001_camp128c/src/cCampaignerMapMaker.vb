@@ -781,7 +781,7 @@ Public Class cCampaignerMapMaker
                     Case cmplib01.GroundUnitStatus_cgd.Defending
                     Case cmplib01.GroundUnitStatus_cgd.MovingFast
                     Case cmplib01.GroundUnitStatus_cgd.ReturningFire
-                    Case cmplib01.GroundUnitStatus_cgd.InCombat
+                    Case cmplib01.GroundUnitStatus_cgd.Engaged
                     Case Else
                         Continue For
                 End Select
@@ -844,14 +844,14 @@ Public Class cCampaignerMapMaker
             g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
             For Each c As cmplib01.ChitMember In m_cmp.Chits
 
-                If c.Status = cmplib01.GroundUnitStatus_cgd.DeadChit Then
+                If c.Status = cmplib01.GroundUnitStatus_cgd.Dead Then
                 Else
 
                     If c.OwningFaction.Equals(m_cmp.selectedFaction) Then
                         curBrush = New SolidBrush(Color.DarkGreen)
                         p = True
                     Else
-                        If c.detectionLevelThisTurn > cmplib01.ChitDetectionLevel_cdl.notDetected Then
+                        If c.detectionLevelThisTurn > cmplib01.ChitDetectionLevel_cdl.Undetected Then
                             p = True
                             curBrush = New SolidBrush(Color.DarkRed)
                         Else
@@ -925,7 +925,7 @@ Public Class cCampaignerMapMaker
                     g.DrawImage(CurIcon, p.X, p.Y, ts.Width, ts.Height)
                     ' The lightning bolt is drawn at its own size at the icon's top-left corner
                     ' and is not scaled.
-                    If c.Status = cmplib01.GroundUnitStatus_cgd.InCombat Or c.Status = cmplib01.GroundUnitStatus_cgd.VictoryPoint Then
+                    If c.Status = cmplib01.GroundUnitStatus_cgd.Engaged Or c.Status = cmplib01.GroundUnitStatus_cgd.VictoryPoint Then
                         Dim bltIMG As Bitmap = CampaignerImages.lightningBolt
                         bltIMG.MakeTransparent(System.Drawing.Color.Magenta)
                         g.DrawImage(bltIMG, p.X, p.Y)
@@ -935,7 +935,7 @@ Public Class cCampaignerMapMaker
                     End If
                     If showFOW Then
 
-                        If Not c.Status = cmplib01.GroundUnitStatus_cgd.DeadChit Then
+                        If Not c.Status = cmplib01.GroundUnitStatus_cgd.Dead Then
                             ' The red frame marks only enemy chits of class notgroundChit that are
                             ' not dead.
                             If c.UnitType = cmplib01.GroundChitClass_cgd.notgroundChit Then
@@ -947,7 +947,7 @@ Public Class cCampaignerMapMaker
                     ' dead chit gets the skull scaled to the icon size instead of a gold frame.
                     If c.Equals(SelectedChit) Then
                         'draw the selection indicator here (if available)
-                        If c.Status = cmplib01.GroundUnitStatus_cgd.DeadChit Then
+                        If c.Status = cmplib01.GroundUnitStatus_cgd.Dead Then
                             Dim bltIMG As Bitmap = CampaignerImages.skullHighlight
                             bltIMG.MakeTransparent(System.Drawing.Color.Magenta)
                             g.DrawImage(bltIMG, p.X, p.Y, ts.Width, ts.Height)
@@ -983,11 +983,11 @@ Public Class cCampaignerMapMaker
                             Select Case ed.detectionStatus
                                 Case ChitDetectionLevel_cdl.Dead
                                     g.DrawImage(CampaignerImages.deadEnemy, c.Location.X, c.Location.Y, c_iconsize, c_iconsize)
-                                Case ChitDetectionLevel_cdl.notDetected
-                                Case ChitDetectionLevel_cdl.explicitlyRevealed
+                                Case ChitDetectionLevel_cdl.Undetected
+                                Case ChitDetectionLevel_cdl.Known
                                     g.DrawImage(CampaignerImages.spottedEnemy, CInt(c.Location.X - (c_iconsize / 2)), CInt(c.Location.Y - (c_iconsize / 2)), c_iconsize, c_iconsize)
                                 Case ChitDetectionLevel_cdl.Sighted
-                                    g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon(0), CInt(c.Location.X - (c_iconsize / 2)), CInt(c.Location.Y - (c_iconsize / 2)), c_iconsize, c_iconsize)
+                                    g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon("Owner"), CInt(c.Location.X - (c_iconsize / 2)), CInt(c.Location.Y - (c_iconsize / 2)), c_iconsize, c_iconsize)
                             End Select
                         ElseIf c.UnitType = GroundChitClass_cgd.Battlegroup Then
                             Dim dude As BattlegroupChit = CType(c, BattlegroupChit)
@@ -997,8 +997,8 @@ Public Class cCampaignerMapMaker
                                     CInt(dude.HistoricalPosition2(phase).x - c_iconsize / 2), _
                                     CInt(dude.HistoricalPosition2(phase).y - c_iconsize / 2), _
                                     c_iconsize, c_iconsize)
-                                Case ChitDetectionLevel_cdl.notDetected
-                                Case ChitDetectionLevel_cdl.explicitlyRevealed
+                                Case ChitDetectionLevel_cdl.Undetected
+                                Case ChitDetectionLevel_cdl.Known
                                     g.DrawImage(CampaignerImages.spottedEnemy, _
                                     CInt(dude.HistoricalPosition2(phase).x - c_iconsize / 2), _
                                     CInt(dude.HistoricalPosition2(phase).y - c_iconsize / 2), _
@@ -1016,13 +1016,13 @@ Public Class cCampaignerMapMaker
                         Case cmplib01.GroundUnitStatus_cgd.Advancing, cmplib01.GroundUnitStatus_cgd.Alerted, cmplib01.GroundUnitStatus_cgd.Defending, cmplib01.GroundUnitStatus_cgd.MovingFast, cmplib01.GroundUnitStatus_cgd.EnemyDisappeared
                             c.icon.MakeTransparent(Color.FromArgb(255, 0, 255))
                             If c.UnitType = GroundChitClass_cgd.notgroundChit Then
-                                g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon(0), CInt(c.Location.X - (c_iconsize / 2)), CInt(c.Location.Y - (c_iconsize / 2)), c_iconsize, c_iconsize)
+                                g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon("Owner"), CInt(c.Location.X - (c_iconsize / 2)), CInt(c.Location.Y - (c_iconsize / 2)), c_iconsize, c_iconsize)
                             Else
                                 g.DrawImage(c.icon,
                                 CInt(CType(c, cmplib01.BattlegroupChit).HistoricalPosition2(CInt(phase)).x - c.icon.Size.Width / 2),
                                 CInt(CType(c, cmplib01.BattlegroupChit).HistoricalPosition2(CInt(phase)).y - c.icon.Size.Height / 2), c.icon.Size.Width, c.icon.Size.Height)
                             End If
-                        Case cmplib01.GroundUnitStatus_cgd.DeadChit
+                        Case cmplib01.GroundUnitStatus_cgd.Dead
                             g.DrawImage(CampaignerImages.deadFriendly,
                                 CInt(CType(c, cmplib01.BattlegroupChit).HistoricalPosition2(CInt(phase)).x),
                                 CInt(CType(c, cmplib01.BattlegroupChit).HistoricalPosition2(CInt(phase)).y),
@@ -1071,12 +1071,12 @@ Public Class cCampaignerMapMaker
                     Case cmplib01.GroundUnitStatus_cgd.Advancing, cmplib01.GroundUnitStatus_cgd.Alerted, cmplib01.GroundUnitStatus_cgd.Defending, cmplib01.GroundUnitStatus_cgd.MovingFast, cmplib01.GroundUnitStatus_cgd.EnemyDisappeared
                         c.icon.MakeTransparent(Color.FromArgb(255, 0, 255))
                         If c.UnitType = GroundChitClass_cgd.notgroundChit Then
-                            g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon(0), pnt.X, pnt.Y, c_iconsize, c_iconsize)
+                            g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon("Owner"), pnt.X, pnt.Y, c_iconsize, c_iconsize)
                         Else
-                            g.DrawImage(c.icon, c.Location.X - c.icon.Size.Width / 2, c.Location.Y - c.icon.Size.Height / 2, c.icon.Size.Width, c.icon.Size.Height)
+                            g.DrawImage(c.icon, c.Location.X - c.icon.Size.Width \ 2, c.Location.Y - c.icon.Size.Height \ 2, c.icon.Size.Width, c.icon.Size.Height)
                         End If
 
-                    Case cmplib01.GroundUnitStatus_cgd.DeadChit
+                    Case cmplib01.GroundUnitStatus_cgd.Dead
                         If c.OwningFaction.Equals(selectedfaction) Then
                             Dim skullimage As Bitmap = CampaignerImages.deadFriendly
                             skullimage.MakeTransparent(Color.Magenta)
@@ -1172,14 +1172,14 @@ NextChit:
                     If c.OwningFaction.Equals(m_cmp.selectedFaction) Then
                         'This chit is owned by the player expect for the hidden reinforcements
                         Select Case CurrentItem.unitStatus
-                            Case cmplib01.GroundUnitStatus_cgd.DeadChit
+                            Case cmplib01.GroundUnitStatus_cgd.Dead
                                 Dim skullimage As Bitmap = CampaignerImages.deadFriendly
                                 skullimage.MakeTransparent(Color.Magenta)
                                 g.DrawImage(skullimage, pnt.X, pnt.Y, c_iconsize, c_iconsize)
                             Case Else
                                 c.icon.MakeTransparent(Color.FromArgb(255, 0, 255))
                                 If c.UnitType = cmplib01.GroundChitClass_cgd.notgroundChit Then
-                                    g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon(0), pnt.X, pnt.Y, c_iconsize, c_iconsize)
+                                    g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon("Owner"), pnt.X, pnt.Y, c_iconsize, c_iconsize)
 
                                     Dim r As cmplib01.Rule
                                     ' Only the first inactive rule is examined. An EndOfTurn rule
@@ -1201,7 +1201,7 @@ NextChit:
                                     CInt(CurrentItem.location.X - c.icon.Size.Width / 2), _
                                     CInt(CurrentItem.location.Y - c.icon.Size.Height / 2), c.icon.Size.Width, c.icon.Size.Height)
                                 End If
-                                If c.Status = cmplib01.GroundUnitStatus_cgd.InCombat Or c.Status = cmplib01.GroundUnitStatus_cgd.VictoryPoint Then
+                                If c.Status = cmplib01.GroundUnitStatus_cgd.Engaged Or c.Status = cmplib01.GroundUnitStatus_cgd.VictoryPoint Then
                                     Dim bltIMG As Bitmap = CampaignerImages.lightningBolt
                                     bltIMG.MakeTransparent(System.Drawing.Color.Magenta)
                                     g.DrawImage(bltIMG, pnt.X, pnt.Y)
@@ -1215,7 +1215,7 @@ NextChit:
                             'enemy unit detected only
 
                             Select Case CurrentItem.unitStatus
-                                Case cmplib01.GroundUnitStatus_cgd.DeadChit
+                                Case cmplib01.GroundUnitStatus_cgd.Dead
                                     Dim skullimage As Bitmap = CampaignerImages.deadEnemy
                                     skullimage.MakeTransparent(Color.Magenta)
                                     g.DrawImage(skullimage, pnt.X, pnt.Y, c_iconsize, c_iconsize)
@@ -1230,14 +1230,14 @@ NextChit:
                                         c.icon.MakeTransparent(Color.FromArgb(255, 0, 255))
 
                                         If c.UnitType = cmplib01.GroundChitClass_cgd.notgroundChit Then
-                                            g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon(0), pnt.X, pnt.Y, c_iconsize, c_iconsize)
+                                            g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon("Owner"), pnt.X, pnt.Y, c_iconsize, c_iconsize)
                                         Else
                                             g.DrawImage(c.icon, _
                                             CInt(CurrentItem.location.X - c.icon.Size.Width / 2), _
                                             CInt(CurrentItem.location.Y - c.icon.Size.Height / 2), c.icon.Size.Width, c.icon.Size.Height)
                                         End If
                                     End If
-                                    If c.Status = cmplib01.GroundUnitStatus_cgd.InCombat Or c.Status = cmplib01.GroundUnitStatus_cgd.VictoryPoint Then
+                                    If c.Status = cmplib01.GroundUnitStatus_cgd.Engaged Or c.Status = cmplib01.GroundUnitStatus_cgd.VictoryPoint Then
                                         Dim bltIMG As Bitmap = CampaignerImages.lightningBolt
                                         bltIMG.MakeTransparent(System.Drawing.Color.Magenta)
                                         g.DrawImage(bltIMG, pnt.X, pnt.Y)
@@ -1283,14 +1283,14 @@ NextChit:
                     'This chit is owned by the player expect for the hidden reinforcements
                     chitBitmap.MakeTransparent(Color.Magenta)
                     Select Case CurrentItem.unitStatus
-                        Case cmplib01.GroundUnitStatus_cgd.DeadChit
+                        Case cmplib01.GroundUnitStatus_cgd.Dead
                             Dim skullimage As Bitmap = CampaignerImages.deadFriendly
                             skullimage.MakeTransparent(Color.Magenta)
                             g.DrawImage(skullimage, pnt.X, pnt.Y, c_iconsize, c_iconsize)
                         Case Else
                             c.icon.MakeTransparent(Color.FromArgb(255, 0, 255))
                             If c.UnitType = cmplib01.GroundChitClass_cgd.notgroundChit Then
-                                g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon(0), pnt.X, pnt.Y, c_iconsize, c_iconsize)
+                                g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon("Owner"), pnt.X, pnt.Y, c_iconsize, c_iconsize)
 
                                 Dim r As cmplib01.Rule
                                 For Each r In c.chitRules
@@ -1309,7 +1309,7 @@ NextChit:
                                 CInt(CurrentItem.location.X - c.icon.Size.Width / 2), _
                                 CInt(CurrentItem.location.Y - c.icon.Size.Height / 2), c.icon.Size.Width, c.icon.Size.Height)
                             End If
-                            If c.Status = cmplib01.GroundUnitStatus_cgd.InCombat Or c.Status = cmplib01.GroundUnitStatus_cgd.VictoryPoint Then
+                            If c.Status = cmplib01.GroundUnitStatus_cgd.Engaged Or c.Status = cmplib01.GroundUnitStatus_cgd.VictoryPoint Then
                                 Dim bltIMG As Bitmap = CampaignerImages.lightningBolt
                                 bltIMG.MakeTransparent(System.Drawing.Color.Magenta)
                                 g.DrawImage(bltIMG, pnt.X, pnt.Y)
@@ -1319,7 +1319,7 @@ NextChit:
                     If CurrentItem.detectionStatus > 0 Then
 
                         Select Case CurrentItem.unitStatus
-                            Case cmplib01.GroundUnitStatus_cgd.DeadChit
+                            Case cmplib01.GroundUnitStatus_cgd.Dead
                                 Dim skullimage As Bitmap = CampaignerImages.deadEnemy
                                 skullimage.MakeTransparent(Color.Magenta)
                                 g.DrawImage(skullimage, pnt.X, pnt.Y, c_iconsize, c_iconsize)
@@ -1334,14 +1334,14 @@ NextChit:
                                     c.icon.MakeTransparent(Color.FromArgb(255, 0, 255))
 
                                     If c.UnitType = cmplib01.GroundChitClass_cgd.notgroundChit Then
-                                        g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon(0), pnt.X, pnt.Y, c_iconsize, c_iconsize)
+                                        g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon("Owner"), pnt.X, pnt.Y, c_iconsize, c_iconsize)
                                     Else
                                         g.DrawImage(c.icon, _
                                         CInt(CurrentItem.location.X - c.icon.Size.Width / 2), _
                                         CInt(CurrentItem.location.Y - c.icon.Size.Height / 2), c.icon.Size.Width, c.icon.Size.Height)
                                     End If
                                 End If
-                                If c.Status = cmplib01.GroundUnitStatus_cgd.InCombat Or c.Status = cmplib01.GroundUnitStatus_cgd.VictoryPoint Then
+                                If c.Status = cmplib01.GroundUnitStatus_cgd.Engaged Or c.Status = cmplib01.GroundUnitStatus_cgd.VictoryPoint Then
                                     Dim bltIMG As Bitmap = CampaignerImages.lightningBolt
                                     bltIMG.MakeTransparent(System.Drawing.Color.Magenta)
                                     g.DrawImage(bltIMG, pnt.X, pnt.Y)
@@ -2058,7 +2058,7 @@ NextChit:
             Select Case status
                 ' Units with these statuses have no zone, even when the caller passed a non-zero
                 ' radius.
-                Case cmplib01.GroundUnitStatus_cgd.MovingFast, cmplib01.GroundUnitStatus_cgd.Retreating, cmplib01.GroundUnitStatus_cgd.DeadChit, cmplib01.GroundUnitStatus_cgd.DisorderedRetreat, cmplib01.GroundUnitStatus_cgd.InCombat, cmplib01.GroundUnitStatus_cgd.VictoryPoint
+                Case cmplib01.GroundUnitStatus_cgd.MovingFast, cmplib01.GroundUnitStatus_cgd.Retreating, cmplib01.GroundUnitStatus_cgd.Dead, cmplib01.GroundUnitStatus_cgd.DisorderedRetreat, cmplib01.GroundUnitStatus_cgd.Engaged, cmplib01.GroundUnitStatus_cgd.VictoryPoint
                     Exit Sub
                 ' Only Advancing and EnemyDisappeared keep the full size, in green. Every other
                 ' status that reaches the Select, including Case Else, halves the size and uses

@@ -134,7 +134,7 @@ Public Class cDeploymentManager
                 ptrCurrentGame.selectedFaction.OrderOfBattle.remove(bg)
             End If
 
-            bg.Status = GroundUnitStatus_cgd.deployed
+            bg.Status = GroundUnitStatus_cgd.OK
             Return True
 
         Catch exOutOfDeploymentZone As OutOfDeploymentZoneException

@@ -157,7 +157,7 @@ Public Class ctlCampaignerAssets
         ' --- look for installations in cell object
         facFaction = ptrCurrentGame.Faction_g.Item(ptrCurrentGame.selectedPlayer.FactionKey)
         For Each pInstallation In ptrCurrentGame.Chits
-            If pInstallation.UnitType = cmplib01.GroundChitClass_cgd.Installation Then
+            If pInstallation.UnitType = cmplib01.GroundChitClass_cgd.Objective Then
                 If pInstallation.OwningFaction.Equals(ptrCurrentGame.selectedFaction) Then
                     lstItems.Items.Add(pInstallation)
                 End If
@@ -196,7 +196,7 @@ Public Class ctlCampaignerAssets
 
 
                 For Each pInstallation In ptrCurrentGame.Chits
-                    If pInstallation.UnitType = cmplib01.GroundChitClass_cgd.Installation Then
+                    If pInstallation.UnitType = cmplib01.GroundChitClass_cgd.Objective Then
                         If pInstallation.OwningFaction.Equals(ptrCurrentGame.selectedFaction) Then
 
                             ' --- look for resource pools in installation

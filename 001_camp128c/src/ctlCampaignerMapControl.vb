@@ -339,7 +339,7 @@ Public Class ctlCampaignerMapControl
             ' nothing.
             If Not _cmapper.SelectedChit.OwningFaction.Equals(_cmp.selectedFaction) Then Exit Sub
             Dim chit As ChitMember = _cmapper.SelectedChit
-            If chit.Status = GroundUnitStatus_cgd.gusDisbanded Then Exit Sub
+            If chit.Status = GroundUnitStatus_cgd.Disbanded Then Exit Sub
             Dim wp As New SmartWaypoint
             wp.LOC = location
             ' Each waypoint takes the unit's order and movement speed at the moment it is added.
@@ -456,11 +456,11 @@ Public Class ctlCampaignerMapControl
             For Each mem As ChitMember In _cmp.Chits
                 ' Players can never pick disbanded chits; SelectByModerator has no such check, so
                 ' the moderator can.
-                If Not mem.Status = GroundUnitStatus_cgd.gusDisbanded Then
+                If Not mem.Status = GroundUnitStatus_cgd.Disbanded Then
                     If modCampaignRunnerCommon.XYDistance(pnt, mem.Location) <= c_SELECTIONDISTANCE Then
                         If mem.OwningFaction.Equals(_cmp.selectedFaction) Then
                             Call bestFit.add(mem)
-                        ElseIf mem.detectionLevelThisTurn > DetectionLevels.dlDetected Then
+                        ElseIf mem.detectionLevelThisTurn > ChitDetectionLevel_cdl.Detected Then
                             Call bestFit.add(mem)
                         End If
                     End If
@@ -563,7 +563,7 @@ Public Class ctlCampaignerMapControl
         Dim scm As New EventHandler(AddressOf MenuSelectChit)
         If mem.UnitType = GroundChitClass_cgd.gccNone Then
             ' Installations use the first icon of their installation type.
-            Call mnuUnits.Items.Add(mem.Name, DirectCast(DirectCast(mem, InstallationChit).ptrInstallation, ChitType).Icon(0), scm)
+            Call mnuUnits.Items.Add(mem.Name, DirectCast(DirectCast(mem, InstallationChit).ptrInstallation, ChitType).Icon("Owner"), scm)
         Else
             Call mnuUnits.Items.Add(mem.Name, mem.icon, scm)
         End If

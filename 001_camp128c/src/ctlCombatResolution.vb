@@ -57,17 +57,17 @@ Public Class ctlCombatResolution
         Try
             Dim bat1 As Battle = CType(lvwi.Tag, Battle)
             Select Case bat1.BattleResult()
-                Case BattleResult_cgd.BATTLE_UNRESOLVED
+                Case BattleResult_cgd.NotFinished
                     lvwi.ImageIndex = 0
-                Case BattleResult_cgd.FACTION_1_VICTORY
+                Case BattleResult_cgd.AttackerVictory
                     lvwi.ImageIndex = 1
-                Case BattleResult_cgd.FACTION_1_MINOR_VICTORY
+                Case BattleResult_cgd.AttackerMarginalVictory
                     lvwi.ImageIndex = 2
-                Case BattleResult_cgd.DRAW_RESULT
+                Case BattleResult_cgd.Draw
                     lvwi.ImageIndex = 3
-                Case BattleResult_cgd.FACTION_2_VICTORY
+                Case BattleResult_cgd.DefenderVictory
                     lvwi.ImageIndex = 4
-                Case BattleResult_cgd.FACTION_2_MINOR_VICTORY
+                Case BattleResult_cgd.DefenderMarginalVictory
                     lvwi.ImageIndex = 5
             End Select
         Catch ex As Exception
@@ -122,15 +122,15 @@ Public Class ctlCombatResolution
                 bgnode.ImageKey = cmem.Name
                 bgnode.SelectedImageKey = cmem.Name
 
-                If cmem.UnitType = GroundChitClass_cgd.STACKING_CLASS Then
-                    bgnode.ItemType = CampaignerItem_cgd.BattlegroupChit
+                If cmem.UnitType = GroundChitClass_cgd.Battlegroup Then
+                    bgnode.ItemType = CampaignerItem_cgd.Battlegroup
                     ' Only stacking chits are expanded. Installations are added only here, as
                     ' direct children of a faction node.
                     insertChildren(bgnode)
-                ElseIf cmem.UnitType = GroundChitClass_cgd.INSTALLATION_CLASS Then
+                ElseIf cmem.UnitType = GroundChitClass_cgd.Objective Then
                     Dim instChit As InstallationChit = CType(cmem, InstallationChit)
-                    bgnode.ItemType = CampaignerItem_cgd.InstallationChit
-                    If cmem.Status = GroundUnitStatus_cgd.UNIT_ELIMINATED Then
+                    bgnode.ItemType = CampaignerItem_cgd.Installation
+                    If cmem.Status = GroundUnitStatus_cgd.Dead Then
                         bgnode.ImageIndex = 5
                         bgnode.SelectedImageIndex = 5
                     Else
@@ -140,7 +140,7 @@ Public Class ctlCombatResolution
                 End If
                 ' This runs after the type-specific icons, so any eliminated chit shows the skull
                 ' while not selected. Setting ImageIndex replaces the name key set above.
-                If cmem.Status() = GroundUnitStatus_cgd.UNIT_ELIMINATED Then
+                If cmem.Status() = GroundUnitStatus_cgd.Dead Then
                     bgnode.ImageIndex = 2
                 End If
                 item.Nodes.Add(bgnode)
@@ -162,14 +162,14 @@ Public Class ctlCombatResolution
                 Dim chitandunitnode As New CampaignerItemTreeNode
                 chitandunitnode.Item = cmem
 
-                If cmem.UnitType = GroundChitClass_cgd.STACKING_CLASS Then
-                    chitandunitnode.ItemType = CampaignerItem_cgd.BattlegroupChit
+                If cmem.UnitType = GroundChitClass_cgd.Battlegroup Then
+                    chitandunitnode.ItemType = CampaignerItem_cgd.Battlegroup
                     ' Nested groups can repeat across battles, so the icon is added only when its
                     ' key is not already in the list.
                     If Not imlTreeIcons.Images.ContainsKey(cmem.Name) Then
                         Me.imlTreeIcons.Images.Add(cmem.Name, cmem.icon)
                     End If
-                    If cmem.Status = GroundUnitStatus_cgd.UNIT_ELIMINATED Then
+                    If cmem.Status = GroundUnitStatus_cgd.Dead Then
                         chitandunitnode.SelectedImageIndex = 2
                         chitandunitnode.ImageIndex = 2
                     Else
@@ -177,16 +177,16 @@ Public Class ctlCombatResolution
                         chitandunitnode.SelectedImageKey = cmem.Name
                     End If
                     insertChildren(chitandunitnode)
-                ElseIf cmem.UnitType = GroundChitClass_cgd.GROUND_UNIT_CLASS Then
+                ElseIf cmem.UnitType = GroundChitClass_cgd.Unit Then
                     Dim ut As ChitUnitTypeMember = CType(cmem, ChitUnitTypeMember)
-                    If cmem.Status = GroundUnitStatus_cgd.UNIT_ELIMINATED Then
+                    If cmem.Status = GroundUnitStatus_cgd.Dead Then
                         chitandunitnode.ImageIndex = 2
                         chitandunitnode.SelectedImageIndex = 2
                     Else
                         chitandunitnode.ImageIndex = 3
                         chitandunitnode.SelectedImageIndex = 3
                     End If
-                    chitandunitnode.ItemType = CampaignerItem_cgd.ChitUnitType
+                    chitandunitnode.ItemType = CampaignerItem_cgd.Unit
                 End If
                 chitandunitnode.Text = cmem.Name
                 bgnode.Nodes.Add(chitandunitnode)
@@ -226,21 +226,21 @@ Public Class ctlCombatResolution
             mnuPopup.Items.Clear()
             Dim brsMenuItem As New BattleResultToolStripMenuItem
             brsMenuItem.Text = "Unresolved"
-            brsMenuItem.BattleResult = BattleResult_cgd.BATTLE_UNRESOLVED
+            brsMenuItem.BattleResult = BattleResult_cgd.NotFinished
             brsMenuItem.Image = Me.imlBattleResults.Images(0)
             AddHandler brsMenuItem.Click, AddressOf BattleResult_Click
             mnuPopup.Items.Add(brsMenuItem)
 
             brsMenuItem = New BattleResultToolStripMenuItem
             brsMenuItem.Text = faction1.FactionName() + " Victory"
-            brsMenuItem.BattleResult = BattleResult_cgd.FACTION_1_VICTORY
+            brsMenuItem.BattleResult = BattleResult_cgd.AttackerVictory
             brsMenuItem.Image = imlBattleResults.Images(1)
             AddHandler brsMenuItem.Click, AddressOf BattleResult_Click
             mnuPopup.Items.Add(brsMenuItem)
 
             brsMenuItem = New BattleResultToolStripMenuItem
             brsMenuItem.Text = faction1.FactionName() + " Marginal Victory"
-            brsMenuItem.BattleResult = BattleResult_cgd.FACTION_1_MINOR_VICTORY
+            brsMenuItem.BattleResult = BattleResult_cgd.AttackerMarginalVictory
             brsMenuItem.Image = imlBattleResults.Images(2)
             AddHandler brsMenuItem.Click, AddressOf BattleResult_Click
             mnuPopup.Items.Add(brsMenuItem)
@@ -248,21 +248,21 @@ Public Class ctlCombatResolution
             brsMenuItem = New BattleResultToolStripMenuItem
             brsMenuItem.Text = "Draw"
             brsMenuItem.Image = imlBattleResults.Images(3)
-            brsMenuItem.BattleResult = BattleResult_cgd.DRAW_RESULT
+            brsMenuItem.BattleResult = BattleResult_cgd.Draw
             AddHandler brsMenuItem.Click, AddressOf BattleResult_Click
             mnuPopup.Items.Add(brsMenuItem)
 
             brsMenuItem = New BattleResultToolStripMenuItem
             brsMenuItem.Text = faction2.FactionName() + " Victory"
             brsMenuItem.Image = imlBattleResults.Images(4)
-            brsMenuItem.BattleResult = BattleResult_cgd.FACTION_2_VICTORY
+            brsMenuItem.BattleResult = BattleResult_cgd.DefenderVictory
             AddHandler brsMenuItem.Click, AddressOf BattleResult_Click
             mnuPopup.Items.Add(brsMenuItem)
 
             brsMenuItem = New BattleResultToolStripMenuItem
             brsMenuItem.Text = faction2.FactionName + " Marginal Victory"
             brsMenuItem.Image = imlBattleResults.Images(5)
-            brsMenuItem.BattleResult = BattleResult_cgd.FACTION_2_MINOR_VICTORY
+            brsMenuItem.BattleResult = BattleResult_cgd.DefenderMarginalVictory
             AddHandler brsMenuItem.Click, AddressOf BattleResult_Click
             mnuPopup.Items.Add(brsMenuItem)
         Catch ex As Exception
@@ -305,10 +305,10 @@ Public Class ctlCombatResolution
         Dim cnmi As CampaignerItemTreeNode
         For Each cnmi In cNode.Nodes
             If cnmi.Checked() Then
-                If cnmi.ItemType = cmplib01.CampaignerItem_cgd.ChitUnitType Then
+                If cnmi.ItemType = cmplib01.CampaignerItem_cgd.Unit Then
                     Return True
                 End If
-                If cnmi.ItemType = cmplib01.CampaignerItem_cgd.BattlegroupChit Then
+                If cnmi.ItemType = cmplib01.CampaignerItem_cgd.Battlegroup Then
                     Return True
                 End If
             End If
@@ -338,7 +338,7 @@ Public Class ctlCombatResolution
         Dim dRes As DialogResult
         For Each battIdx In Me.ptrGameData.Battles_g.HT.Keys()
             bt = ptrGameData.Battles_g.Item(battIdx)
-            If bt.BattleResult = BattleResult_cgd.BATTLE_UNRESOLVED Then
+            If bt.BattleResult = BattleResult_cgd.NotFinished Then
                 bAllReady = False
                 Exit For
             End If
@@ -350,7 +350,7 @@ Public Class ctlCombatResolution
                 bt = ptrGameData.Battles_g.Item(battIdx)
                 ' List icons are not refreshed here, so battles set to DRAW keep the unresolved
                 ' icon until ListBattles runs again.
-                If bt.BattleResult = BattleResult_cgd.BATTLE_UNRESOLVED Then bt.BattleResult = BattleResult_cgd.DRAW_RESULT
+                If bt.BattleResult = BattleResult_cgd.NotFinished Then bt.BattleResult = BattleResult_cgd.Draw
             Next
         End If
 
@@ -431,9 +431,9 @@ Public Class ctlCombatResolution
     Private Sub ApplyDeadStatus(ByRef no As CampaignerItemTreeNode)
         Try
             If no.Checked() Then
-                CType(no.Item, cmplib01.ChitMember).Status() = GroundUnitStatus_cgd.UNIT_ELIMINATED
+                CType(no.Item, cmplib01.ChitMember).Status() = GroundUnitStatus_cgd.Dead
                 CType(no.Item, ChitMember).PreviousStatus = CType(no.Item, ChitMember).Status()
-                If no.ItemType = CampaignerItem_cgd.InstallationChit Then
+                If no.ItemType = CampaignerItem_cgd.Installation Then
                     no.ImageIndex = 5
                     no.SelectedImageIndex = 5
                 Else
@@ -457,10 +457,10 @@ Public Class ctlCombatResolution
         Try
             If no.Checked() Then
                 CType(no.Item, cmplib01.ChitMember).Status = CType(no.Item, cmplib01.ChitMember).PreviousStatus()
-                If CType(no.Item, ChitMember).UnitType() = GroundChitClass_cgd.STACKING_CLASS Then
+                If CType(no.Item, ChitMember).UnitType() = GroundChitClass_cgd.Battlegroup Then
                     no.ImageKey = no.Text
                     no.SelectedImageKey = no.Text
-                ElseIf no.ItemType = CampaignerItem_cgd.InstallationChit Then
+                ElseIf no.ItemType = CampaignerItem_cgd.Installation Then
                     no.ImageIndex = 4
                     no.SelectedImageIndex = 4
                 Else
@@ -522,7 +522,7 @@ Public Class ctlCombatResolution
             End Try
 
             For Each cnmi In cnode.Nodes
-                If cnmi.ItemType = CampaignerItem_cgd.InstallationChit AndAlso cnmi.Checked Then
+                If cnmi.ItemType = CampaignerItem_cgd.Installation AndAlso cnmi.Checked Then
                     ' Swaps between the two roots only. An owner matching neither root becomes the
                     ' attacking faction.
                     Dim fact1 As Faction = CType(CType(Me.tvwChits.Nodes.Item(0), CampaignerItemTreeNode).Item, Faction)

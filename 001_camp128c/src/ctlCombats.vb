@@ -48,9 +48,9 @@ Public Class ctlCombats
             Dim chNode As New TreeNode
 
             ' Showing the battle also marks every involved chit as in Combat.
-            mem.Status = GroundUnitStatus_cgd.Combat
+            mem.Status = GroundUnitStatus_cgd.Engaged
 
-            If mem.currentBattlePosture <> BattlePosture_cgd.Attack Or mem.currentBattlePosture <> BattlePosture_cgd.Defend Then
+            If mem.currentBattlePosture <> BattlePosture_cgd.Attacking Or mem.currentBattlePosture <> BattlePosture_cgd.Defending Then
 
                 If mem.UnitType = GroundChitClass_cgd.Battlegroup Then
                     memStr = " [" & CType(mem, BattlegroupChit).CurrentPV & "]"
@@ -72,7 +72,7 @@ Public Class ctlCombats
 
 
                 Select Case mem.UnitType
-                    Case GroundChitClass_cgd.Installation
+                    Case GroundChitClass_cgd.Objective
                         chNode.ImageIndex = 0
                     Case GroundChitClass_cgd.Battlegroup
                         chNode.ImageIndex = 1
@@ -95,7 +95,7 @@ Public Class ctlCombats
                 If bg.OwningPlayer.Equals(ptrCurrentGame.selectedPlayer) Then
                     ' Idle units (ActiveFriendly or Scouting) in range are offered unchecked;
                     ' units already reinforcing this battle are listed checked with a blue arrow.
-                    If bg.Status = GroundUnitStatus_cgd.ActiveFriendly OrElse bg.Status = GroundUnitStatus_cgd.Scouting Then
+                    If bg.Status = GroundUnitStatus_cgd.OK OrElse bg.Status = GroundUnitStatus_cgd.Scouting Then
 
                         ' BattleLocation is read through the Battle type.
                         If WithinReinforcementRange(bg.Location, CType(ptrSelectedBattle, Battle).BattleLocation, bg) Then
@@ -194,9 +194,9 @@ Public Class ctlCombats
 
                 If chit.UnitType = GroundChitClass_cgd.Battlegroup Then
                     gr.DrawImage(chit.icon, offsets.X, offsets.Y, 16, 16)
-                ElseIf chit.UnitType = GroundChitClass_cgd.Installation Then
+                ElseIf chit.UnitType = GroundChitClass_cgd.Objective Then
                     Dim inch As InstallationChit = chit
-                    gr.DrawImage(inch.ptrInstallation.Icon(0), offsets.X, offsets.Y, 16, 16)
+                    gr.DrawImage(inch.ptrInstallation.Icon("Owner"), offsets.X, offsets.Y, 16, 16)
                 End If
 
                 If Not chit.OwningFaction.Equals(Game.selectedFaction) Then
@@ -238,8 +238,8 @@ Public Class ctlCombats
         If unit.currentBattlePosture = BattlePosture_cgd.Hold Then
             ' The reinforcement takes the posture of the side the selected player is on in this
             ' battle.
-            If ActivePlayerPOV() = PlayerPOV_cgd.attacker Then
-                unit.currentBattlePosture = BattlePosture_cgd.Attack
+            If ActivePlayerPOV() = PlayerPOV_cgd.Attacking Then
+                unit.currentBattlePosture = BattlePosture_cgd.Attacking
                 unit.battleInvolvedIn = ptrSelectedBattle
                 unit.Status = GroundUnitStatus_cgd.Reinforcing
                 ptrSelectedBattle.InvolvedChits.add(unit)
@@ -247,7 +247,7 @@ Public Class ctlCombats
 
                 DrawReinforcementArrow(unit.Location, True)
             Else
-                unit.currentBattlePosture = BattlePosture_cgd.Defend
+                unit.currentBattlePosture = BattlePosture_cgd.Defending
                 unit.battleInvolvedIn = ptrSelectedBattle
                 unit.Status = GroundUnitStatus_cgd.Reinforcing
                 ptrSelectedBattle.InvolvedChits.add(unit)
@@ -260,7 +260,7 @@ Public Class ctlCombats
         If unit.currentBattlePosture <> BattlePosture_cgd.Hold Then
             unit.currentBattlePosture = BattlePosture_cgd.Hold
             unit.battleInvolvedIn = ptrSelectedBattle
-            unit.Status = GroundUnitStatus_cgd.ActiveFriendly
+            unit.Status = GroundUnitStatus_cgd.OK
             ptrSelectedBattle.InvolvedChits.remove(unit)
             DrawReinforcementArrow(unit.Location, False)
         End If
@@ -326,7 +326,7 @@ Public Class ctlCombats
         End Try
     End Sub
     Private Sub DeassignRuleToBattle(ByVal chrule As ChitRuleTreeNode)
-        If ActivePlayerPOV() = PlayerPOV_cgd.attacker Then
+        If ActivePlayerPOV() = PlayerPOV_cgd.Attacking Then
             ptrSelectedBattle.AttackerAssignedRules.remove(chrule.Ru)
             chrule.Ru.battleAssignedTo = Nothing
         Else
@@ -336,7 +336,7 @@ Public Class ctlCombats
         End If
     End Sub
     Private Sub AssignRuleToBattle(ByVal chrule As ChitRuleTreeNode)
-        If ActivePlayerPOV() = PlayerPOV_cgd.attacker Then
+        If ActivePlayerPOV() = PlayerPOV_cgd.Attacking Then
             ptrSelectedBattle.AttackerAssignedRules.add(chrule.Ru)
             chrule.Ru.battleAssignedTo = ptrSelectedBattle
         Else
@@ -366,7 +366,7 @@ Public Class ctlCombats
         Try
             For Each chit As ChitMember In ptrCurrentGame.Chits
                 If chit.OwningFaction.Equals(ptrCurrentGame.selectedFaction) Then
-                    If chit.UnitType = GroundChitClass_cgd.Installation Then
+                    If chit.UnitType = GroundChitClass_cgd.Objective Then
                         Dim inst As InstallationChit = chit
                         For Each res As ResourcePoolItem In inst.Resources
                             If res.resourceTypeptr.ResourceTypeID = resID Then
@@ -399,7 +399,7 @@ Public Class ctlCombats
             ' least 1 and the total must already be known to cover it.
             Do Until breakLoop
                 For Each chit As ChitMember In ptrCurrentGame.Chits
-                    If chit.UnitType = GroundChitClass_cgd.Installation Then
+                    If chit.UnitType = GroundChitClass_cgd.Objective Then
                         Dim inst As InstallationChit = chit
                         For Each res As ResourcePoolItem In inst.Resources
                             If res.resourceTypeptr.ResourceTypeID = resID Then
@@ -440,7 +440,7 @@ Public Class ctlCombats
             ' amount must be at least 1 and the pools together need that much headroom.
             Do Until breakLoop
                 For Each chit As ChitMember In ptrCurrentGame.Chits
-                    If chit.UnitType = GroundChitClass_cgd.Installation Then
+                    If chit.UnitType = GroundChitClass_cgd.Objective Then
                         Dim inst As InstallationChit = chit
                         For Each res As ResourcePoolItem In inst.Resources
                             If res.resourceTypeptr.ResourceTypeID = resID Then
@@ -474,11 +474,11 @@ Public Class ctlCombats
             For Each mem As ChitMember In ptrCurrentGame.Chits
                 Dim assignedThisRule As Boolean = False
 
-                If mem.Status <> GroundUnitStatus_cgd.Deceased Then
+                If mem.Status <> GroundUnitStatus_cgd.Dead Then
                     If ownerOk(mem) Then
                         Dim addChit As Boolean = False
                         For Each ru As Rule In mem.chitRules
-                            If ru.ptrRule.AppliesDuring <> RuleApplies_cgd.ruleIsAutomatic Then
+                            If ru.ptrRule.AppliesDuring <> RuleApplies_cgd.Constant Then
                                 'First we determine whether the rule should be in the list at all. They have to have readily available uses, be within range, or have been selected for use for this combat.
 
                                 If ru.usesRemaining > 0 Then
@@ -542,7 +542,7 @@ Public Class ctlCombats
     Private Function HasThisRule(ByVal ruleT As RuleType) As Boolean
         Dim asr As AssignedRule
 
-        If ActivePlayerPOV() = PlayerPOV_cgd.attacker Then
+        If ActivePlayerPOV() = PlayerPOV_cgd.Attacking Then
             For Each asr In ptrSelectedBattle.AttackerAssignedRules
                 If asr.Ru.ptrRule.Equals(ruleT) Then Return True
             Next
@@ -574,9 +574,9 @@ Public Class ctlCombats
         ' The player is the attacker only when their FactionKey equals "FACT" followed by the
         ' battle's AttackingFactionID; every other player counts as defender.
         If ptrCurrentGame.selectedPlayer.FactionKey = "FACT" & ptrSelectedBattle.AttackingFactionID Then
-            Return PlayerPOV_cgd.attacker
+            Return PlayerPOV_cgd.Attacking
         Else
-            Return PlayerPOV_cgd.defender
+            Return PlayerPOV_cgd.Defending
         End If
     End Function
     Public Overloads Property Game() As CampaignerGameData

@@ -142,7 +142,7 @@ Public Class ctlCreateGroup
             PopulateBattlegroup.SelectedImageIndex = c_SELECTEDTREEITEM
             PopulateBattlegroup.ImageIndex = c_BATTLEGROUPITEM
             PopulateBattlegroup.Text = bg.Name
-            PopulateBattlegroup.ItemType = cmplib01.CampaignerItem_cgd.enuBattlegroup
+            PopulateBattlegroup.ItemType = cmplib01.CampaignerItem_cgd.Battlegroup
             PopulateBattlegroup.Item = bg
             Dim bgmem As cmplib01.ChitMember
             For Each bgmem In bg.members
@@ -167,7 +167,7 @@ Public Class ctlCreateGroup
             Dim unNode As New cmplib01.CampaignerItemTreeNode
             unNode.SelectedImageIndex = c_SELECTEDTREEITEM
             unNode.ImageIndex = c_UNITITEM
-            unNode.ItemType = cmplib01.CampaignerItem_cgd.enuUnit
+            unNode.ItemType = cmplib01.CampaignerItem_cgd.Unit
             unNode.Item = un
             unNode.Text = un.Name
             bgNode.Nodes.Add(unNode)
@@ -205,7 +205,7 @@ Public Class ctlCreateGroup
             For Each elegrp In elements.Groups
                 grpNode = New cmplib01.CampaignerItemTreeNode
                 grpNode.Text = elegrp.GroupName
-                grpNode.ItemType = cmplib01.CampaignerItem_cgd.enuElementGroup
+                grpNode.ItemType = cmplib01.CampaignerItem_cgd.ElementGroup
                 grpNode.Item = elegrp
                 grpNode.ImageIndex = c_ELEMENTITEM
                 grpNode.SelectedImageIndex = c_SELECTEDTREEITEM
@@ -231,7 +231,7 @@ Public Class ctlCreateGroup
                     elnode.Text = ele.Count & "x " & ele.ElementTypeName & " (" & ele.TotalCost & ")"
                     elnode.ImageIndex = c_ELEMENTITEM
                     elnode.SelectedImageIndex = c_SELECTEDTREEITEM
-                    elnode.ItemType = cmplib01.CampaignerItem_cgd.enuElement
+                    elnode.ItemType = cmplib01.CampaignerItem_cgd.Element
 
                     elnode.Item = ele
                     node.Nodes.Add(elnode)
@@ -257,7 +257,7 @@ Public Class ctlCreateGroup
                         elnode.Text = ele.Count & "x " & ele.ElementTypeName & " (" & ele.TotalCost & ")"
                         elnode.ImageIndex = c_ELEMENTOPTION
                         elnode.SelectedImageIndex = c_SELECTEDTREEITEM
-                        elnode.ItemType = cmplib01.CampaignerItem_cgd.enuElement
+                        elnode.ItemType = cmplib01.CampaignerItem_cgd.Element
                         elnode.Item = ele
                         eletTreeNode2.Nodes.Add(elnode)
 
@@ -296,7 +296,7 @@ Public Class ctlCreateGroup
         If tvwBattlegroupView.SelectedNode Is Nothing Then
             Exit Sub
         End If
-        If CType(tvwBattlegroupView.SelectedNode, cmplib01.CampaignerItemTreeNode).ItemType = cmplib01.CampaignerItem_cgd.enuUnit Then
+        If CType(tvwBattlegroupView.SelectedNode, cmplib01.CampaignerItemTreeNode).ItemType = cmplib01.CampaignerItem_cgd.Unit Then
             '== Don't delete units with this button
             Exit Sub
         End If
@@ -351,7 +351,7 @@ Public Class ctlCreateGroup
             ' in OKToAddTo when selected for adding units.
             newBG.icon = _defaultBGIcon
             newBGTN = New CampaignerItemTreeNode
-            newBGTN.ItemType = cmplib01.CampaignerItem_cgd.enuBattlegroup
+            newBGTN.ItemType = cmplib01.CampaignerItem_cgd.Battlegroup
             newBGTN.Item = newBG
             newBGTN.SelectedImageIndex = c_SELECTEDTREEITEM
             newBGTN.ImageIndex = c_BATTLEGROUPITEM
@@ -425,7 +425,7 @@ Public Class ctlCreateGroup
                 '== Make a new node that is 'associated' with the unit
                 '== Add the new node to the treeview
                 Dim newBG As New CampaignerItemTreeNode
-                newBG.ItemType = cmplib01.CampaignerItem_cgd.enuBattlegroup
+                newBG.ItemType = cmplib01.CampaignerItem_cgd.Battlegroup
                 newBG.Item = OOBG.SelectedBG
                 newBG.SelectedImageIndex = c_SELECTEDTREEITEM
                 newBG.ImageIndex = c_BATTLEGROUPITEM
@@ -577,7 +577,7 @@ Public Class ctlCreateGroup
 
                 '== create a newUnit node
                 newUTNode = New cmplib01.CampaignerItemTreeNode
-                newUTNode.ItemType = cmplib01.CampaignerItem_cgd.enuUnit
+                newUTNode.ItemType = cmplib01.CampaignerItem_cgd.Unit
                 newUTNode.Item = newUnit
                 newUTNode.Text = newUnit.ptrUnitType.TypeName
                 ' The node goes under selectedNode, the tree's current selection, which is the
@@ -744,13 +744,13 @@ Public Class ctlCreateGroup
                 Exit Sub
             End If
             '== If it's a battlegroup, set the selectedBattleGroup to the selected node
-            If (CType(tvwBattlegroupView.SelectedNode, cmplib01.CampaignerItemTreeNode).ItemType = cmplib01.CampaignerItem_cgd.enuBattlegroup) Then
+            If (CType(tvwBattlegroupView.SelectedNode, cmplib01.CampaignerItemTreeNode).ItemType = cmplib01.CampaignerItem_cgd.Battlegroup) Then
                 '== If it is a battlegroup, set the battlegroup properties
                 selectedBattleGroup = CType(tvwBattlegroupView.SelectedNode, cmplib01.CampaignerItemTreeNode).Item
                 selectedBattleGroupNode = tvwBattlegroupView.SelectedNode
                 '== Can't add units if he's in forceOOB
                 If _forceOOB = False Then btnAddUnit.Enabled = True
-            ElseIf (CType(tvwBattlegroupView.SelectedNode, cmplib01.CampaignerItemTreeNode).ItemType = cmplib01.CampaignerItem_cgd.enuUnit) Then
+            ElseIf (CType(tvwBattlegroupView.SelectedNode, cmplib01.CampaignerItemTreeNode).ItemType = cmplib01.CampaignerItem_cgd.Unit) Then
                 '== If it's a unit, set selectedBattlegroup to the Battlegroup above the unit
                 selectedBattleGroup = CType(tvwBattlegroupView.SelectedNode.Parent, cmplib01.CampaignerItemTreeNode).Item
                 selectedUnit = CType(tvwBattlegroupView.SelectedNode, cmplib01.CampaignerItemTreeNode).Item
@@ -759,7 +759,7 @@ Public Class ctlCreateGroup
                 btnAddUnit.Enabled = False
                 btnRemoveUnit.Enabled = True
                 clearAllele.Enabled = True
-            ElseIf (CType(tvwBattlegroupView.SelectedNode, cmplib01.CampaignerItemTreeNode).ItemType = cmplib01.CampaignerItem_cgd.enuElement) Then
+            ElseIf (CType(tvwBattlegroupView.SelectedNode, cmplib01.CampaignerItemTreeNode).ItemType = cmplib01.CampaignerItem_cgd.Element) Then
                 '== If it's an element, set selectedBattlegroup to the Battlegroup above the unit, and SelectedUnit to the unit above the element
                 selectedBattleGroup = CType(tvwBattlegroupView.SelectedNode.Parent.Parent, cmplib01.CampaignerItemTreeNode).Item
                 selectedUnit = CType(tvwBattlegroupView.SelectedNode.Parent, cmplib01.CampaignerItemTreeNode).Item
@@ -869,15 +869,15 @@ Public Class ctlCreateGroup
             Dim cn As cmplib01.CampaignerItemTreeNode = Nothing
             Dim unitChoice As cmplib01.ChitUnitTypeMember = Nothing
             Select Case CType(tvwBattlegroupView.SelectedNode, cmplib01.CampaignerItemTreeNode).ItemType
-                Case cmplib01.CampaignerItem_cgd.enuBattlegroup
+                Case cmplib01.CampaignerItem_cgd.Battlegroup
                     Exit Sub
 
-                Case cmplib01.CampaignerItem_cgd.enuUnit
+                Case cmplib01.CampaignerItem_cgd.Unit
                     Dim elf As New cmplib01.frmElementPicker(ptrGame, selectedUnit)
                     elf.ShowDialog()
                     cn = CType(tvwBattlegroupView.SelectedNode, cmplib01.CampaignerItemTreeNode)
                     unitChoice = selectedUnit
-                Case cmplib01.CampaignerItem_cgd.enuElement
+                Case cmplib01.CampaignerItem_cgd.Element
                     Dim unitItem As cmplib01.ChitUnitTypeMember = CType(CType(tvwBattlegroupView.SelectedNode.Parent, cmplib01.CampaignerItemTreeNode).Item, cmplib01.ChitUnitTypeMember)
                     Dim elf As New cmplib01.frmElementPicker(ptrGame, unitItem)
                     elf.ShowDialog()
@@ -898,7 +898,7 @@ Public Class ctlCreateGroup
                     End If
                     cn1.SelectedImageIndex = c_SELECTEDTREEITEM
                     cn1.ImageIndex = c_ELEMENTITEM
-                    cn1.ItemType = cmplib01.CampaignerItem_cgd.enuElement
+                    cn1.ItemType = cmplib01.CampaignerItem_cgd.Element
                     cn.Nodes.Add(cn1)
                 Next
 
@@ -923,12 +923,12 @@ Public Class ctlCreateGroup
             End If
             '== Set the clear menuitem to be disabled if it's on an element
             Select Case CType(tvwBattlegroupView.SelectedNode, cmplib01.CampaignerItemTreeNode).ItemType
-                Case cmplib01.CampaignerItem_cgd.enuBattlegroup
+                Case cmplib01.CampaignerItem_cgd.Battlegroup
                     Exit Sub
 
-                Case cmplib01.CampaignerItem_cgd.enuUnit
+                Case cmplib01.CampaignerItem_cgd.Unit
                     clearAllele.Enabled = True
-                Case cmplib01.CampaignerItem_cgd.enuElement
+                Case cmplib01.CampaignerItem_cgd.Element
                     clearAllele.Enabled = False
             End Select
             If selectedUnit.UnitType = GroundChitClass_cgd.Battlegroup Then
@@ -940,7 +940,7 @@ Public Class ctlCreateGroup
 
             Dim eleCN As New cmplib01.CampaignerItemTreeNode
             Dim elt As cmplib01.ElementType = CType(sender, ToolStripMenuItem).Tag
-            eleCN.ItemType = cmplib01.CampaignerItem_cgd.enuElement
+            eleCN.ItemType = cmplib01.CampaignerItem_cgd.Element
             eleCN.Text = elt.ElementTypeName
             eleCN.ImageIndex = c_ELEMENTITEM
             eleCN.SelectedImageIndex = c_SELECTEDTREEITEM

@@ -63,7 +63,7 @@ Public Class ctlCreateUnit
         Dim node As TreeNode
 
         For Each UnitType In ptrCurrentGame.UnitTypes
-            imlUnitIcons.Images.Add(UnitType.Icon(0))
+            imlUnitIcons.Images.Add(UnitType.Icon("Owner"))
             node = New TreeNode
             ' These maxima set the scale for the bars and only ever grow; nothing resets them
             ' between calls.
@@ -117,7 +117,7 @@ Public Class ctlCreateUnit
         txtUnitTypeDescription.Text = UnitType.Description
         m_SelectedUnitType = UnitType
         ' Picking a type overwrites any icon set from a file with the type's first icon.
-        ptrUnit.icon = UnitType.Icon(0)
+        ptrUnit.icon = UnitType.Icon("Owner")
         ' With four images the last one is replaced, so the unit icon sits at index 3 and the list
         ' does not keep growing.
         If imlElement.Images.Count = 4 Then

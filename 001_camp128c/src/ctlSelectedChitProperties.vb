@@ -54,7 +54,7 @@ Public Class ctlSelectedChitProperties
                 If mem.ZOC > BiggestZOC Then
                     BiggestZOC = mem.ZOC
                 End If
-                If mem.UnitType = cmplib01.GroundChitClass_cgd.BattlegroupUnit Then
+                If mem.UnitType = cmplib01.GroundChitClass_cgd.Battlegroup Then
                     If CType(mem, cmplib01.BattlegroupChit).movementSpeed > FastestSpeed Then
                         FastestSpeed = CType(mem, cmplib01.BattlegroupChit).movementSpeed()
                     End If
@@ -163,8 +163,8 @@ Public Class ctlSelectedChitProperties
             ' moderator selects another faction's chit. In that case nothing type-specific is
             ' added, and the name box and bars keep what was shown before.
             If ptrSelectedChit Is Nothing Then Exit Sub
-            If ptrSelectedChit.UnitType() = cmplib01.GroundChitClass_cgd.InstallationUnit Then Call Populate(CType(ptrSelectedChit, cmplib01.InstallationChit))
-            If ptrSelectedChit.UnitType() = cmplib01.GroundChitClass_cgd.BattlegroupUnit Then
+            If ptrSelectedChit.UnitType() = cmplib01.GroundChitClass_cgd.Objective Then Call Populate(CType(ptrSelectedChit, cmplib01.InstallationChit))
+            If ptrSelectedChit.UnitType() = cmplib01.GroundChitClass_cgd.Battlegroup Then
                 Call Populate(CType(ptrSelectedChit, cmplib01.BattlegroupChit))
             End If
 
@@ -214,7 +214,7 @@ Public Class ctlSelectedChitProperties
             'Create outer node for rule name
             Dim tmr As New cmplib01.CampaignerItemTreeNode
             tmr.Item = rul
-            tmr.ItemType = cmplib01.CampaignerItem_cgd.CampaignRule
+            tmr.ItemType = cmplib01.CampaignerItem_cgd.Rule
             If Not rul.Active Then
                 tmr.ForeColor = Color.DarkRed
             Else
@@ -279,7 +279,7 @@ Public Class ctlSelectedChitProperties
     Private Function CreateResourceNode(ByVal respool As cmplib01.ResourcePoolItem) As cmplib01.CampaignerItemTreeNode
         Try
             Dim nnew As New cmplib01.CampaignerItemTreeNode
-            nnew.ItemType = cmplib01.CampaignerItem_cgd.MemberResourceItem
+            nnew.ItemType = cmplib01.CampaignerItem_cgd.Resource
             nnew.Item = respool
             nnew.Text = respool.resourceTypeptr.ResourceName & " [" & CType(respool.localAmount, String) & "/" & CType(respool.maxAmount, String) & "] + " & CType(respool.accrueAmount, String)
             nnew.Tag = respool
@@ -362,7 +362,7 @@ Public Class ctlSelectedChitProperties
                 ' The 1-based position is kept in Tag. The menu handlers rebuild the "[n]" prefix
                 ' from it, and it is not renumbered when a waypoint is removed.
                 nNew.Tag = i
-                nNew.ItemType = cmplib01.CampaignerItem_cgd.BattlegroupWayPoint
+                nNew.ItemType = cmplib01.CampaignerItem_cgd.waypoint
                 nNew.Item = swap
                 nNew.Text = "[" & nNew.Tag & "] " & WaypointText(swap)
                 nNew.SelectedImageIndex = 17
@@ -407,21 +407,21 @@ Public Class ctlSelectedChitProperties
             ExceptionNode.SelectedImageIndex = 12
             ExceptionNode.ImageIndex = 12
             For Each mem As cmplib01.ChitMember In bg.members
-                If mem.UnitType = cmplib01.GroundChitClass_cgd.BattlegroupUnit Then
+                If mem.UnitType = cmplib01.GroundChitClass_cgd.Battlegroup Then
                     ExceptionNode.Nodes.Add(BGNode(mem))
                 Else
                     Dim nodeNew As New cmplib01.CampaignerItemTreeNode
                     nodeNew.Text = mem.Name
-                    nodeNew.ItemType = cmplib01.CampaignerItem_cgd.BattlegroupMember
+                    nodeNew.ItemType = cmplib01.CampaignerItem_cgd.Unit
                     nodeNew.Item = mem
                     nodeNew.ImageIndex = 13
                     nodeNew.SelectedImageIndex = 13
-                    If mem.Status = cmplib01.GroundUnitStatus_cgd.Eliminated Then
+                    If mem.Status = cmplib01.GroundUnitStatus_cgd.Dead Then
                         nodeNew.ForeColor = Color.DarkRed
                         nodeNew.SelectedImageIndex = 15
                         nodeNew.ImageIndex = 15
                     End If
-                    If mem.UnitType = cmplib01.GroundChitClass_cgd.UnitTypeUnit Then
+                    If mem.UnitType = cmplib01.GroundChitClass_cgd.Unit Then
                         Dim utmem As cmplib01.ChitUnitTypeMember = CType(mem, cmplib01.ChitUnitTypeMember)
                         For Each enew As cmplib01.GroupableElement In utmem.elements
                             Dim nn As New TreeNode(enew.ElementTypeName)
@@ -464,7 +464,7 @@ Public Class ctlSelectedChitProperties
                 End If
             End If
             txtSelectedChitName.Text = ptrSelectedChit.Name
-            If ptrSelectedChit.UnitType = cmplib01.GroundChitClass_cgd.BattlegroupUnit Then
+            If ptrSelectedChit.UnitType = cmplib01.GroundChitClass_cgd.Battlegroup Then
                 ' Recalculated here so that Size and ZOC reflect the current members before they
                 ' are scaled.
                 Call CType(ptrSelectedChit, cmplib01.BattlegroupChit).calculateProperties()
@@ -572,7 +572,7 @@ Public Class ctlSelectedChitProperties
             For Each grp In ELements.Groups
                 Dim newNode As New cmplib01.CampaignerItemTreeNode
                 newNode.Text = grp.GroupName
-                newNode.ItemType = cmplib01.CampaignerItem_cgd.UnitElementGroup
+                newNode.ItemType = cmplib01.CampaignerItem_cgd.ElementGroup
                 newNode.Item = grp
                 newNode.ImageIndex = 9
                 newNode.SelectedImageIndex = 9
@@ -592,7 +592,7 @@ Public Class ctlSelectedChitProperties
                     newNode.Text = CType(grElement.Count, String) & "x " & grElement.ElementTypeName & " (" & CType(grElement.TotalCost, String) & ")"
                     newNode.ImageIndex = 10
                     newNode.SelectedImageIndex = 10
-                    newNode.ItemType = cmplib01.CampaignerItem_cgd.UnitElement
+                    newNode.ItemType = cmplib01.CampaignerItem_cgd.Element
                     newNode.Item = grElement
                     node.Nodes.Add(newNode)
                 End If
@@ -611,7 +611,7 @@ Public Class ctlSelectedChitProperties
                         newNode.Text = CType(grElement.Count, String) & "x " & grElement.ElementTypeName & " (" & CType(grElement.TotalCost, String) & ")"
                         newNode.ImageIndex = 10
                         newNode.SelectedImageIndex = 10
-                        newNode.ItemType = cmplib01.CampaignerItem_cgd.UnitElement
+                        newNode.ItemType = cmplib01.CampaignerItem_cgd.Element
                         newNode.Item = grElement
                         newtree.Nodes.Add(newNode)
                     End If
@@ -626,7 +626,7 @@ Public Class ctlSelectedChitProperties
     Private Sub ShowRulesInRange(ByVal location As Point)
     End Sub
     Private Sub SetUnitOrder(ByVal newOrder As String)
-        If ptrSelectedChit.UnitType <> cmplib01.GroundChitClass_cgd.BattlegroupUnit Then Exit Sub
+        If ptrSelectedChit.UnitType <> cmplib01.GroundChitClass_cgd.Battlegroup Then Exit Sub
         Dim bg As cmplib01.BattlegroupChit = DirectCast(ptrSelectedChit, cmplib01.BattlegroupChit)
         bg.order = newOrder
     End Sub
@@ -636,7 +636,7 @@ Public Class ctlSelectedChitProperties
     ''' </summary>
     Private Sub cboOrders_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboOrders.SelectedIndexChanged
         If ptrSelectedChit Is Nothing Then Exit Sub
-        If ptrSelectedChit.UnitType <> cmplib01.GroundChitClass_cgd.BattlegroupUnit Then Exit Sub
+        If ptrSelectedChit.UnitType <> cmplib01.GroundChitClass_cgd.Battlegroup Then Exit Sub
         Dim bg As cmplib01.BattlegroupChit = DirectCast(ptrSelectedChit, cmplib01.BattlegroupChit)
         bg.order = cboOrders.Text
         If Not firstWaypointNode Is Nothing Then
@@ -832,14 +832,14 @@ Public Class ctlSelectedChitProperties
         If TypeOf (e.Node) IsNot cmplib01.CampaignerItemTreeNode Then Exit Sub
         Dim ctemp As cmplib01.CampaignerItemTreeNode = DirectCast(e.Node, cmplib01.CampaignerItemTreeNode)
         Select Case ctemp.ItemType
-            Case cmplib01.CampaignerItem_cgd.BattlegroupMember
+            Case cmplib01.CampaignerItem_cgd.Unit
                 Me.lblDescription.Text = DirectCast(ctemp.Item, cmplib01.ChitUnitTypeMember).ptrUnitType.Description
-            Case cmplib01.CampaignerItem_cgd.MemberResourceItem
+            Case cmplib01.CampaignerItem_cgd.Resource
                 Me.lblDescription.Text = DirectCast(ctemp.Item, cmplib01.ResourcePoolItem).resourceTypeptr.ResourceDescription
-            Case cmplib01.CampaignerItem_cgd.CampaignRule
+            Case cmplib01.CampaignerItem_cgd.Rule
                 Me.lblDescription.Text = DirectCast(ctemp.Item, cmplib01.Rule).ptrRule.RuleText
                 RaiseEvent ShowRuleRange(DirectCast(ctemp.Item, cmplib01.Rule))
-            Case cmplib01.CampaignerItem_cgd.BattlegroupWayPoint
+            Case cmplib01.CampaignerItem_cgd.waypoint
                 If e.Button = Windows.Forms.MouseButtons.Right Then
                     mnuWaypointPopup.Show(sender, e.X, e.Y)
                     Dim src As TreeNode = e.Node

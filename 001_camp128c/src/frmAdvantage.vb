@@ -57,11 +57,11 @@ Public Class frmAdvantage
 
             'load up the existing expiry contract.  Each type has a different management screen.
             Select Case ptrAdv.contract.ExpirationContract
-                Case ExpirationContractType.NonExpiring
+                Case ExpirationContractType.never_expires
                     cboExpiry.SelectedIndex = 0
                     Exit Sub
 
-                Case ExpirationContractType.StatusExpiring
+                Case ExpirationContractType.status_expire
                     cboExpiry.SelectedIndex = 1
                     Dim x As StatusExpiringContract = ptrAdv.contract
 
@@ -72,7 +72,7 @@ Public Class frmAdvantage
 
                     Exit Sub
 
-                Case ExpirationContractType.TurnExpiring
+                Case ExpirationContractType.number_of_turns
                     cboExpiry.SelectedIndex = 2
                     Dim c As TurnNumberExpiringContract = ptrAdv.contract
                     ' numTurns accepts 1 to 60. A stored value outside that range throws, and the
@@ -80,7 +80,7 @@ Public Class frmAdvantage
                     numTurns.Value = c.numberTurns
                     Exit Sub
 
-                Case ExpirationContractType.BattleExpiring
+                Case ExpirationContractType.battle_expire
                     cboExpiry.SelectedIndex = 3
 
                     Dim c As BattleExpiringContract = ptrAdv.contract
@@ -128,13 +128,13 @@ Public Class frmAdvantage
             Dim contract As IExpirationContract = cboExpiry.SelectedItem
 
             Select Case contract.ExpirationContract
-                Case ExpirationContractType.NonExpiring
+                Case ExpirationContractType.never_expires
                     Exit Sub
-                Case ExpirationContractType.StatusExpiring
+                Case ExpirationContractType.status_expire
                     pnlStatusExpiration.Visible = True 'show this panel 
-                Case ExpirationContractType.TurnExpiring
+                Case ExpirationContractType.number_of_turns
                     pnlTurnExpiration.Visible = True
-                Case ExpirationContractType.BattleExpiring
+                Case ExpirationContractType.battle_expire
                     pnlBattleExpiry.Visible = True
             End Select
 

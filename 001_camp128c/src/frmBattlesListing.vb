@@ -83,7 +83,7 @@ Public Class frmBattlesListing
                     Continue For
                 End If
 
-                If aChit.UnitType <> cmplib01.GroundChitClass_cgd.installation Then 'ignore installations
+                If aChit.UnitType <> cmplib01.GroundChitClass_cgd.Objective Then 'ignore installations
                     ' Owners are found by a linear scan of Players; a non-installation chit whose
                     ' owning player ID matches no entry is silently left out of the listing.
                     For Each playerID In ptrGameData.Players.Keys
@@ -112,7 +112,7 @@ Public Class frmBattlesListing
                 Else
                     ' Installations skip the player lookup and are listed only while not
                     ' destroyed.
-                    If aChit.Status <> cmplib01.GroundUnitStatus_cgd.destroyed Then
+                    If aChit.Status <> cmplib01.GroundUnitStatus_cgd.Dead Then
                         output.Append(" " & aChit.Name & " - installation" & vbCrLf) 'print -- installation
                     End If
 
@@ -133,7 +133,7 @@ Public Class frmBattlesListing
 
         'print subunits
         For Each childChit In bg.members
-            If childChit.Status = cmplib01.GroundUnitStatus_cgd.destroyed Then
+            If childChit.Status = cmplib01.GroundUnitStatus_cgd.Dead Then
                 Continue For
             End If
 

@@ -40,7 +40,7 @@ Public Class frmSelectOOB
 				node = New CampaignerItemTreeNode
 				node.Item = bg
 				node.Text = bg.Name
-				node.ItemType = CampaignerItem_cgd.hexcontents_battlegroup
+				node.ItemType = CampaignerItem_cgd.Battlegroup
 				tvwOOB.Nodes.Add(node)
 			Next
 

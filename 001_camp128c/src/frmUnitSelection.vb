@@ -31,7 +31,7 @@ Public Class frmUnitSelection
             Dim tmpItem As CampaignerItemTreeNode
 
             For Each tmpType In ptrCurrentGame.UnitTypes
-                Me.imlUnitIcons.Images.Add(tmpType.Icon(0))
+                Me.imlUnitIcons.Images.Add(tmpType.Icon("Owner"))
                 tmpItem = New CampaignerItemTreeNode
                 ' Every type must be a GroundChitType. Otherwise the cast throws, the handler
                 ' catches it, and the rest of the list is not loaded.
@@ -51,7 +51,7 @@ Public Class frmUnitSelection
                 ' stays with the node after the sort below.
                 tmpItem.ImageIndex = i
                 tmpItem.SelectedImageIndex = i
-                tmpItem.ItemType = cmplib01.CampaignerItem_cgd.item_UnitType
+                tmpItem.ItemType = cmplib01.CampaignerItem_cgd.Unit
                 tmpItem.Item = tmpType
                 tvwUnitTypes.Nodes.Add(tmpItem)
                 i += 1

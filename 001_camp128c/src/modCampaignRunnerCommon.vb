@@ -39,7 +39,7 @@ Module modCampaignRunnerCommon
     Dim totPV As Integer
     Try
       For Each ThisChit In game.Chits
-        If ThisChit.UnitType = GroundChitClass_cgd.BattleGroupType Then
+        If ThisChit.UnitType = GroundChitClass_cgd.Battlegroup Then
           bgCount += 1S
           totPV = CInt(totPV + DirectCast(ThisChit, BattlegroupChit).deployedpointvalue)
         End If
@@ -59,7 +59,7 @@ Module modCampaignRunnerCommon
     Try
       Dim ThisChit As ChitMember
       For Each ThisChit In game.Chits
-        If ThisChit.UnitType = GroundChitClass_cgd.BattleGroupType Then
+        If ThisChit.UnitType = GroundChitClass_cgd.Battlegroup Then
           ' The comparison is against the running return value, which starts at 0, so 0 is the
           ' lowest result possible.
           If CalculateMaxDeployedPV < DirectCast(ThisChit, BattlegroupChit).deployedpointvalue Then
@@ -86,7 +86,7 @@ Module modCampaignRunnerCommon
         f = game.Faction_g.Item(s)
         For Each chit In game.Chits
           If chit.OwningFaction.Equals(f) Then
-            If chit.UnitType = GroundChitClass_cgd.BattleGroupType AndAlso chit.Status <> GroundUnitStatus_cgd.Destroyed Then
+            If chit.UnitType = GroundChitClass_cgd.Battlegroup AndAlso chit.Status <> GroundUnitStatus_cgd.Dead Then
               currentPV = CLng(currentPV + DirectCast(chit, BattlegroupChit).CurrentPV)
             End If
           End If
@@ -134,18 +134,18 @@ Module modCampaignRunnerCommon
   ''' status or NBC draws green, other statuses draw yellow at half size, and enemy draws red.
   ''' Graveyard, destroyed and carrying statuses draw nothing.
   ''' </summary>
-  Sub DrawZOC(ByVal gr As Graphics, ByVal pnt As Point, ByVal radius As Short, Optional ByVal enemy As Boolean = False, Optional ByVal status As GroundUnitStatus_cgd = GroundUnitStatus_cgd.GroundStatusNone)
+  Sub DrawZOC(ByVal gr As Graphics, ByVal pnt As Point, ByVal radius As Short, Optional ByVal enemy As Boolean = False, Optional ByVal status As GroundUnitStatus_cgd = GroundUnitStatus_cgd.OK)
     Try
       ' A zero radius draws nothing.
       If radius = 0 Then Exit Sub
       Dim RGB(2) As Byte
       'set the color of the circle
       Select Case status
-        Case GroundUnitStatus_cgd.BlueGraveyard, GroundUnitStatus_cgd.OrangeGraveyard, GroundUnitStatus_cgd.Destroyed, _
+        Case GroundUnitStatus_cgd.BlueGraveyard, GroundUnitStatus_cgd.OrangeGraveyard, GroundUnitStatus_cgd.Dead, _
               GroundUnitStatus_cgd.CarryingEnemy, GroundUnitStatus_cgd.ConventionalCarryingConventional, GroundUnitStatus_cgd.ConventionalCarryingGround
           'no input
           Exit Sub
-        Case GroundUnitStatus_cgd.GroundStatusNone, GroundUnitStatus_cgd.NBC
+        Case GroundUnitStatus_cgd.OK, GroundUnitStatus_cgd.NBC
           RGB(0) = 75
           RGB(1) = 255
           RGB(2) = 75
@@ -359,12 +359,12 @@ Module modCampaignRunnerCommon
 
   End Sub
   Sub KillChit(ByRef SelectedChit As ChitMember)
-    SelectedChit.Status = GroundUnitStatus_cgd.Destroyed
-    If SelectedChit.UnitType = GroundChitClass_cgd.BattleGroupType Then
+    SelectedChit.Status = GroundUnitStatus_cgd.Dead
+    If SelectedChit.UnitType = GroundChitClass_cgd.Battlegroup Then
       ' Battlegroups also have their waypoint list cleared.
       DirectCast(SelectedChit, BattlegroupChit).waypoints.Clear()
     End If
-    SelectedChit.Status = GroundUnitStatus_cgd.Destroyed
+    SelectedChit.Status = GroundUnitStatus_cgd.Dead
 
   End Sub
   ''' <summary>

@@ -12,4 +12,7 @@ Public Enum BattlePosture_cgd
     DefendingSupport
     AttackingIndirectSupport
     DefendingIndirectSupport
+    Hold
+    Arriving
+    Reinforcing
 End Enum

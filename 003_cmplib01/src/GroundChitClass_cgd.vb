@@ -9,4 +9,8 @@ Public Enum GroundChitClass_cgd
     Token
     Battlegroup
 
+    gccNone
+    notgroundChit
+    Leader
+    SSU
 End Enum

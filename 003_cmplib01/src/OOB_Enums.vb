@@ -41,6 +41,7 @@ Public Enum RuleApplies_cgd
     Constant
     Combat
     NonCombat
+    EndOfTurn
 End Enum
 
 

@@ -21,4 +21,20 @@ Public Enum GroundUnitStatus_cgd
     Out_Of_Resource '"Out of Resource"
     Disbanded = 254 '"Disbanded"
 
+    Advancing
+    Alerted
+    Defending
+    MovingFast
+    ReturningFire
+    VictoryPoint
+    Retreating
+    DisorderedRetreat
+    EnemyDisappeared
+    BlueGraveyard
+    OrangeGraveyard
+    CarryingEnemy
+    ConventionalCarryingConventional
+    ConventionalCarryingGround
+    NBC
+    Scouting
 End Enum
