@@ -147,8 +147,8 @@ Public Class ctlCampaignerMapControl
 
         Try
             ' Plain string concatenation: TheaterMapFilename must carry its own leading backslash
-            ' to land inside campaigns\maps.
-            Dim fmppath As String = System.AppDomain.CurrentDomain.BaseDirectory() & "campaigns\maps"
+            ' to land inside Campaigns\Maps.
+            Dim fmppath As String = System.AppDomain.CurrentDomain.BaseDirectory() & "\Campaigns\Maps"
             _fmp = _fmp.OpenMap(fmppath & ptrGame.TheaterMapFilename, True)
             _cmp = ptrGame
             ' The icons come from the picture boxes in pnlImages; changing an icon means changing

@@ -65,7 +65,7 @@ Public Class frmNewEmptyCampaign
         ' "none" marks a campaign without a theater map. OpenFMP puts it back on any failure.
         If ptrCGD.TheaterMapFilename <> "none" Then
             Dim mappath As String
-            mappath = System.AppDomain.CurrentDomain.BaseDirectory + "\campaigns\maps\"
+            mappath = System.AppDomain.CurrentDomain.BaseDirectory + "\Campaigns\Maps\"
             OpenFMP(mappath & ptrCGD.TheaterMapFilename)
         End If
     End Sub

@@ -1,0 +1,82 @@
+Imports camp128c
+Imports cmplib01
+Imports FMPLib01
+Imports Xunit
+
+Public Class RunnerTests
+
+    ''' <summary>A campaign as Campaigner saves it: sample map, two factions, an installation, a zone.</summary>
+    Private Shared Function Campaign() As CampaignerGameData
+        Dim game As New CampaignerGameData
+        game.TheaterMapFilename = "\sample.fmp"
+        Dim blue = game.Faction_g.Item("FACT1")
+        Dim depotType As New ObjectiveType
+        Using g = Graphics.FromImage(depotType.Icon("Owner"))
+            g.Clear(Color.Magenta)
+        End Using
+        Dim depot = GameDataTests.Installation(blue, 100, 500)
+        depot.ptrInstallation = depotType
+        game.Chits.add(depot)
+        Dim dz = GameDataTests.Zone("West", blue.FactionID, New PointF(0, 400), New PointF(200, 400), New PointF(200, 600), New PointF(0, 600))
+        dz.MaxDeploymentPerTurn = 100
+        dz.MaxTotalDeploy = 300
+        game.DeploymentZones_g.Add(dz, dz.ZoneName)
+        Dim player As New Player With {.PlayerName = "Blue", .PlayerID = 1, .FactionKey = blue.Key}
+        game.Players.Add("PLAY1", player)
+        game = game.Clone()
+        game.selectedPlayer = CType(game.Players("PLAY1"), Player)
+        game.selectedFaction = game.Faction_g.Item("FACT1")
+        Return game
+    End Function
+
+    <Fact>
+    Public Sub MapControlDrawsTheInstallationWhereItStands()
+        Using map As New ctlCampaignerMapControl
+            map.OpenFlexMapFromGame(Campaign())
+            map.ShowMapOnly = False
+            map.RedrawAndRender()
+            Dim bmp = CType(map.MapBMP, Bitmap)
+            Assert.Equal(Color.Magenta.ToArgb(), bmp.GetPixel(100, 500).ToArgb())
+            Assert.Equal(Color.FromArgb(&H2E7D32).ToArgb() Or &HFF000000, bmp.GetPixel(100, 100).ToArgb())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeployOutsideTheFactionsZoneIsRefused()
+        Dim game = Campaign()
+        Dim map = New FlexMapData().OpenMap(MapTests.SamplePath)
+        Assert.False(New cDeploymentManager().AttemptDeploy(game, map, New Point(600, 100)))
+        game.DeploymentZones_g.Item("West").FactionID = 2
+        Assert.False(New cDeploymentManager().AttemptDeploy(game, map, New Point(100, 450)))
+        Assert.Equal(1, game.Chits.Count)
+    End Sub
+
+    <Fact>
+    Public Sub CombatResolutionListsTheGamesBattles()
+        Dim game = Campaign()
+        Dim battle As New Battle_2 With {.BattleName = "Ford", .BattleLocation = New Point(410, 300)}
+        game.Battles_g.Add(battle, battle.Key)
+        Using resolution As New ctlCombatResolution
+            resolution.ListBattles(game, New FlexMapData().OpenMap(MapTests.SamplePath))
+            Dim list = Ctl(Of ListView)(resolution, "lstBattles")
+            Assert.Equal(1, list.Items.Count)
+            Assert.Equal("Ford", list.Items(0).Text)
+            Assert.Same(battle, list.Items(0).Tag)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MessageCentreListsUnreadMessagesToTheSelectedPlayer()
+        Dim game = Campaign()
+        For Each m In {New Messagem With {.Title = "For you", .ReceivingPlayerID = 1},
+                       New Messagem With {.Title = "Read", .ReceivingPlayerID = 1, .Viewed = True},
+                       New Messagem With {.Title = "For them", .ReceivingPlayerID = 2}}
+            game.Messages_g.Add(m, "MESS" & m.MessageID)
+        Next
+        Using centre As New ctlMessageCenter
+            centre.ShowMessages(game)
+            Dim list = Ctl(Of ListBox)(centre, "lstMessages")
+            Assert.Equal({"For you"}, list.Items.Cast(Of Object).Select(Function(o) o.ToString()).ToArray())
+        End Using
+    End Sub
+End Class
