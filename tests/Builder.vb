@@ -59,6 +59,21 @@ Friend Class Builder
         Invoke("ReleaseMenuLock")
     End Sub
 
+    ''' <summary>What OpenGame does once the file is chosen and the password is right.</summary>
+    Friend Sub OpenGame(path As String)
+        Form.Show()
+        Game = New CampaignerGameData().Open(path)
+        Map.OpenMap(AppDomain.CurrentDomain.BaseDirectory + "\Campaigns\Maps\" + Game.TheaterMapFilename)
+        Map.CurrentGameData = Game
+        Invoke("ReleaseMenuLock")
+        GetType(CBuilder).GetProperty("GameLoaded", Flags).SetValue(Form, True)
+        For Each stepName In {"PopulateGameData", "PopulateFactionList", "RefreshPlacedItemsTree", "ListBoundaries", "ListAreaObjectives", "ListTempLabels", "SetTitle", "HandleGenericPropertiesForOpen"}
+            Invoke(stepName)
+        Next
+        Map.RedrawMap()
+        Map.ShowMapOnly = False
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Form.Dispose()
     End Sub

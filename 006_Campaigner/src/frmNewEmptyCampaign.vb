@@ -412,7 +412,7 @@ Public Class frmNewEmptyCampaign
             objt.Name = "New Installation Type"
             objt.GroundChitClass = cmplib01.GroundChitClass_cgd.Objective
 
-            Dim frmcp As New frmChitProperties(frmChitProperties.OpenMode.ObjectiveType, ptrCGD, objt, mClassTypes, False, False)
+            Dim frmcp As New frmChitProperties(frmChitProperties.OpenMode.ObjectiveType, ptrCGD, objt, mClassTypes, "units", False)
 
             frmcp.ShowDialog()
             If frmcp.actionCancelled Then
@@ -466,7 +466,7 @@ Public Class frmNewEmptyCampaign
         objt.Name = "New Unit Type"
         objt.GroundChitClass = cmplib01.GroundChitClass_cgd.Unit
 
-        Dim frmcp As New frmChitProperties(frmChitProperties.OpenMode.UnitType, ptrCGD, objt, mClassTypes, False, False)
+        Dim frmcp As New frmChitProperties(frmChitProperties.OpenMode.UnitType, ptrCGD, objt, mClassTypes, "units", False)
 
         frmcp.ShowDialog()
         If frmcp.actionCancelled Then
@@ -547,26 +547,26 @@ Public Class frmNewEmptyCampaign
         frmFacts.ShowDialog()
     End Sub
     Private Sub EditObjectiveType(ByRef objt As GroundChitType)
-        Dim frmcp As New frmChitProperties(frmChitProperties.OpenMode.ObjectiveType, ptrCGD, objt, mClassTypes, True, False)
+        Dim frmcp As New frmChitProperties(frmChitProperties.OpenMode.ObjectiveType, ptrCGD, objt, mClassTypes, "units", True)
         frmcp.ShowDialog()
     End Sub
 
     Private Sub EditUnitType(ByRef objt As GroundChitType)
-        Dim frmcp As New frmChitProperties(frmChitProperties.OpenMode.UnitType, ptrCGD, objt, mClassTypes, True, False)
+        Dim frmcp As New frmChitProperties(frmChitProperties.OpenMode.UnitType, ptrCGD, objt, mClassTypes, "units", True)
         frmcp.ShowDialog()
     End Sub
 
     Private Sub EditTokenType(ByVal sKey As String)
         Dim objt As GroundChitType
         objt = CType(ptrCGD.TokenTypes(sKey), GroundChitType)
-        Dim frmcp As New frmChitProperties(frmChitProperties.OpenMode.TokenType, ptrCGD, objt, mClassTypes, True, False)
+        Dim frmcp As New frmChitProperties(frmChitProperties.OpenMode.TokenType, ptrCGD, objt, mClassTypes, "units", True)
         frmcp.ShowDialog()
     End Sub
 
     Private Sub EditRuleType(ByVal sKey As String)
         Dim objt As ResourceConsumingRuleType
         objt = CType(ptrCGD.RuleTypes_g.Item(sKey), cmplib01.ResourceConsumingRuleType)
-        Dim frmEditR As New frmRulePicker(ptrCGD, objt, True, False)
+        Dim frmEditR As New frmRulePicker(ptrCGD, objt, "units", True)
         frmEditR.ShowDialog()
     End Sub
 
@@ -665,7 +665,7 @@ Public Class frmNewEmptyCampaign
                         ' displayed text must equal the collection key.
                         ptrCGD.RuleTypes_g.HT.Remove(citem.Text)
                     Case cmplib01.CampaignerObjectType_cot.resource
-                        ptrCGD.Resources_g.HT.Remove(citem.Text)
+                        ptrCGD.ResourceTypes_g.HT.Remove(citem.Text)
                 End Select
             Catch ex As Exception
                 modUnexpectedExceptionHandler.HandleException("modCampaignerCommon", ex)
@@ -736,12 +736,12 @@ Public Class frmNewEmptyCampaign
                 For Each sKey In inst.ObjectiveResources.HT.Keys
                     Dim r As cmplib01.Resource
                     r = inst.ObjectiveResources.Item(sKey)
-                    If r.Equals(res) Then
+                    If r.ResourceTypeID = res.ResourceTypeID Then
                         Return False
                     End If
                 Next
             Next
-            For Each ru As cmplib01.RuleType In ptrCGD.Rules_g
+            For Each ru As cmplib01.RuleType In ptrCGD.RuleTypes_g.HT.Values
                 If TypeOf ru Is cmplib01.ResourceConsumingRuleType Then
                     For Each rc As cmplib01.ResourceCost In CType(ru, cmplib01.ResourceConsumingRuleType).Costs
                         ' Costs refer to resources by name, not by object, so this check compares

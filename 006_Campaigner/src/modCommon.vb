@@ -341,7 +341,7 @@ Module modCommon
         Dim genEx As Exception
         Dim genEx2 As Exception
 
-        iRuleType = New RuleType
+        iRuleType = New ResourceConsumingRuleType
 
         sefef = New frmRulePicker(ptrCGD, iRuleType, "units", False)
         sefef.ShowDialog()
