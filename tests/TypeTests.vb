@@ -1,0 +1,71 @@
+Imports System.Reflection
+Imports Campaigner
+Imports cmplib01
+Imports Xunit
+
+Public Class TypeTests
+
+    <Fact>
+    Public Sub PickedIconIsTheOnePlacedChitsOfTheTypeGet()
+        Using b As New Builder
+            b.NewGameWithSampleMap()
+            Dim depot As New ObjectiveType With {.GroundChitClass = GroundChitClass_cgd.Objective}
+            Dim picked As New Bitmap(16, 16)
+            Using g = Graphics.FromImage(picked)
+                g.Clear(Color.Magenta)
+            End Using
+            Using f As New frmChitProperties(frmChitProperties.OpenMode.ObjectiveType, b.Game, depot, b.Map.FMPData.MoveTypeLookup, "units", False)
+                f.Show()
+                Ctl(Of TextBox)(f, "txtTypeName").Text = "Depot"
+                Ctl(Of PictureBox)(f, "picOwner").Image = picked
+                Dim add = {"btnC1", "btnC2"}.Select(Function(n) Ctl(Of Button)(f, n)).First(Function(x) x.Text = "Add")
+                add.PerformClick()
+                Assert.False(f.actionCancelled)
+            End Using
+            Assert.Equal("Depot", depot.TypeName)
+            b.Game.ObjectiveTypes.add(depot)
+            Dim chit = GameDataTests.Installation(b.Game.selectedFaction, 300, 500)
+            chit.ptrInstallation = depot
+            b.Game.Chits.add(chit)
+            b.Map.RedrawMap()
+            Assert.Equal(Color.Magenta.ToArgb(), b.Map.MapBitmap.GetPixel(300, 500).ToArgb())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RulePickerFillsTheNewRuleType()
+        Dim game As New CampaignerGameData
+        Dim rule As New ResourceConsumingRuleType
+        Using f As New frmRulePicker(game, rule, "units", False)
+            f.Show()
+            Ctl(Of TextBox)(f, "txtRuleTypeName").Text = "Bridging"
+            Ctl(Of TextBox)(f, "txtRuleText").Text = "Lays a bridge"
+            Ctl(Of NumericUpDown)(f, "NumRange").Value = 3
+            Click(f, "btnOK")
+            Assert.False(f.CancelPressed)
+        End Using
+        Assert.Equal("Bridging", rule.RuleName)
+        Assert.Equal("Lays a bridge", rule.RuleText)
+        Assert.Equal(3.0F, rule.BasicRange)
+    End Sub
+
+    <Fact>
+    Public Sub ResourceTypeInUseCannotBeDeleted()
+        Dim game As New CampaignerGameData
+        Dim fuel As New ResourceType With {.ResourceName = "Fuel"}
+        game.ResourceTypes_g.Add(fuel, fuel.ResourceName)
+        Using editor As New frmNewEmptyCampaign(game)
+            Dim check = Function() CBool(GetType(frmNewEmptyCampaign).GetMethod("IsResourceValidToDelete", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(editor, {fuel}))
+            Assert.True(check())
+            Dim inst As New ObjectiveType
+            inst.ObjectiveResources.Add(New Resource With {.ResourceTypeID = fuel.ResourceTypeID, .ResourceName = "Fuel"}, "RESO1")
+            game.ObjectiveTypes.add(inst)
+            Assert.False(check())
+            game.ObjectiveTypes.remove(inst)
+            Dim rule As New ResourceConsumingRuleType
+            rule.Costs.Add(New ResourceCost With {.ResourceTypeName = "Fuel", .ResourceCost = 2})
+            game.RuleTypes_g.Add(rule, rule.Key)
+            Assert.False(check())
+        End Using
+    End Sub
+End Class
