@@ -39,7 +39,7 @@ Partial Public Class frmAddElementClass
         Catch
         End Try
 
-        ' Hides rather than closes, and any error in the writes above is ignored.
-        Me.Hide()
+        ' Any error in the writes above is ignored.
+        Me.Close()
     End Sub
 End Class

@@ -74,7 +74,7 @@ Partial Public Class frmAddElementType
             ' keeps the form open, but the three fields above are already written by then. A value
             ' beyond Integer range raises an overflow and goes to the general handler.
             ptrNewItem.ElementPointValue = CInt(txtElementTypePointValue.Text)
-            Me.Hide()
+            Me.Close()
 
         Catch ex As System.InvalidCastException
             System.Windows.Forms.MessageBox.Show("Element Point Value must be numerical.", "Invalid Point Value")

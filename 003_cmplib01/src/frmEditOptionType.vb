@@ -87,7 +87,7 @@ Partial Public Class frmEditOptionType
 
         ' Reached only when every field was stored; both failure paths exit first, so the dialog
         ' stays open.
-        Me.Hide()
+        Me.Close()
 
     End Sub
 

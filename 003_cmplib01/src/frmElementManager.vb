@@ -289,9 +289,9 @@ Public Class frmElementManager
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' Hiding rather than closing keeps this instance so it can be shown again; all edits are
+        ' Closing a modal form keeps this instance so it can be shown again; all edits are
         ' already applied to the data.
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cboElementClass_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboElementClass.SelectedIndexChanged

@@ -195,9 +195,9 @@ Public Class frmElementPicker
 
     End Sub
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' Hide rather than Close keeps the form alive; changes were already made on the shared
+        ' Closing a modal form keeps it alive; changes were already made on the shared
         ' member object.
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub lvwExistingElements_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvwExistingElements.SelectedIndexChanged

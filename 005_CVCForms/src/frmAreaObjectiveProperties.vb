@@ -183,9 +183,9 @@ Public Class frmAreaObjectiveProperties
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Try
             If SaveProperties() = True Then
-                ' Hidden rather than closed so the caller can still read Cancelled and the form's
-                ' state.
-                Me.Hide()
+                ' Closed from ShowDialog, the form stays undisposed so the caller can still read
+                ' Cancelled and the form's state.
+                Me.Close()
             Else
                 If Not ChitDestructionMode Then
                     MessageBox.Show("You must select an Area Objective for this Victory Condition", "Select AO", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -201,6 +201,6 @@ Public Class frmAreaObjectiveProperties
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' dismiss form
         bCancelled = True
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

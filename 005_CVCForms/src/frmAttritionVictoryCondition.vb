@@ -102,7 +102,7 @@ Public Class frmAttritionVictoryCondition
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         If SaveProperties() = True Then
-            Me.Hide()
+            Me.Close()
         End If
     End Sub
 
@@ -123,9 +123,9 @@ Public Class frmAttritionVictoryCondition
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        ' Hide rather than Close keeps the form alive so the caller can still read Cancelled; OK
+        ' Closing a modal form keeps it alive so the caller can still read Cancelled; OK
         ' leaves it False.
         m_Cancelled = True
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

@@ -101,7 +101,7 @@ Public Class frmResourceVictoryCondition
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
         If SaveProperties() = True Then
-            Me.Hide()
+            Me.Close()
         Else
             ' False also comes from a caught exception, whose message HandleException has already
             ' shown.
@@ -112,6 +112,6 @@ Public Class frmResourceVictoryCondition
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
         ' Only this button sets the flag; OK leaves it False.
         m_Cancelled = True
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

@@ -44,8 +44,8 @@ Public Class frmNewGenericBoundary
     End Property
     Private Sub btnOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOk.Click
         SaveProperties()
-        ' Hide rather than Close keeps the form readable, so the caller can check Cancelled.
-        Me.Hide()
+        ' Closing a modal form ends ShowDialog without disposing it, so the caller can check Cancelled.
+        Me.Close()
     End Sub
     Private Sub SaveProperties()
         Try
@@ -68,7 +68,7 @@ Public Class frmNewGenericBoundary
             HandleException("New Boundary", ex)
             ' Assignments made before the failure stay on the boundary.
             m_Cancelled = True
-            Me.Hide()
+            Me.Close()
         End Try
 
 

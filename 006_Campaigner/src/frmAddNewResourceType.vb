@@ -46,7 +46,7 @@ Public Class frmAddNewResourceType
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' ptrItem is left untouched; callers read CancelPressed after the form hides.
         mvarCancelPressed = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
@@ -54,7 +54,7 @@ Public Class frmAddNewResourceType
         ptrItem.ResourceDescription = txtResourceDescription.Text.ToString
         ' Reset so a form reused after Cancel reports OK correctly.
         mvarCancelPressed = False
-        Me.Hide()
+        Me.Close()
     End Sub
 #End Region
 

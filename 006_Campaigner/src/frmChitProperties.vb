@@ -569,16 +569,16 @@ Public Class frmChitProperties
             Case cmplib01.GroundChitClass_cgd.Objective
 
             Case Else
-                Me.Hide()
+                Me.Close()
         End Select
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub Cancel_Click()
         mvarCancelled = True
-        ' Hiding rather than closing ends ShowDialog and leaves the form readable for
+        ' Closing ends ShowDialog and leaves the undisposed form readable for
         ' actionCancelled.
-        Call Me.Hide()
+        Call Me.Close()
     End Sub
 
     ''' <summary>

@@ -124,6 +124,6 @@ Public Class frmChitSpreadsheet
 
   Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
     ' Hiding ends the modal ShowDialog call without disposing the form.
-    Me.Hide()
+    Me.Close()
   End Sub
 End Class

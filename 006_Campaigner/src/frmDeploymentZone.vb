@@ -129,7 +129,7 @@ Public Class frmDeploymentZone
     Private Sub btnOk_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOk.Click
         m_CancelPressed = False
         ' The form is hidden, not closed, so the caller can still read CancelPressed afterwards.
-        If UpdateProperties() Then Me.Hide()
+        If UpdateProperties() Then Me.Close()
     End Sub
 
     Private Sub optCapturable_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles optCapturable.CheckedChanged

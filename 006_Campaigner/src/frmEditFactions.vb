@@ -116,7 +116,7 @@ Public Class frmEditFactions
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         If SaveProperties() Then
             ' Hide, not Close, so the form is not disposed.
-            Me.Hide()
+            Me.Close()
         Else
             MsgBox("Some data is incorrect. Make sure all fields have appropriate data.", MsgBoxStyle.Exclamation, "Invalid Property")
             Return

@@ -61,8 +61,8 @@ Public Class frmNewAreaObjective
 
     Private Sub btnOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOk.Click
         SaveProperties()
-        ' Hiding rather than closing leaves the form undisposed.
-        Me.Hide()
+        ' Closing a modal form leaves it undisposed.
+        Me.Close()
     End Sub
 
 

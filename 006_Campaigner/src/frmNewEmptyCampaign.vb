@@ -309,8 +309,9 @@ Public Class frmNewEmptyCampaign
 
         ' Create new campaign
         mCancelPressed = False
-        ' mCancelPressed is cleared before the form is disposed so the caller reads OK.
-        Me.Dispose()
+        ' mCancelPressed is cleared before the form closes so the caller reads OK; the caller
+        ' disposes it.
+        Me.Close()
     End Sub
 
     Private Sub SaveGameProperties()
@@ -392,7 +393,7 @@ Public Class frmNewEmptyCampaign
             ' Icons are looked up in an icons folder beside the executable. The Replace only works
             ' while the file is named Campaigner.exe.
             Dim loc As String = System.Reflection.Assembly.GetExecutingAssembly.Location
-            loc = loc.Replace("Campaigner.exe", "icons\")
+            loc = loc.Replace("Campaigner.exe", "icons/")
             Dim path As String
             Try
                 path = loc & "basicobjective.bmp"
@@ -445,7 +446,7 @@ Public Class frmNewEmptyCampaign
 
         Dim objt As New cmplib01.UnitType
         Dim loc As String = System.Reflection.Assembly.GetExecutingAssembly.Location
-        loc = loc.Replace("Campaigner.exe", "icons\")
+        loc = loc.Replace("Campaigner.exe", "icons/")
         Dim path As String
         ' Same rule as for installations: one failed bitmap clears all three icons.
         Try

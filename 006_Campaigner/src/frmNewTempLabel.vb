@@ -60,12 +60,12 @@ Public Class frmNewTempLabel
         m_Cancelled = False
         SaveProperties()
         ' Hiding ends the dialog without disposing it, so the caller can still read Cancelled.
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         m_Cancelled = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub btnForegroundColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnForegroundColor.Click

@@ -8,8 +8,8 @@ Public Class frmOOBBG
 
     ''' <summary>
     ''' Shows the dialog modally. Unit types must be listed before Populate, because tree icons are
-    ''' looked up by position in lstUnitTypes and imlIcons. The form hides rather than closes, so
-    ''' the caller can read ActionCancelled afterwards.
+    ''' looked up by position in lstUnitTypes and imlIcons. The form closes undisposed from ShowDialog,
+    ''' so the caller can read ActionCancelled afterwards.
     ''' </summary>
     Public Overloads Sub ShowDialog(ByRef _bg As BattlegroupChit, ByRef game As CampaignerGameData)
 
@@ -154,12 +154,12 @@ Public Class frmOOBBG
         Catch ex As Exception
             HandleException("frmOOBBG.OK", ex)
         End Try
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         _actionCancelled = True
-        Me.Hide()
+        Me.Close()
 
     End Sub
 

@@ -55,8 +55,8 @@ Public Class frmOOBEditor
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' Hides rather than closes, so the caller still owns the form.
-        Me.Hide()
+        ' Closing a modal form leaves it undisposed, so the caller still owns the form.
+        Me.Close()
     End Sub
 
 #Region "  Brigade creator  "

@@ -27,7 +27,7 @@ Public Class frmOrderType
         If Me.txtOrderName.Text <> "" Then ptrNewItem.OrderName = Me.txtOrderName.Text
         ptrNewItem.Description = Me.txtDescription.Text
         mCancelPressed = False
-        Me.Hide()
+        Me.Close()
     End Sub
 
     ''' <summary>
@@ -38,7 +38,7 @@ Public Class frmOrderType
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         mCancelPressed = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Public ReadOnly Property CancelPressed() As Boolean

@@ -385,9 +385,9 @@ Public Class frmPrerequisites
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' Hiding rather than closing keeps this instance and its data for the next time it is
+        ' Closing a modal form keeps this instance and its data for the next time it is
         ' shown.
-        Me.Hide()
+        Me.Close()
     End Sub
     Private Sub JumpToHotPoint(ByVal location As Point)
         Try

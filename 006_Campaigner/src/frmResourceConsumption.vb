@@ -127,8 +127,8 @@ Public Class frmResourceConsumption
     End Function
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' Hide keeps the form object alive, so it can be shown again.
-        Me.Hide()
+        ' Closing a modal form keeps the form object alive, so it can be shown again.
+        Me.Close()
     End Sub
 End Class
 ''' <summary>

@@ -23,7 +23,7 @@ Public Class frmResourceCostPicker
         If ptrCGD.ResourceTypes_g.Count = 0 Then
             MessageBox.Show("There are no defined resource types. You must create some first.", "No Resources")
             m_Cancelpressed = True
-            Me.Hide()
+            Me.Close()
         Else
             ' The list holds the ResourceType objects themselves, which lets SelectedResourceType
             ' cast them back.
@@ -64,7 +64,7 @@ Public Class frmResourceCostPicker
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         m_Cancelpressed = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
@@ -73,7 +73,7 @@ Public Class frmResourceCostPicker
             MessageBox.Show("You must select a resource type before continuing.", "Select a Resource Type")
         Else
             m_Cancelpressed = False
-            Me.Hide()
+            Me.Close()
         End If
     End Sub
 End Class

@@ -32,7 +32,7 @@ Public Class frmResourcePicker
             MsgBox("There are no resource types defined. You must have resource types defined before you may add a resource to an objective.", MsgBoxStyle.Information, "No Resources Defined")
             ' The caller reads CancelPressed to learn that no resource was chosen.
             mvarCancelPressed = True
-            Me.Hide()
+            Me.Close()
         Else
             Dim de As DictionaryEntry       '  dictionary entry
             Dim strKey As String            '  key for dictionary
@@ -103,17 +103,17 @@ Public Class frmResourcePicker
             ptrItem.ResourceName = rt.ResourceName
         Catch
             mvarCancelPressed = True
-            Me.Hide()
+            Me.Close()
             Exit Sub
         End Try
 
         mvarCancelPressed = False
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
         mvarCancelPressed = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub lstResourceTypes_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) _

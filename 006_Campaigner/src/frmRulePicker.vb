@@ -94,7 +94,7 @@ Public Class frmRulePicker
         If Me.ptrCGD.RuleTypes_g.Count = 0 Then
             mCancelPressed = True
             MsgBox("There are no defined rule types. You must define rule types before you assign them.", MsgBoxStyle.Information, "No Rule Types Defined")
-            Me.Hide()
+            Me.Close()
             Return
         End If
 
@@ -245,15 +245,15 @@ Public Class frmRulePicker
         ' This is reset so a reused dialog reports OK after an earlier cancel.
         mCancelPressed = False
 
-        ' Hiding instead of closing keeps the form alive for the caller to read CancelPressed.
-        Me.Hide()
+        ' Closing a modal form keeps it alive for the caller to read CancelPressed.
+        Me.Close()
 
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
 
         mCancelPressed = True
-        Me.Hide()
+        Me.Close()
 
     End Sub
 

@@ -7,13 +7,13 @@ Public Class frmTextEntry
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' Hide, not Close, keeps the form alive so the caller can still read InputText.
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub txtInputText_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtInputText.KeyUp
         ' Enter accepts like OK, leaving Cancelled as it was.
         If (e.KeyCode = Keys.Enter) Then
-            Me.Hide()
+            Me.Close()
         End If
     End Sub
 
@@ -43,7 +43,7 @@ Public Class frmTextEntry
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me._cancelled = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
 End Class

@@ -76,8 +76,8 @@ Public Class frmVictoryConditions
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ptrFinal.VPValue = CInt(numVPsToWin.Value)
         bCancelled = False
-        ' Hide rather than Close, so the caller can still read Cancelled after ShowDialog returns.
-        Me.Hide()
+        ' Closing a modal form leaves it undisposed, so the caller can still read Cancelled.
+        Me.Close()
     End Sub
 
     Private Sub btnAreaObjective_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAreaObjective.Click

@@ -131,7 +131,7 @@ Module modCommon
         sPath = System.Reflection.Assembly.GetExecutingAssembly.Location
 
         'Replace Campaigner.exe with icon directory;
-        sIconLocation = sPath.Replace("Campaigner.exe", "icons\")
+        sIconLocation = sPath.Replace("Campaigner.exe", "icons/")
 
         ' If any of the three files fails to load, all three icons are cleared, so a type never
         ' keeps a partial set.
@@ -205,7 +205,7 @@ Module modCommon
         sPath = System.Reflection.Assembly.GetExecutingAssembly.Location
 
         'Replace Campaigner.exe with icon directory;
-        sIconLocation = sPath.Replace("Campaigner.exe", "icons\")
+        sIconLocation = sPath.Replace("Campaigner.exe", "icons/")
 
         Try
             sPath = sIconLocation & "basicunit.bmp"
@@ -278,7 +278,7 @@ Module modCommon
         sPath = System.Reflection.Assembly.GetExecutingAssembly.Location
 
         'Replace Campaigner.exe with icon directory;
-        sIconLocation = sPath.Replace("Campaigner.exe", "icons\")
+        sIconLocation = sPath.Replace("Campaigner.exe", "icons/")
 
         Try
             sPath = sIconLocation & "basictoken.bmp"
