@@ -48,7 +48,7 @@ Public Class frmBasicEntry
         m_Cancelled = False
         m_Data = txtData.Text
         ' Hiding ends the modal ShowDialog but keeps the form, so the caller can still read Data.
-        Me.Hide()
+        Me.Close()
     End Sub
 
     ''' <summary>
@@ -62,6 +62,6 @@ Public Class frmBasicEntry
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         m_Cancelled = True
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

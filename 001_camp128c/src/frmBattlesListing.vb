@@ -180,6 +180,6 @@ Public Class frmBattlesListing
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' Hiding a modal form ends ShowDialog without disposing this instance.
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

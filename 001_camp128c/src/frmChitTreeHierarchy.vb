@@ -44,6 +44,6 @@ Partial Public Class frmChitTreeHierarchy
     ''' </summary>
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' hide dialog
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

@@ -70,11 +70,11 @@ Public Class frmChitmemberStatusSelector
                     0))
         End If
         ' hide dialog
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cboStatus_SelectedIndexChanged( _

@@ -51,7 +51,7 @@ Public Class frmComposeMessage
         End If
     End Sub
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
@@ -68,7 +68,7 @@ Public Class frmComposeMessage
         mess.SendingPlayerID = ptrCurrentGame.selectedPlayer.PlayerID
         mess.ReceivingPlayerID = recPly.PlayerID
         AddNewMessagem(mess)
-        Me.Hide()
+        Me.Close()
     End Sub
     Private Sub AddNewMessagem(ByVal mess As cmplib01.Messagem)
         Dim OK As Boolean

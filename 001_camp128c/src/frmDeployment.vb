@@ -66,14 +66,14 @@ Public Class frmDeployment
             Exit Sub
         End If
         Me._deployCancelled = False
-        Me.Hide()
+        Me.Close()
 
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         _deployCancelled = True
         RestoreOOBGroups()
-        Me.Hide()
+        Me.Close()
 
     End Sub
     ''' <summary>

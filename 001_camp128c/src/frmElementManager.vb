@@ -247,7 +247,7 @@ Public Class frmElementManager
         'for a zero PV in order to prvent manipulations that reduce the PV. Thus:
         If Not InitialPV Then SetCurrentPointValue()
 
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub SetCurrentPointValue()

@@ -177,7 +177,7 @@ Public Class frmEndGame
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' Hiding ends the modal loop but keeps the form, so it can be shown again.
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub chkIgnore_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkIgnore.CheckedChanged

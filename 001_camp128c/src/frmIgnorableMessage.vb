@@ -1,5 +1,5 @@
 ''' <summary>
-''' The caller reads IgnoreMessage after closing. Hide keeps the checkbox state.
+''' The caller reads IgnoreMessage after closing. Closing a modal form keeps the checkbox state.
 ''' </summary>
 Public Class frmIgnorableMessage
 
@@ -17,6 +17,6 @@ Public Class frmIgnorableMessage
 
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

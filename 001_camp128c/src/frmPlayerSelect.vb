@@ -40,12 +40,12 @@ Public Class frmPlayerSelect
 #End Region
 
     ''' <summary>
-    ''' Hide keeps the form alive, so Cancelled and SelectedPlayer can still be read after the
+    ''' Closing a modal form keeps it alive, so Cancelled and SelectedPlayer can still be read after the
     ''' dialog closes.
     ''' </summary>
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         m_Cancelled = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private m_SelectedPlayer As cmplib01.Player
@@ -81,7 +81,7 @@ Public Class frmPlayerSelect
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' Cancelled stays False on this path.
         m_SelectedPlayer = Me.lstSelectPlayer.SelectedItem
-        Me.Hide()
+        Me.Close()
     End Sub
 
 End Class

@@ -106,12 +106,12 @@ Public Class frmSelectOOB
         End If
         _DeployAsBaseGroup = False
         ' Hiding ends the modal ShowDialog while the form's fields stay readable.
-        Me.Hide()
+        Me.Close()
     End Sub
 
 	Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
 		_actionCancelled = True
-		Me.Hide()
+		Me.Close()
 	End Sub
 
     ReadOnly Property ActionCancelled() As Boolean
@@ -128,6 +128,6 @@ Public Class frmSelectOOB
         End If
         ' Same as Add, except the group is flagged to deploy as a base group.
         _DeployAsBaseGroup = True
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

@@ -133,7 +133,7 @@ Public Class frmUnitSelection
 
         ' Hide, not Close, leaves AllUnits and TotalPV readable by the caller after ShowDialog
         ' returns.
-        Me.Hide()
+        Me.Close()
 
     End Sub
 
