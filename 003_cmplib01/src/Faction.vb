@@ -11,11 +11,6 @@
         m_FactionID = mCID
     End Sub
 
-    Sub BoostMCID()
-        mCID = mCID + 5
-        m_FactionID = m_FactionID + 5
-    End Sub
-
     Overrides Function ToString() As String
         Return m_FactionName
     End Function

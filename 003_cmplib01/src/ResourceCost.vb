@@ -10,15 +10,6 @@ End Class
 <Serializable()> Public Class ResourceCosts
     Inherits CollectionBase
 
-    Default Public Property Item(ByVal index As Integer) As ResourceCost
-        Get
-            Return CType(InnerList.Item(index), ResourceCost)
-        End Get
-        Set(ByVal Value As ResourceCost)
-            InnerList.Item(index) = Value
-        End Set
-    End Property
-
     Public Sub Add(ByVal value As ResourceCost)
         InnerList.Add(value)
     End Sub
