@@ -5,6 +5,8 @@ Imports Xunit
 
 Public Class RunnerTests
 
+    Private Shared ReadOnly SamplePath As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Campaigns", "Maps", "sample.fmp")
+
     ''' <summary>A campaign as Campaigner saves it: sample map, two factions, an installation, a zone.</summary>
     Private Shared Function Campaign() As CampaignerGameData
         Dim game As New CampaignerGameData
@@ -44,7 +46,7 @@ Public Class RunnerTests
     <Fact>
     Public Sub DeployOutsideTheFactionsZoneIsRefused()
         Dim game = Campaign()
-        Dim map = New FlexMapData().OpenMap(MapTests.SamplePath)
+        Dim map = New FlexMapData().OpenMap(SamplePath)
         Assert.False(New cDeploymentManager().AttemptDeploy(game, map, New Point(600, 100)))
         game.DeploymentZones_g.Item("West").FactionID = 2
         Assert.False(New cDeploymentManager().AttemptDeploy(game, map, New Point(100, 450)))
@@ -57,7 +59,7 @@ Public Class RunnerTests
         Dim battle As New Battle_2 With {.BattleName = "Ford", .BattleLocation = New Point(410, 300)}
         game.Battles_g.Add(battle, battle.Key)
         Using resolution As New ctlCombatResolution
-            resolution.ListBattles(game, New FlexMapData().OpenMap(MapTests.SamplePath))
+            resolution.ListBattles(game, New FlexMapData().OpenMap(SamplePath))
             Dim list = Ctl(Of ListView)(resolution, "lstBattles")
             Assert.Equal(1, list.Items.Count)
             Assert.Equal("Ford", list.Items(0).Text)
