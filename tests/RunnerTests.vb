@@ -14,10 +14,11 @@ Public Class RunnerTests
         Dim blue = game.Faction_g.Item("FACT1")
         Dim depotType As New ObjectiveType
         Using g = Graphics.FromImage(depotType.Icon("Owner"))
-            g.Clear(Color.Magenta)
+            g.Clear(Color.Gold)
         End Using
         Dim depot = GameDataTests.Installation(blue, 100, 500)
         depot.ptrInstallation = depotType
+        depot.Icon = depotType.Icon("Owner")
         game.Chits.add(depot)
         Dim dz = GameDataTests.Zone("West", blue.FactionID, New PointF(0, 400), New PointF(200, 400), New PointF(200, 600), New PointF(0, 600))
         dz.MaxDeploymentPerTurn = 100
@@ -38,7 +39,7 @@ Public Class RunnerTests
             map.ShowMapOnly = False
             map.RedrawAndRender()
             Dim bmp = CType(map.MapBMP, Bitmap)
-            Assert.Equal(Color.Magenta.ToArgb(), bmp.GetPixel(100, 500).ToArgb())
+            Assert.Equal(Color.Gold.ToArgb(), bmp.GetPixel(100, 500).ToArgb())
             Assert.Equal(Color.FromArgb(&H2E7D32).ToArgb() Or &HFF000000, bmp.GetPixel(100, 100).ToArgb())
         End Using
     End Sub
@@ -79,6 +80,39 @@ Public Class RunnerTests
             centre.ShowMessages(game)
             Dim list = Ctl(Of ListBox)(centre, "lstMessages")
             Assert.Equal({"For you"}, list.Items.Cast(Of Object).Select(Function(o) o.ToString()).ToArray())
+        End Using
+    End Sub
+    <Fact>
+    Public Sub ModeratorMapDrawsEveryChitAndInstallationsByTheirType()
+        Dim game = Campaign()
+        game.selectedPlayer = New Player With {.PlayerName = "<Moderator>"}
+        Using map As New ctlCampaignerMapControl
+            map.OpenFlexMapFromGame(game)
+            map.ShowMapOnly = False
+            map.RedrawAndRender()
+            Assert.Equal(Color.Gold.ToArgb(), CType(map.MapBMP, Bitmap).GetPixel(100, 500).ToArgb())
+            map.SelectedChit = CType(game.Chits(0), ChitMember)
+            ' An installation has no waypoints: the button leaves it alone rather than casting it.
+            GetType(ctlCampaignerMapControl).GetMethod("btnDeleteWaypoint_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(map, {Nothing, EventArgs.Empty})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RestoreStatusUndoesAKill()
+        Dim game = Campaign()
+        Dim depot = CType(game.Chits(0), ChitMember)
+        depot.Status = GroundUnitStatus_cgd.Engaged
+        Dim battle As New Battle_2 With {.BattleName = "Ford", .AttackingFactionID = 1, .DefendingFactionID = 2}
+        battle.InvolvedChits.add(depot)
+        Using resolution As New ctlCombatResolution
+            resolution.ListBattles(game, New FlexMapData().OpenMap(SamplePath))
+            Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            GetType(ctlCombatResolution).GetMethod("Populate", flags).Invoke(resolution, {battle})
+            Ctl(Of TreeView)(resolution, "tvwChits").Nodes(0).Nodes(0).Checked = True
+            GetType(ctlCombatResolution).GetMethod("mnuKillMember_Click", flags).Invoke(resolution, {Nothing, EventArgs.Empty})
+            Assert.Equal(GroundUnitStatus_cgd.Dead, depot.Status)
+            GetType(ctlCombatResolution).GetMethod("mnuRestore_Click", flags).Invoke(resolution, {Nothing, EventArgs.Empty})
+            Assert.Equal(GroundUnitStatus_cgd.Engaged, depot.Status)
         End Using
     End Sub
 End Class

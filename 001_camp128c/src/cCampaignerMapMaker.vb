@@ -172,10 +172,6 @@ Public Class cCampaignerMapMaker
                 ' drawn for both kinds of player.
                 If m_cmp.selectedPlayer.PlayerName = "<Moderator>" Then
                     DrawChitsForModerator(tempgr)
-                    m_BMP = tempIMG
-                    tempgr.Dispose()
-                    GC.Collect()
-                    m_Rendered = True
                 Else
                     Call DrawObjectives(tempgr)
                     Call DrawDeploymentZones(tempgr)
@@ -773,14 +769,12 @@ Public Class cCampaignerMapMaker
             If m_cmp.selectedPlayer.PlayerName = "<Moderator>" Then visible = True
 
             If visible Then
-                ' Only these six statuses get overlays; a chit with any other status is skipped
+                ' Only these four statuses get overlays; a chit with any other status is skipped
                 ' entirely.
                 Select Case chit.Status
-                    Case cmplib01.GroundUnitStatus_cgd.Advancing
+                    Case cmplib01.GroundUnitStatus_cgd.OK
                     Case cmplib01.GroundUnitStatus_cgd.Alerted
-                    Case cmplib01.GroundUnitStatus_cgd.Defending
-                    Case cmplib01.GroundUnitStatus_cgd.MovingFast
-                    Case cmplib01.GroundUnitStatus_cgd.ReturningFire
+                    Case cmplib01.GroundUnitStatus_cgd.Moving
                     Case cmplib01.GroundUnitStatus_cgd.Engaged
                     Case Else
                         Continue For
@@ -788,7 +782,7 @@ Public Class cCampaignerMapMaker
                 ' The same rule applies to all four overlays: Normal draws for every visible chit,
                 ' Reduced only for SelectedChit, NotShown for none.
                 If m_showZOC = DisplayType_dt.Normal Then
-                    ' DrawZOC still filters by status, so MovingFast and InCombat chits pass here
+                    ' DrawZOC still filters by status, so Moving and Engaged chits pass here
                     ' but get no zone there.
                     DrawZOC(g, pnt1, CShort(chit.ZOC * vsb), False, chit.Status)
                 ElseIf m_showZOC = DisplayType_dt.Reduced Then
@@ -936,9 +930,9 @@ Public Class cCampaignerMapMaker
                     If showFOW Then
 
                         If Not c.Status = cmplib01.GroundUnitStatus_cgd.Dead Then
-                            ' The red frame marks only enemy chits of class notgroundChit that are
+                            ' The red frame marks only chits of class Objective (installations) that are
                             ' not dead.
-                            If c.UnitType = cmplib01.GroundChitClass_cgd.notgroundChit Then
+                            If c.UnitType = cmplib01.GroundChitClass_cgd.Objective Then
                                 g.DrawRectangle(penHostile, p.X - 1, p.Y - 1, ts.Width + 1, ts.Height + 1)
                             End If
                         End If
@@ -979,7 +973,7 @@ Public Class cCampaignerMapMaker
                     If ed Is Nothing Then
                         'not detected in this phase
                     Else
-                        If c.UnitType = GroundChitClass_cgd.notgroundChit Then
+                        If c.UnitType = GroundChitClass_cgd.Objective Then
                             Select Case ed.detectionStatus
                                 Case ChitDetectionLevel_cdl.Dead
                                     g.DrawImage(CampaignerImages.deadEnemy, c.Location.X, c.Location.Y, c_iconsize, c_iconsize)
@@ -1013,9 +1007,9 @@ Public Class cCampaignerMapMaker
                 Else
                     'This chit is owned by the player expect for the hidden reinforcements
                     Select Case c.Status
-                        Case cmplib01.GroundUnitStatus_cgd.Advancing, cmplib01.GroundUnitStatus_cgd.Alerted, cmplib01.GroundUnitStatus_cgd.Defending, cmplib01.GroundUnitStatus_cgd.MovingFast, cmplib01.GroundUnitStatus_cgd.EnemyDisappeared
+                        Case cmplib01.GroundUnitStatus_cgd.OK, cmplib01.GroundUnitStatus_cgd.Alerted, cmplib01.GroundUnitStatus_cgd.Engaged, cmplib01.GroundUnitStatus_cgd.Moving, cmplib01.GroundUnitStatus_cgd.EnemyDisappeared
                             c.icon.MakeTransparent(Color.FromArgb(255, 0, 255))
-                            If c.UnitType = GroundChitClass_cgd.notgroundChit Then
+                            If c.UnitType = GroundChitClass_cgd.Objective Then
                                 g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon("Owner"), CInt(c.Location.X - (c_iconsize / 2)), CInt(c.Location.Y - (c_iconsize / 2)), c_iconsize, c_iconsize)
                             Else
                                 g.DrawImage(c.icon,
@@ -1066,11 +1060,11 @@ Public Class cCampaignerMapMaker
                 'Execute for each chit in array
 
                 Select Case c.Status
-                    ' Only these statuses and DeadChit are drawn. Any other status jumps to
+                    ' Only these statuses and Dead are drawn. Any other status jumps to
                     ' NextChit with no icon and no frame.
-                    Case cmplib01.GroundUnitStatus_cgd.Advancing, cmplib01.GroundUnitStatus_cgd.Alerted, cmplib01.GroundUnitStatus_cgd.Defending, cmplib01.GroundUnitStatus_cgd.MovingFast, cmplib01.GroundUnitStatus_cgd.EnemyDisappeared
+                    Case cmplib01.GroundUnitStatus_cgd.OK, cmplib01.GroundUnitStatus_cgd.Alerted, cmplib01.GroundUnitStatus_cgd.Engaged, cmplib01.GroundUnitStatus_cgd.Moving, cmplib01.GroundUnitStatus_cgd.EnemyDisappeared
                         c.icon.MakeTransparent(Color.FromArgb(255, 0, 255))
-                        If c.UnitType = GroundChitClass_cgd.notgroundChit Then
+                        If c.UnitType = GroundChitClass_cgd.Objective Then
                             g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon("Owner"), pnt.X, pnt.Y, c_iconsize, c_iconsize)
                         Else
                             g.DrawImage(c.icon, c.Location.X - c.icon.Size.Width \ 2, c.Location.Y - c.icon.Size.Height \ 2, c.icon.Size.Width, c.icon.Size.Height)
@@ -1178,7 +1172,7 @@ NextChit:
                                 g.DrawImage(skullimage, pnt.X, pnt.Y, c_iconsize, c_iconsize)
                             Case Else
                                 c.icon.MakeTransparent(Color.FromArgb(255, 0, 255))
-                                If c.UnitType = cmplib01.GroundChitClass_cgd.notgroundChit Then
+                                If c.UnitType = cmplib01.GroundChitClass_cgd.Objective Then
                                     g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon("Owner"), pnt.X, pnt.Y, c_iconsize, c_iconsize)
 
                                     Dim r As cmplib01.Rule
@@ -1222,14 +1216,14 @@ NextChit:
                                 Case Else
 
                                     If CurrentItem.detectionStatus < cmplib01.ChitDetectionLevel_cdl.Sighted Then
-                                        If c.UnitType = cmplib01.GroundChitClass_cgd.notgroundChit Then
+                                        If c.UnitType = cmplib01.GroundChitClass_cgd.Objective Then
                                             g.DrawImage(CampaignerImages.spottedEnemy, pnt.X, pnt.Y, c_iconsize, c_iconsize)
 
                                         End If
                                     Else
                                         c.icon.MakeTransparent(Color.FromArgb(255, 0, 255))
 
-                                        If c.UnitType = cmplib01.GroundChitClass_cgd.notgroundChit Then
+                                        If c.UnitType = cmplib01.GroundChitClass_cgd.Objective Then
                                             g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon("Owner"), pnt.X, pnt.Y, c_iconsize, c_iconsize)
                                         Else
                                             g.DrawImage(c.icon, _
@@ -1289,7 +1283,7 @@ NextChit:
                             g.DrawImage(skullimage, pnt.X, pnt.Y, c_iconsize, c_iconsize)
                         Case Else
                             c.icon.MakeTransparent(Color.FromArgb(255, 0, 255))
-                            If c.UnitType = cmplib01.GroundChitClass_cgd.notgroundChit Then
+                            If c.UnitType = cmplib01.GroundChitClass_cgd.Objective Then
                                 g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon("Owner"), pnt.X, pnt.Y, c_iconsize, c_iconsize)
 
                                 Dim r As cmplib01.Rule
@@ -1326,14 +1320,14 @@ NextChit:
                             Case Else
 
                                 If CurrentItem.detectionStatus < cmplib01.ChitDetectionLevel_cdl.Sighted Then
-                                    If c.UnitType = cmplib01.GroundChitClass_cgd.notgroundChit Then
+                                    If c.UnitType = cmplib01.GroundChitClass_cgd.Objective Then
                                         g.DrawImage(CampaignerImages.spottedEnemy, pnt.X, pnt.Y, c_iconsize, c_iconsize)
 
                                     End If
                                 Else
                                     c.icon.MakeTransparent(Color.FromArgb(255, 0, 255))
 
-                                    If c.UnitType = cmplib01.GroundChitClass_cgd.notgroundChit Then
+                                    If c.UnitType = cmplib01.GroundChitClass_cgd.Objective Then
                                         g.DrawImage(CType(c, InstallationChit).ptrInstallation.Icon("Owner"), pnt.X, pnt.Y, c_iconsize, c_iconsize)
                                     Else
                                         g.DrawImage(c.icon, _
@@ -1398,7 +1392,7 @@ NextChit:
 
 
         Dim wd, wz As Integer
-        If mem.UnitType = cmplib01.GroundChitClass_cgd.notgroundChit Then Exit Sub
+        If mem.UnitType = cmplib01.GroundChitClass_cgd.Objective Then Exit Sub
         If m_cmp.selectedPlayer Is Nothing Then Exit Sub
         Dim chit As cmplib01.BattlegroupChit
         ' Installations have already returned above, so this assignment is only reached by chits
@@ -2058,22 +2052,16 @@ NextChit:
             Select Case status
                 ' Units with these statuses have no zone, even when the caller passed a non-zero
                 ' radius.
-                Case cmplib01.GroundUnitStatus_cgd.MovingFast, cmplib01.GroundUnitStatus_cgd.Retreating, cmplib01.GroundUnitStatus_cgd.Dead, cmplib01.GroundUnitStatus_cgd.DisorderedRetreat, cmplib01.GroundUnitStatus_cgd.Engaged, cmplib01.GroundUnitStatus_cgd.VictoryPoint
+                Case cmplib01.GroundUnitStatus_cgd.Moving, cmplib01.GroundUnitStatus_cgd.Retreating, cmplib01.GroundUnitStatus_cgd.Dead, cmplib01.GroundUnitStatus_cgd.DisorderedRetreat, cmplib01.GroundUnitStatus_cgd.Engaged, cmplib01.GroundUnitStatus_cgd.VictoryPoint
                     Exit Sub
-                ' Only Advancing and EnemyDisappeared keep the full size, in green. Every other
+                ' Only OK and EnemyDisappeared keep the full size, in green. Every other
                 ' status that reaches the Select, including Case Else, halves the size and uses
                 ' yellow.
-                Case cmplib01.GroundUnitStatus_cgd.Advancing, cmplib01.GroundUnitStatus_cgd.EnemyDisappeared
+                Case cmplib01.GroundUnitStatus_cgd.OK, cmplib01.GroundUnitStatus_cgd.EnemyDisappeared
                     zone(0) = 75 : zone(1) = 255 : zone(2) = 75 'green
                 Case cmplib01.GroundUnitStatus_cgd.Alerted
                     ' CShort rounds halves to even: 25 becomes 12, and 1 becomes 0, which draws an
                     ' empty ellipse.
-                    radius = CShort(radius / 2)
-                    zone(0) = 255 : zone(1) = 255 : zone(2) = 0
-                Case cmplib01.GroundUnitStatus_cgd.Defending
-                    radius = CShort(radius / 2)
-                    zone(0) = 255 : zone(1) = 255 : zone(2) = 0
-                Case cmplib01.GroundUnitStatus_cgd.ReturningFire
                     radius = CShort(radius / 2)
                     zone(0) = 255 : zone(1) = 255 : zone(2) = 0
                 Case Else

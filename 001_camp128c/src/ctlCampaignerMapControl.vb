@@ -263,10 +263,10 @@ Public Class ctlCampaignerMapControl
                     Call CancelReposition()
                 End If
                 If _cmapper.SelectedChit Is Nothing Then Exit Sub
-                ' gccNone chits are treated as installations elsewhere (AddMenuItemForChit casts
+                ' Objective chits are installations (AddMenuItemForChit casts
                 ' them to InstallationChit); only other chits get waypoints, since
                 ' AddWaypointToSelectedUnit casts to BattlegroupChit.
-                If _cmapper.SelectedChit.UnitType = GroundChitClass_cgd.gccNone Then
+                If _cmapper.SelectedChit.UnitType = GroundChitClass_cgd.Objective Then
                     Exit Sub
                 End If
                 ' Screen points become map points by dividing by zoom and then adding the scroll
@@ -561,7 +561,7 @@ Public Class ctlCampaignerMapControl
     '''<summary>Called whenever the context menu needs to have a chit added to it</summary>
     Private Sub AddMenuItemForChit(ByRef mem As ChitMember, ByVal index As Integer)
         Dim scm As New EventHandler(AddressOf MenuSelectChit)
-        If mem.UnitType = GroundChitClass_cgd.gccNone Then
+        If mem.UnitType = GroundChitClass_cgd.Objective Then
             ' Installations use the first icon of their installation type.
             Call mnuUnits.Items.Add(mem.Name, DirectCast(DirectCast(mem, InstallationChit).ptrInstallation, ChitType).Icon("Owner"), scm)
         Else
@@ -700,7 +700,7 @@ Public Class ctlCampaignerMapControl
     Private Sub btnBattlegroupSplit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBattlegroupSplit.Click
         If Not Me._mapOpen Then Exit Sub
         If _cmapper.SelectedChit Is Nothing Then Exit Sub
-        If _cmapper.SelectedChit.UnitType = GroundChitClass_cgd.gccNone Then
+        If _cmapper.SelectedChit.UnitType = GroundChitClass_cgd.Objective Then
             Exit Sub
         Else
             RaiseEvent BattlegroupButtonPressed(_cmapper.SelectedChit)
@@ -874,7 +874,7 @@ Public Class ctlCampaignerMapControl
     Private Sub btnDeleteWaypoint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDeleteWaypoint.Click
         If Not Me._mapOpen Then Exit Sub
         If _cmapper.SelectedChit Is Nothing Then Exit Sub
-        If _cmapper.SelectedChit.UnitType = GroundChitClass_cgd.gccNone Then
+        If _cmapper.SelectedChit.UnitType = GroundChitClass_cgd.Objective Then
             Exit Sub
         End If
 

@@ -431,8 +431,8 @@ Public Class ctlCombatResolution
     Private Sub ApplyDeadStatus(ByRef no As CampaignerItemTreeNode)
         Try
             If no.Checked() Then
-                CType(no.Item, cmplib01.ChitMember).Status() = GroundUnitStatus_cgd.Dead
                 CType(no.Item, ChitMember).PreviousStatus = CType(no.Item, ChitMember).Status()
+                CType(no.Item, cmplib01.ChitMember).Status() = GroundUnitStatus_cgd.Dead
                 If no.ItemType = CampaignerItem_cgd.Installation Then
                     no.ImageIndex = 5
                     no.SelectedImageIndex = 5

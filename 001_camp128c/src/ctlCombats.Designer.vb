@@ -179,6 +179,7 @@ Partial Class ctlCombats
 		'
 		'lstCombats
 		'
+		Me.lstCombats.BackColor = System.Drawing.SystemColors.Window
 		Me.lstCombats.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
 		Me.lstCombats.Location = New System.Drawing.Point(6, 27)
 		Me.lstCombats.Name = "lstCombats"

@@ -145,8 +145,7 @@ Public Class frmAdvantage
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         UpdateAdvantage()
-        ' Hiding the form ends ShowDialog without disposing it.
-        hide()
+        Me.Close()
 
     End Sub
     

@@ -9,8 +9,6 @@ Public Enum GroundChitClass_cgd
     Token
     Battlegroup
 
-    gccNone
-    notgroundChit
     Leader
     SSU
 End Enum

@@ -21,11 +21,7 @@ Public Enum GroundUnitStatus_cgd
     Out_Of_Resource '"Out of Resource"
     Disbanded = 254 '"Disbanded"
 
-    Advancing
     Alerted
-    Defending
-    MovingFast
-    ReturningFire
     VictoryPoint
     Retreating
     DisorderedRetreat
