@@ -115,4 +115,46 @@ Public Class RunnerTests
             Assert.Equal(GroundUnitStatus_cgd.Engaged, depot.Status)
         End Using
     End Sub
+    <Fact>
+    Public Sub ElementManagerAddsGroupsAndElementsToTheUnit()
+        Dim game = Campaign()
+        game.ElementMan.DefinedElementTypes.Add(New ElementType With {.ElementTypeName = "Tank", .ElementPointValue = 10})
+        Dim unit As New ChitUnitTypeMember With {.Name = "A Coy"}
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Using f As New camp128c.frmElementManager(game, unit, False)
+            f.Show()
+            For Each name In {"Alpha", "Bravo"}
+                GetType(camp128c.frmElementManager).GetMethod("AddElementGroup", flags).Invoke(f, {name})
+            Next
+            Dim groups = Ctl(Of ListBox)(f, "lstGroups")
+            Assert.Equal({"<Ungrouped>", "Alpha", "Bravo"}, groups.Items.Cast(Of Object).Select(Function(o) o.ToString()).ToArray())
+            Assert.Equal("Bravo", groups.SelectedItem.ToString())
+            Ctl(Of ListBox)(f, "lstElements").SelectedIndex = 0
+            Click(f, "btnAddElement")
+            Assert.Equal("Bravo", CType(unit.elements(0), GroupableElement).GroupName)
+            Assert.Equal(1, Ctl(Of ListView)(f, "lvwExistingElements").Items.Count)
+            GetType(camp128c.frmElementManager).GetMethod("DeleteGroup", flags).Invoke(f, {unit.elements.Groups(1)})
+            Assert.Equal(1, unit.elements.Groups.Count)
+            Assert.Equal("<Ungrouped>", CType(unit.elements(0), GroupableElement).GroupName)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ChitTreeShowsTheUnitsGroupsAndElements()
+        Dim unit As New ChitUnitTypeMember With {.Name = "A Coy"}
+        For Each name In {"Alpha", "Bravo"}
+            unit.elements.Groups.Add(New ElementGroup With {.GroupName = name})
+            unit.elements.Add(New GroupableElement With {.GroupName = name, .ElementTypeName = "Tank", .Count = 2, .ElementBaseCost = 10})
+        Next
+        unit.elements.Add(New GroupableElement With {.GroupName = "<Ungrouped>", .ElementTypeName = "Jeep", .Count = 1, .ElementBaseCost = 3})
+        Using f As New frmChitTreeHierarchy
+            Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            GetType(frmChitTreeHierarchy).GetField("ptrSelectedChit", flags).SetValue(f, unit)
+            GetType(frmChitTreeHierarchy).GetMethod("BuildTree", flags).Invoke(f, Nothing)
+            Dim root = Ctl(Of TreeView)(f, "tvwElementList").Nodes(0)
+            Assert.Equal("A Coy", root.Text)
+            Assert.Equal({"Alpha", "Bravo", "1x Jeep (3)"}, root.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
+            Assert.Equal("2x Tank (20)", root.Nodes(1).Nodes(0).Text)
+        End Using
+    End Sub
 End Class

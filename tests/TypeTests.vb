@@ -68,4 +68,18 @@ Public Class TypeTests
             Assert.False(check())
         End Using
     End Sub
+    <Fact>
+    Public Sub DefinedItemsListTheTokenTypes()
+        Dim game As New CampaignerGameData
+        For Each name In {"Smoke", "Mines"}
+            Dim token As New TokenType With {.TypeName = name}
+            game.TokenTypes.Add(token.Key, token)
+        Next
+        Using obd As New ctlObjectDisplay
+            obd.campaignerGameData = game
+            obd.ListItems()
+            Dim listed = Ctl(Of ListView)(obd, "lstObjects").Items.Cast(Of CampaignerListViewItem)().Where(Function(i) i.CampaignerObjectType = CampaignerObjectType_cot.token)
+            Assert.Equal({"Mines", "Smoke"}, listed.Select(Function(i) i.Text).OrderBy(Function(t) t).ToArray())
+        End Using
+    End Sub
 End Class

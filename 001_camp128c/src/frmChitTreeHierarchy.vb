@@ -31,7 +31,26 @@ Partial Public Class frmChitTreeHierarchy
 
     Private Sub BuildTree()
         Try
-
+            ' The unit, a node for each of its element groups, and each element with its options
+            ' under its group; elements in no group stand under the unit.
+            tvwElementList.Nodes.Clear()
+            Dim root As New TreeNode(ptrSelectedChit.Name)
+            For Each group As ElementGroup In ptrSelectedChit.elements.Groups
+                root.Nodes.Add(group.GroupName, group.GroupName)
+            Next
+            For Each ele As GroupableElement In ptrSelectedChit.elements
+                Dim eleNode As New TreeNode(CStr(ele.Count) & "x " & ele.ElementTypeName & " (" & CStr(ele.TotalCost) & ")")
+                For Each opt As ElementOption In ele.Options
+                    eleNode.Nodes.Add(opt.ElementOptionTypeName)
+                Next
+                If root.Nodes.ContainsKey(ele.GroupName) Then
+                    root.Nodes(ele.GroupName).Nodes.Add(eleNode)
+                Else
+                    root.Nodes.Add(eleNode)
+                End If
+            Next
+            tvwElementList.Nodes.Add(root)
+            root.ExpandAll()
         Catch ex As Exception
             ModUnexpectedExceptionHandler.HandleException( _
                 "frmChitTreeHierarchy.BuildTree", ex)

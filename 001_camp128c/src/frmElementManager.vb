@@ -34,7 +34,7 @@ Public Class frmElementManager
         ptrGroundChit = CType(Chit, ChitUnitTypeMember)
 
         ' Fill order matters: the element list reads the selected group from lstGroups, whose
-        ' first entry is the designer's "<Ungrouped>" string.
+        ' first entry is "<Ungrouped>".
         PopulateAddPanel()
         PopulateChitsElements()
         PopulateExistingOptionTypes()
@@ -204,6 +204,7 @@ Public Class frmElementManager
 
         'Now, do we add the options?
         If chkAddOptions.Checked Then ApplyOptionsToElement(newele)
+        ptrGroundChit.elements.Add(newele)
 
         PopulateChitsElements()
 
@@ -357,7 +358,11 @@ Public Class frmElementManager
 
     Private Sub AddElementGroup(ByVal GroupName As String)
         Try
-
+            Dim group As New ElementGroup
+            group.GroupName = GroupName
+            ptrGroundChit.elements.Groups.Add(group)
+            ListGroups()
+            lstGroups.SelectedItem = group
         Catch ex As Exception
             HandleException("frmElementManager.AddElementGroup", ex)
         End Try
@@ -374,7 +379,14 @@ Public Class frmElementManager
 
     Private Sub ListGroups()
         Try
-
+            ' The first entry stands for the elements in no group, under the name they carry.
+            lstGroups.Items.Clear()
+            Dim ungrouped As New ElementGroup
+            ungrouped.GroupName = "<Ungrouped>"
+            lstGroups.Items.Add(ungrouped)
+            For Each group As ElementGroup In ptrGroundChit.elements.Groups
+                lstGroups.Items.Add(group)
+            Next
         Catch ex As Exception
             HandleException("frmElementManager.ListGroups", ex)
         End Try
@@ -399,7 +411,7 @@ Public Class frmElementManager
     Private Sub btnDeleteGroup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDeleteGroup.Click
 
         If lstGroups.SelectedItem Is Nothing Then Exit Sub
-        ' "<Ungrouped>" must match the designer's first lstGroups entry and the name DeleteGroup
+        ' "<Ungrouped>" must match the first lstGroups entry and the name DeleteGroup
         ' moves elements into. That group cannot be deleted.
         If lstGroups.SelectedItem.ToString.Equals("<Ungrouped>") Then Exit Sub
 
@@ -420,6 +432,7 @@ Public Class frmElementManager
                     a_grouped_ele.GroupName = "<Ungrouped>"
                 End If
             Next
+            ptrGroundChit.elements.Groups.Remove(Group)
             ListGroups()
             ' Selecting the first entry, "<Ungrouped>", shows where the moved elements went.
             lstGroups.SelectedItem = lstGroups.Items(0)

@@ -171,6 +171,32 @@ Public Class ctlObjectDisplay
        'Ver 4.1.00
        'Last Revision: 01/26/99
        Private Sub ListTokens()
+           'populate the listview with all token types
+
+           Dim token As cmplib01.TokenType
+           Dim itmX As CampaignerListViewItem
+
+           If mvarCGD Is Nothing Then
+               Exit Sub
+           End If
+
+           Try
+               'loop through the token type list
+               For Each token In mvarCGD.TokenTypes.Values
+                   'add the object's name to the list
+                   itmX = New CampaignerListViewItem()
+                   itmX.Text = token.TypeName
+                   itmX.obj = token
+                   itmX.CampaignerObjectType = cmplib01.CampaignerObjectType_cot.token
+                   ' Index 2 is also the tokens toggle image.
+                   itmX.ImageIndex = 2
+                   lstObjects.Items.Add(itmX)
+               Next
+           Catch ex As Exception
+               modUnexpectedExceptionHandler.HandleException(c_Module, ex)
+
+           End Try
+
        End Sub
 
        'DESCRIPTION:?

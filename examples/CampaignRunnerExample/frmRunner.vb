@@ -11,6 +11,8 @@ Public Class frmRunner
     Private WithEvents resolve As New ctlCombatResolution
     Private msgs As New ctlMessageCenter
     Private mnuDeploy As New ToolStripMenuItem("Deploy mode") With {.CheckOnClick = True}
+    Private split As New SplitContainer With {.Dock = DockStyle.Fill, .FixedPanel = FixedPanel.Panel2}
+    Private tabsWidth As Integer
 
     <STAThread()> Shared Sub Main(args() As String)
         Application.EnableVisualStyles()
@@ -22,7 +24,8 @@ Public Class frmRunner
     Public Sub New()
         Text = "Campaign runner example"
         Size = New Size(1200, 800)
-        Dim split As New SplitContainer With {.Dock = DockStyle.Fill, .SplitterDistance = 800}
+        ' The tab side is as wide as the widest tab's control (the message centre) and the tab border.
+        tabsWidth = msgs.Width + 20
         map.Dock = DockStyle.Fill
         split.Panel1.Controls.Add(map)
         Dim tabs As New TabControl With {.Dock = DockStyle.Fill}
@@ -41,20 +44,49 @@ Public Class frmRunner
         Dim file As New ToolStripMenuItem("File")
         file.DropDownItems.Add("Open...", Nothing, Sub() OpenCampaignDialog())
         file.DropDownItems.Add("Save...", Nothing, Sub() SaveCampaign())
-        file.DropDownItems.Add("Change player", Nothing, Sub() If game IsNot Nothing AndAlso SelectPlayer() Then map.RedrawAndRender())
+        file.DropDownItems.Add("Change player", Nothing, Sub() If game IsNot Nothing AndAlso SelectPlayer(game) Then ShowCampaign())
         Dim run As New ToolStripMenuItem("Campaign")
         AddHandler mnuDeploy.CheckedChanged, Sub() map.Deployment = mnuDeploy.Checked
         run.DropDownItems.Add(mnuDeploy)
         run.DropDownItems.Add("Battle listing", Nothing, Sub() If game IsNot Nothing Then Call New frmBattlesListing().ShowDialog(game, map.FlexMap))
         run.DropDownItems.Add("Log", Nothing, Sub() If game IsNot Nothing Then Call New frmLog().showdialog(game))
         run.DropDownItems.Add("End of game", Nothing, Sub() If game IsNot Nothing Then Call New frmEndGame().showDialog(game))
-        run.DropDownItems.Add("Elements of selected unit", Nothing, Sub() If map.SelectedChit IsNot Nothing Then Call New camp128c.frmElementManager(game, map.SelectedChit, False).ShowDialog())
+        ' Both dialogs are made for one unit member: these list the members of the selected battlegroup.
+        Dim elements As New ToolStripMenuItem("Elements of selected unit")
+        Dim tree As New ToolStripMenuItem("Chit tree of selected chit")
+        AddHandler run.DropDownOpening, Sub()
+                                            ListUnitMembers(elements, Sub(u) Call New camp128c.frmElementManager(game, u, False).ShowDialog())
+                                            ListUnitMembers(tree, Sub(u) Call New frmChitTreeHierarchy().ShowDialog(u))
+                                        End Sub
+        run.DropDownItems.Add(elements)
         run.DropDownItems.Add("Status of selected chit", Nothing, Sub() If map.SelectedChit IsNot Nothing Then Call New frmChitmemberStatusSelector().showdialog(game, map.SelectedChit))
-        run.DropDownItems.Add("Chit tree of selected chit", Nothing, Sub() If TypeOf map.SelectedChit Is ChitUnitTypeMember Then Call New frmChitTreeHierarchy().ShowDialog(CType(map.SelectedChit, ChitUnitTypeMember)))
+        run.DropDownItems.Add(tree)
         menu.Items.Add(file)
         menu.Items.Add(run)
         MainMenuStrip = menu
         Controls.Add(menu)
+    End Sub
+
+    Protected Overrides Sub OnLoad(e As EventArgs)
+        MyBase.OnLoad(e)
+        split.SplitterDistance = split.Width - tabsWidth
+    End Sub
+
+    Private Sub ListUnitMembers(item As ToolStripMenuItem, open As Action(Of ChitUnitTypeMember))
+        item.DropDownItems.Clear()
+        If TypeOf map.SelectedChit Is BattlegroupChit Then AddUnitMembers(item, CType(map.SelectedChit, BattlegroupChit), open)
+        item.Enabled = item.HasDropDownItems
+    End Sub
+
+    Private Sub AddUnitMembers(item As ToolStripMenuItem, bg As BattlegroupChit, open As Action(Of ChitUnitTypeMember))
+        For Each mem As ChitMember In bg.members
+            If TypeOf mem Is BattlegroupChit Then
+                AddUnitMembers(item, CType(mem, BattlegroupChit), open)
+            ElseIf TypeOf mem Is ChitUnitTypeMember Then
+                Dim unit = CType(mem, ChitUnitTypeMember)
+                item.DropDownItems.Add(bg.Name & " / " & unit.Name, Nothing, Sub() open(unit))
+            End If
+        Next
     End Sub
 
     Private Sub OpenCampaignDialog()
@@ -64,10 +96,18 @@ Public Class frmRunner
     End Sub
 
     Friend Sub OpenCampaign(path As String)
-        game = New CampaignerGameData().Open(path)
-        If Not SelectPlayer() Then Return
+        Dim opened = New CampaignerGameData().Open(path)
+        If Not SelectPlayer(opened) Then Return
+        game = opened
         map.OpenFlexMapFromGame(game)
         map.ShowMapOnly = False
+        ShowCampaign()
+    End Sub
+
+    ' What the selected player sees: the map and every tab.
+    Private Sub ShowCampaign()
+        map.ClearSelectedChit()
+        props.ClearSelectedList()
         map.RedrawAndRender()
         props.GameData = game
         props.MapData = map.FlexMap
@@ -83,13 +123,13 @@ Public Class frmRunner
         msgs.ShowMessages(game)
     End Sub
 
-    Private Function SelectPlayer() As Boolean
-        Dim p As New frmPlayerSelect(game)
+    Private Function SelectPlayer(campaign As CampaignerGameData) As Boolean
+        Dim p As New frmPlayerSelect(campaign)
         p.ShowDialog()
-        If p.Cancelled Then Return False
-        game.selectedPlayer = p.SelectedPlayer
-        game.selectedFaction = game.Faction_g.Item(p.SelectedPlayer.FactionKey)
-        If p.SelectedPlayer.PlayerName = "<Moderator>" Then map.ModeratorLoggedIn()
+        If p.Cancelled OrElse p.SelectedPlayer Is Nothing Then Return False
+        campaign.selectedPlayer = p.SelectedPlayer
+        campaign.selectedFaction = campaign.Faction_g.Item(p.SelectedPlayer.FactionKey)
+        If p.SelectedPlayer.PlayerName = "<Moderator>" Then map.ModeratorLoggedIn() Else map.ModeratorLoggedOut()
         Return True
     End Function
 
