@@ -70,8 +70,8 @@ Friend Class Builder
         For Each stepName In {"PopulateGameData", "PopulateFactionList", "RefreshPlacedItemsTree", "ListBoundaries", "ListAreaObjectives", "ListTempLabels", "SetTitle", "HandleGenericPropertiesForOpen"}
             Invoke(stepName)
         Next
-        Map.RedrawMap()
         Map.ShowMapOnly = False
+        Map.RedrawMap()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

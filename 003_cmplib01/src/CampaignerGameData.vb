@@ -907,7 +907,7 @@ Public Class CampaignerGameData
             targetGame.RuleTypes_g.HT.Remove(s)
         Next
         For Each newrule In newrules
-            targetGame.RuleTypes_g.Add(newrule, newrule.Key)
+            targetGame.RuleTypes_g.Add(newrule, newrule.RuleName)
         Next
 
     End Sub
@@ -972,11 +972,11 @@ Public Class CampaignerGameData
             iSuccess = False
             While iSuccess = False
                 Try
-                    Me.RuleTypes_g.Add(store, store.Key)
+                    Me.RuleTypes_g.Add(store, store.RuleName)
                     iSuccess = True
                 Catch er As ArgumentException
-                    store.BoostMCID()
-                    iSuccess = False
+                    ' A rule of that name is already defined and is kept.
+                    iSuccess = True
                 Catch ex As Exception
                     HandleException("Campaigner Game Data ImportRules", ex)
                     Return False
@@ -998,11 +998,11 @@ Public Class CampaignerGameData
             iSuccess = False
             While iSuccess = False
                 Try
-                    Me.ResourceTypes_g.Add(store, store.Key)
+                    Me.ResourceTypes_g.Add(store, store.ResourceName)
                     iSuccess = True
                 Catch er As ArgumentException
-                    store.BoostMCID()
-                    iSuccess = False
+                    ' A resource of that name is already defined and is kept.
+                    iSuccess = True
                 Catch ex As Exception
                     HandleException("Campaigner Game Data ImportResources", ex)
                     iSuccess = True

@@ -250,9 +250,10 @@ Public Class CBuilder
             ' and in NewGame.
             Me.tlbMain.Buttons.Item(16).Enabled = True
             Me.HandleGenericPropertiesForOpen()
-            Me.fmvMap.RedrawMap()
-            ' The designer starts the viewer in map-only mode, and a loaded game turns that off.
+            ' The designer starts the viewer in map-only mode, and a loaded game turns that off
+            ' before the redraw, so the placed items are drawn.
             Me.fmvMap.ShowMapOnly = False
+            Me.fmvMap.RedrawMap()
         Catch ex As System.FormatException
             MsgBox("No file has been loaded.", MsgBoxStyle.OkOnly, "No File")
             Me.GameLoaded = False
@@ -891,8 +892,20 @@ Public Class CBuilder
     End Sub
 
     Private Sub EditDeploymentZone(ByRef item As DeploymentZone)
+        Dim oldName As String = item.ZoneName
         Dim frm As New frmDeploymentZone(item, Me.currentGame)
         frm.ShowDialog()
+        ' Zones are keyed by ZoneName, so a renamed zone moves to the key of its new name.
+        If item.ZoneName <> oldName Then
+            Try
+                Me.currentGame.DeploymentZones_g.Add(item, item.ZoneName)
+                Me.currentGame.DeploymentZones_g.HT.Remove(oldName)
+            Catch ex As ArgumentException
+                MessageBox.Show("Each Deployment Zone must have a unique name. The zone keeps its name " & oldName & ".", _
+                     "Invalid Name", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                item.ZoneName = oldName
+            End Try
+        End If
         Me.RefreshDeploymentZoneTreeview()
     End Sub
 
@@ -1289,6 +1302,7 @@ Public Class CBuilder
     Private Sub mnuMainEditor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMainEditor.Click
         Dim frm As New frmNewEmptyCampaign(Me.currentGame)
         frm.ShowDialog()
+        frm.Dispose()
         Me.obdDefined.ListItems()
         Me.fmvMap.RedrawMap()
         Me.PopulateGameData()

@@ -737,8 +737,8 @@ Public Class FlexMapViewerC
         ' OpenMap returns the loaded map; the instance created above is used only to call it.
         m_FMP = m_FMP.OpenMap(filePath, True)
         m_BMP = New Bitmap(m_FMP.Width, m_FMP.Height)
-        ' With the display the same size as the map, SetMaxScroll allows only zero offsets.
-        ' Scrolling then depends on moving picDisplay with a right-drag.
+        ' The display takes the map's size; SetMaxScroll limits the arrow-key offsets by the
+        ' visible part of it, and a right-drag moves the display itself.
         Me.picDisplay.Width = m_BMP.Width
         Me.picDisplay.Height = m_BMP.Height
         Me.m_Rendered = True
@@ -773,15 +773,16 @@ Public Class FlexMapViewerC
         End If
         If m_OffsetX > 0 Then m_OffsetX = 0
         If m_OffsetY > 0 Then m_OffsetY = 0
-        ' Offsets stay within -(map size - display size)..0, so the map edge never moves inside
-        ' the display edge. Example: a map 1000 wide in a display 458 wide allows OffsetX from
-        ' -542 to 0.
-        If m_OffsetX < (-1 * (m_FMP.Width - picDisplay.Width)) Then m_OffsetX = -1 * (m_FMP.Width - picDisplay.Width)
-        If m_OffsetY < (-1 * (m_FMP.Height - picDisplay.Height)) Then m_OffsetY = -1 * (m_FMP.Height - picDisplay.Height)
-        ' This must come after the lower-bound check. When the display is larger than the map,
-        ' that bound is positive and pushes the offset above zero, so it is reset here.
-        If picDisplay.Width > m_FMP.Width Then m_OffsetX = 0
-        If picDisplay.Height > m_FMP.Height Then m_OffsetY = 0
+        ' Offsets stay within -(map size - visible area)..0, so the map edge never moves inside
+        ' the border panel's edge. Example: a map 1000 wide in a panel 462 wide allows OffsetX
+        ' from -538 to 0.
+        Dim visible As Size = pnlBorder.ClientSize
+        If m_OffsetX < (-1 * (m_FMP.Width - visible.Width)) Then m_OffsetX = -1 * (m_FMP.Width - visible.Width)
+        If m_OffsetY < (-1 * (m_FMP.Height - visible.Height)) Then m_OffsetY = -1 * (m_FMP.Height - visible.Height)
+        ' This must come after the lower-bound check. When the visible area is larger than the
+        ' map, that bound is positive and pushes the offset above zero, so it is reset here.
+        If visible.Width > m_FMP.Width Then m_OffsetX = 0
+        If visible.Height > m_FMP.Height Then m_OffsetY = 0
     End Sub
 
     Private Sub pnlBorder_Layout(ByVal sender As Object, ByVal e As System.Windows.Forms.LayoutEventArgs) Handles pnlBorder.Layout

@@ -41,6 +41,8 @@ Public Class frmNewEmptyCampaign
         txtMaxTurns.Text = ptrCGD.MaxTurns.ToString
         txtCampaignDescription.Text = ptrCGD.CampaignDescription
         chkOOBOnly.Checked = ptrCGD.ForceOOB
+        chkAllowPlayerManageChits.Checked = ptrCGD.AllowPlayerManageChits
+        chkAllowReinforcements.Checked = ptrCGD.AllowReinforcements
 
         numMaxBGPV.Value = ptrCGD.BattlegroupMaxPointValue
 

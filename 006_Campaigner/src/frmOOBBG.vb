@@ -219,7 +219,7 @@ Public Class frmOOBBG
                     CType(tvwBG.SelectedNode, CampaignerItemTreeNode).Item)
             End With
         End If
-        tvwBG.Nodes.Remove(tvwBG.SelectedNode)
+        tvwBG.SelectedNode.Remove()
         Call CalculatePV()
 
     End Sub
@@ -328,8 +328,9 @@ Public Class frmOOBBG
             picker.ShowDialog()
 
             Dim unitt As ChitUnitTypeMember = selecteditem.Item
-            ' Child nodes are built from the unit's element list as it stands after the picker
+            ' Child nodes are rebuilt from the unit's element list as it stands after the picker
             ' returns.
+            selecteditem.Nodes.Clear()
             For Each element As GroupableElement In unitt.elements
                 Dim newele As New CampaignerItemTreeNode
                 newele.Item = element

@@ -178,6 +178,7 @@ Public Class frmRulePicker
         ' Store selected rule type
         Dim rult As cmplib01.ResourceConsumingRuleType = CType(Me.lstRuleTypes.SelectedItem, cmplib01.ResourceConsumingRuleType)
         ' Types made in this dialog have MaxUses fixed at 1, so such a rule starts with one use.
+        Me.ptrRule.ptrRule = rult
         Me.ptrRule.usesRemaining = rult.MaxUses
 
     End Sub

@@ -195,7 +195,9 @@ Public Class frmVictoryConditions
             End With
             Dim vcForm As New CVCForms.frmResourceVictoryCondition(vc, ptrGameData)
             vcForm.ShowDialog()
-
+            If vcForm.Cancelled Then
+                Exit Sub
+            End If
             ptrGameData.selectedFaction.FactionVictoryConditions.Add(vc)
             ListExistingVictoryConditions()
         Catch ex As Exception

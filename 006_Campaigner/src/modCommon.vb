@@ -155,6 +155,9 @@ Module modCommon
 
         ctf = New frmChitProperties(frmChitProperties.OpenMode.ObjectiveType, ptrCGD, iObjType, mClassTypes, "units", False)
         ctf.ShowDialog()
+        If ctf.actionCancelled Then
+            Exit Sub
+        End If
         Try
             bFinished = False
             ' This loop ends only when add succeeds or throws an exception that is not a
@@ -227,6 +230,9 @@ Module modCommon
 
         ctf = New frmChitProperties(frmChitProperties.OpenMode.UnitType, ptrCGD, iUnitType, mClassTypes, "units", False)
         ctf.ShowDialog()
+        If ctf.actionCancelled Then
+            Exit Sub
+        End If
         Try
             bFinished = False
             Do Until bFinished = True
@@ -310,6 +316,9 @@ Module modCommon
 
         ctf = New frmChitProperties(frmChitProperties.OpenMode.TokenType, ptrCGD, iTokenType, mClassTypes, "units", False)
         ctf.ShowDialog()
+        If ctf.actionCancelled Then
+            Exit Sub
+        End If
         Try
             bFinished = False
             Do Until bFinished = True
@@ -351,10 +360,10 @@ Module modCommon
                 bFinished = False
                 Do Until bFinished = True
                     Try
-                        ptrCGD.RuleTypes_g.add(iRuleType, iRuleType.Key)
+                        ptrCGD.RuleTypes_g.add(iRuleType, iRuleType.RuleName)
                         bFinished = True
                     Catch mcidEx
-                        iRuleType.BoostMCID()
+                        iRuleType.RuleName = InputBox("Rule Type names must have unique names, please enter a different name.", "Invalid Name")
                         bFinished = False
                     Catch genEx
                         'Operation cancelled
@@ -381,8 +390,8 @@ Module modCommon
         sefef.ShowDialog()
 
         If sefef.CancelPressed = False Then
-            ' There is no MCID retry here, so an exception from add propagates to the caller.
-            ptrCGD.ResourceTypes_g.add(iResource, iResource.Key)
+            ' Keyed by name, as every reader looks it up. A duplicate name propagates to the caller.
+            ptrCGD.ResourceTypes_g.add(iResource, iResource.ResourceName)
         End If
 
 
