@@ -72,4 +72,15 @@ Public Class CampaignTests
         Dim red = game.Faction_g.HT.Values.Cast(Of Faction).Single(Function(x) x.FactionName = "Red")
         Assert.Equal(250S, red.FactionTotalPoints)
     End Sub
+    <Fact>
+    Public Sub MainEditorKeepsTheCampaignsSettings()
+        Dim game As New CampaignerGameData With {.AllowPlayerManageChits = False, .AllowReinforcements = False, .MaxTurns = 10}
+        Using f As New frmNewEmptyCampaign(game)
+            f.Show()
+            Assert.False(Ctl(Of CheckBox)(f, "chkAllowReinforcements").Checked)
+            Click(f, "btnOK")
+        End Using
+        Assert.False(game.AllowPlayerManageChits)
+        Assert.False(game.AllowReinforcements)
+    End Sub
 End Class

@@ -106,4 +106,26 @@ Public Class GameDataTests
         Assert.True(dz.Contested)
         Assert.Equal(sides(0).FactionID, dz.FactionID)
     End Sub
+    <Fact>
+    Public Sub TemplateImportKeysTypesByTheNamesTheyAreReadBy()
+        Dim source As New CampaignerGameData
+        Dim fuel As New ResourceType With {.ResourceName = "Fuel"}
+        source.ResourceTypes_g.Add(fuel, fuel.ResourceName)
+        Dim rule As New ResourceConsumingRuleType With {.RuleName = "Bridging"}
+        source.RuleTypes_g.Add(rule, rule.RuleName)
+        Dim path = IO.Path.GetTempFileName()
+        Try
+            source.Save(path)
+            Dim game As New CampaignerGameData
+            game.ImportTemplate(path)
+            Dim counts = {game.ResourceTypes_g.Count, game.RuleTypes_g.Count}
+            Assert.Equal("Fuel", game.ResourceTypes_g.Item("Fuel").ResourceName)
+            Assert.Equal("Bridging", game.RuleTypes_g.Item("Bridging").RuleName)
+            ' A second import finds both names defined and keeps them.
+            game.ImportTemplate(path)
+            Assert.Equal(counts, {game.ResourceTypes_g.Count, game.RuleTypes_g.Count})
+        Finally
+            IO.File.Delete(path)
+        End Try
+    End Sub
 End Class
