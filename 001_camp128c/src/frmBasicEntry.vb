@@ -47,7 +47,7 @@ Public Class frmBasicEntry
         End If
         m_Cancelled = False
         m_Data = txtData.Text
-        ' Hiding ends the modal ShowDialog but keeps the form, so the caller can still read Data.
+        ' Closing ends the modal ShowDialog but keeps the form, so the caller can still read Data.
         Me.Close()
     End Sub
 

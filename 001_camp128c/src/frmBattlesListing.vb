@@ -179,7 +179,7 @@ Public Class frmBattlesListing
     End Function
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' Hiding a modal form ends ShowDialog without disposing this instance.
+        ' Closing a modal form ends ShowDialog without disposing this instance.
         Me.Close()
     End Sub
 End Class

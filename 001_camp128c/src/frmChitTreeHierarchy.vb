@@ -16,7 +16,7 @@ Partial Public Class frmChitTreeHierarchy
 
     ''' <summary>
     ''' The tree is built before the modal call, since ShowDialog does not return until the form is
-    ''' hidden.
+    ''' closed.
     ''' </summary>
     Public Overloads Sub ShowDialog(ByRef Chit As ChitUnitTypeMember)
         ' store ref to selected chit
@@ -59,10 +59,10 @@ Partial Public Class frmChitTreeHierarchy
 
 
     ''' <summary>
-    ''' Hiding ends the modal ShowDialog call.
+    ''' Closing ends the modal ShowDialog call.
     ''' </summary>
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' hide dialog
+        ' close dialog
         Me.Close()
     End Sub
 End Class

@@ -176,7 +176,7 @@ Public Class frmEndGame
     End Function
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' Hiding ends the modal loop but keeps the form, so it can be shown again.
+        ' Closing ends the modal loop but keeps the form, so it can be shown again.
         Me.Close()
     End Sub
 

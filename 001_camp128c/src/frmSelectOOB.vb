@@ -105,7 +105,7 @@ Public Class frmSelectOOB
             _actionCancelled = False
         End If
         _DeployAsBaseGroup = False
-        ' Hiding ends the modal ShowDialog while the form's fields stay readable.
+        ' Closing ends the modal ShowDialog while the form's fields stay readable.
         Me.Close()
     End Sub
 

@@ -123,7 +123,7 @@ Public Class frmChitSpreadsheet
   End Sub
 
   Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
-    ' Hiding ends the modal ShowDialog call without disposing the form.
+    ' Closing ends the modal ShowDialog call without disposing the form.
     Me.Close()
   End Sub
 End Class

@@ -59,7 +59,7 @@ Public Class frmNewTempLabel
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         m_Cancelled = False
         SaveProperties()
-        ' Hiding ends the dialog without disposing it, so the caller can still read Cancelled.
+        ' Closing ends the dialog without disposing it, so the caller can still read Cancelled.
         Me.Close()
     End Sub
 
