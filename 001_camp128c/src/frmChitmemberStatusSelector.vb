@@ -69,7 +69,7 @@ Public Class frmChitmemberStatusSelector
                     "<none>", _
                     0))
         End If
-        ' hide dialog
+        ' close dialog
         Me.Close()
     End Sub
 

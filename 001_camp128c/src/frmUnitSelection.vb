@@ -131,7 +131,7 @@ Public Class frmUnitSelection
             Me._allUnits.Add(tmpType)
         Next
 
-        ' Hide, not Close, leaves AllUnits and TotalPV readable by the caller after ShowDialog
+        ' Closing a modal form leaves AllUnits and TotalPV readable by the caller after ShowDialog
         ' returns.
         Me.Close()
 

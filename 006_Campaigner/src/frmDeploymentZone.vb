@@ -128,7 +128,7 @@ Public Class frmDeploymentZone
 
     Private Sub btnOk_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOk.Click
         m_CancelPressed = False
-        ' The form is hidden, not closed, so the caller can still read CancelPressed afterwards.
+        ' A modal form is closed, not disposed, so the caller can still read CancelPressed afterwards.
         If UpdateProperties() Then Me.Close()
     End Sub
 

@@ -115,7 +115,7 @@ Public Class frmEditFactions
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         If SaveProperties() Then
-            ' Hide, not Close, so the form is not disposed.
+            ' Closing a modal form does not dispose it.
             Me.Close()
         Else
             MsgBox("Some data is incorrect. Make sure all fields have appropriate data.", MsgBoxStyle.Exclamation, "Invalid Property")

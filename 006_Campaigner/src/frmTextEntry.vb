@@ -6,7 +6,7 @@ Public Class frmTextEntry
     Private _cancelled As Boolean = False
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' Hide, not Close, keeps the form alive so the caller can still read InputText.
+        ' Closing a modal form keeps it alive so the caller can still read InputText.
         Me.Close()
     End Sub
 
