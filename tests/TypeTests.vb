@@ -68,6 +68,24 @@ Public Class TypeTests
             Assert.False(check())
         End Using
     End Sub
+
+    <Fact>
+    Public Sub NewResourceTypeTakesAnUnusedIdAndNeedsAnUnusedName()
+        Dim game As New CampaignerGameData
+        ' A reopened campaign's types hold the IDs that this process's counter gives next.
+        Dim loaded = {New ResourceType With {.ResourceName = "Deployment Point"}, New ResourceType With {.ResourceName = "Fuel"}}
+        For Each t In loaded
+            t.ResourceTypeID += 2S
+            game.ResourceTypes_g.Add(t, t.ResourceName)
+        Next
+        Dim spare As New ResourceType With {.ResourceName = "Spare Parts"}
+        Assert.Equal(loaded(0).ResourceTypeID, spare.ResourceTypeID)
+        game.ResourceTypes_g.AddNew(spare)
+        Assert.DoesNotContain(spare.ResourceTypeID, loaded.Select(Function(t) t.ResourceTypeID))
+        Assert.Throws(Of ArgumentException)(Sub() game.ResourceTypes_g.AddNew(New ResourceType With {.ResourceName = "Fuel"}))
+        Assert.Same(loaded(1), game.ResourceTypes_g.Item("Fuel"))
+    End Sub
+
     <Fact>
     Public Sub DefinedItemsListTheTokenTypes()
         Dim game As New CampaignerGameData

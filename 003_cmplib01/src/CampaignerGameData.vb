@@ -998,7 +998,7 @@ Public Class CampaignerGameData
             iSuccess = False
             While iSuccess = False
                 Try
-                    Me.ResourceTypes_g.Add(store, store.ResourceName)
+                    Me.ResourceTypes_g.AddNew(store)
                     iSuccess = True
                 Catch er As ArgumentException
                     ' A resource of that name is already defined and is kept.

@@ -5,6 +5,10 @@
     Public Property ResourceCost As Integer
     Public Property ResourceTypeID As Integer
     Public Property ResourceTypeName As String = ""
+
+    Overrides Function ToString() As String
+        Return ResourceTypeName & ": " & CStr(ResourceCost)
+    End Function
 End Class
 
 <Serializable()> Public Class ResourceCosts

@@ -67,4 +67,15 @@ End Class
 
 <Serializable()> Public Class ResourceTypes
     Inherits CampaignerKeyedCollection(Of ResourceType)
+
+    ''' <summary>
+    ''' Adds a new type under its name, first moving its ID past every ID the types here hold, as
+    ''' the counter starts again in each process. Throws ArgumentException on a duplicate name.
+    ''' </summary>
+    Sub AddNew(ByVal item As ResourceType)
+        Do While HT.Values.Cast(Of ResourceType)().Any(Function(r) r.ResourceTypeID = item.ResourceTypeID)
+            item.BoostMCID()
+        Loop
+        Add(item, item.ResourceName)
+    End Sub
 End Class

@@ -461,8 +461,7 @@ Public Class CBuilder
         lvi = New ListViewItem()
         lvsi = New ListViewItem.ListViewSubItem()
         lvi.Text = "Allow Reinforcements"
-        ' The "Allow Reinforcements" row shows AllowPlayerManageChits.
-        lvsi.Text = Me.YesOrNo(Me.currentGame.AllowPlayerManageChits)
+        lvsi.Text = Me.YesOrNo(Me.currentGame.AllowReinforcements)
         lvi.SubItems.Add(lvsi)
         Me.lstGameProperties.Items.Add(lvi)
         lvi = New ListViewItem()
@@ -827,8 +826,8 @@ Public Class CBuilder
                 ' Zones are keyed by ZoneName. A duplicate name throws ArgumentException, which
                 ' leads to the message below, and the zone is not stored.
                 Me.currentGame.DeploymentZones_g.Add(dz, dz.ZoneName)
+                Me.lstDeploymentZones.Items.Add(dz)
             End If
-            Me.lstDeploymentZones.Items.Add(dz)
         Catch ex As ArgumentException
             MessageBox.Show("Each Deployment Zone must have a unique name. This zone has not been added. Try again with a unique name.", _
                  "Invalid Name", MessageBoxButtons.OK, MessageBoxIcon.Information)

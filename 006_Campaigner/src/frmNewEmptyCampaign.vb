@@ -524,7 +524,7 @@ Public Class frmNewEmptyCampaign
                 ' A duplicate resource name is asked for again until the add succeeds.
                 While Not validname
                     Try
-                        ptrCGD.ResourceTypes_g.Add(objt, objt.ResourceName)
+                        ptrCGD.ResourceTypes_g.AddNew(objt)
                         validname = True
                     Catch ex As Exception
                         objt.ResourceName = InputBox("Resource Type names must be unique, please enter a different name.", "Invalid Name")

@@ -31,9 +31,9 @@ Public Class frmNewTempLabel
     Private Sub PopulateProperties()
         txtNewLabel.Text = ptrMapLab.text
         ' The colour buttons' BackColor stores the chosen colours; SaveProperties reads them from
-        ' there.
-        btnForegroundColor.BackColor = ptrMapLab.ForeColor
-        btnBackgroundColor.BackColor = ptrMapLab.BackColor
+        ' there. A new label has no colours yet and keeps the dialog's own.
+        If Not ptrMapLab.ForeColor.IsEmpty Then btnForegroundColor.BackColor = ptrMapLab.ForeColor
+        If Not ptrMapLab.BackColor.IsEmpty Then btnBackgroundColor.BackColor = ptrMapLab.BackColor
         PreviewColors()
     End Sub
 

@@ -390,8 +390,15 @@ Module modCommon
         sefef.ShowDialog()
 
         If sefef.CancelPressed = False Then
-            ' Keyed by name, as every reader looks it up. A duplicate name propagates to the caller.
-            ptrCGD.ResourceTypes_g.add(iResource, iResource.ResourceName)
+            ' Keyed by name, as every reader looks it up; a duplicate name is asked for again.
+            Do
+                Try
+                    ptrCGD.ResourceTypes_g.AddNew(iResource)
+                    Exit Do
+                Catch ex As ArgumentException
+                    iResource.ResourceName = InputBox("Resource Type names must be unique, please enter a different name.", "Invalid Name")
+                End Try
+            Loop
         End If
 
 
