@@ -140,6 +140,19 @@ Public Class RunnerTests
     End Sub
 
     <Fact>
+    Public Sub AdvantageEditorShowsEachNameWithinTheControl()
+        Dim bg As New BattlegroupChit
+        bg.Advantages(0).name = "Night Vision"
+        Using f As New frmAdvantageEditor
+            Dim editor = Ctl(Of ctlAdvantageEditor)(f, "CtlAdvantageEditor1")
+            editor.ListAdvantages(bg)
+            Dim a0 = Ctl(Of Label)(editor, "a0")
+            Assert.Equal("Night Vision", a0.Text)
+            Assert.InRange(a0.Left, 0, editor.ClientSize.Width - a0.Width)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ChitTreeShowsTheUnitsGroupsAndElements()
         Dim unit As New ChitUnitTypeMember With {.Name = "A Coy"}
         For Each name In {"Alpha", "Bravo"}

@@ -192,7 +192,7 @@ Partial Class ctlAdvantageEditor
         'ctlAdvantageEditor
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
         Me.BackColor = System.Drawing.Color.Black
         Me.Controls.Add(Me.btnedit5)
         Me.Controls.Add(Me.btnedit4)

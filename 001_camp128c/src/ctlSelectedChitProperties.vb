@@ -841,6 +841,8 @@ Public Class ctlSelectedChitProperties
                 RaiseEvent ShowRuleRange(DirectCast(ctemp.Item, cmplib01.Rule))
             Case cmplib01.CampaignerItem_cgd.waypoint
                 If e.Button = Windows.Forms.MouseButtons.Right Then
+                    ' The menu's handlers act on the selected node.
+                    tvwProperties.SelectedNode = e.Node
                     mnuWaypointPopup.Show(sender, e.X, e.Y)
                     Dim src As TreeNode = e.Node
                 End If

@@ -163,7 +163,7 @@ Partial Class frmElementManager
         Me.btnViewAll.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnViewAll.Location = New System.Drawing.Point(16, 358)
         Me.btnViewAll.Name = "btnViewAll"
-        Me.btnViewAll.Size = New System.Drawing.Size(160, 20)
+        Me.btnViewAll.Size = New System.Drawing.Size(160, 23)
         Me.btnViewAll.TabIndex = 33
         Me.btnViewAll.Text = "View All Elements In Groups"
         Me.btnViewAll.UseVisualStyleBackColor = False
@@ -183,7 +183,7 @@ Partial Class frmElementManager
         Me.btnAddGroup.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnAddGroup.Location = New System.Drawing.Point(11, 328)
         Me.btnAddGroup.Name = "btnAddGroup"
-        Me.btnAddGroup.Size = New System.Drawing.Size(75, 20)
+        Me.btnAddGroup.Size = New System.Drawing.Size(75, 23)
         Me.btnAddGroup.TabIndex = 30
         Me.btnAddGroup.Text = "Add Group"
         Me.btnAddGroup.UseVisualStyleBackColor = False
@@ -194,7 +194,7 @@ Partial Class frmElementManager
         Me.btnDeleteGroup.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnDeleteGroup.Location = New System.Drawing.Point(104, 328)
         Me.btnDeleteGroup.Name = "btnDeleteGroup"
-        Me.btnDeleteGroup.Size = New System.Drawing.Size(75, 20)
+        Me.btnDeleteGroup.Size = New System.Drawing.Size(75, 23)
         Me.btnDeleteGroup.TabIndex = 29
         Me.btnDeleteGroup.Text = "Remove"
         Me.btnDeleteGroup.UseVisualStyleBackColor = False
@@ -232,7 +232,7 @@ Partial Class frmElementManager
         Me.btnRemoveElementOption.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnRemoveElementOption.Location = New System.Drawing.Point(401, 357)
         Me.btnRemoveElementOption.Name = "btnRemoveElementOption"
-        Me.btnRemoveElementOption.Size = New System.Drawing.Size(75, 20)
+        Me.btnRemoveElementOption.Size = New System.Drawing.Size(75, 23)
         Me.btnRemoveElementOption.TabIndex = 25
         Me.btnRemoveElementOption.Text = "Remove"
         Me.btnRemoveElementOption.UseVisualStyleBackColor = False
@@ -251,7 +251,7 @@ Partial Class frmElementManager
         Me.btnRemoveElement.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnRemoveElement.Location = New System.Drawing.Point(400, 204)
         Me.btnRemoveElement.Name = "btnRemoveElement"
-        Me.btnRemoveElement.Size = New System.Drawing.Size(75, 20)
+        Me.btnRemoveElement.Size = New System.Drawing.Size(75, 23)
         Me.btnRemoveElement.TabIndex = 23
         Me.btnRemoveElement.Text = "Remove"
         Me.btnRemoveElement.UseVisualStyleBackColor = False
@@ -373,7 +373,7 @@ Partial Class frmElementManager
         Me.btnAddElement.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnAddElement.Location = New System.Drawing.Point(117, 176)
         Me.btnAddElement.Name = "btnAddElement"
-        Me.btnAddElement.Size = New System.Drawing.Size(75, 20)
+        Me.btnAddElement.Size = New System.Drawing.Size(75, 23)
         Me.btnAddElement.TabIndex = 21
         Me.btnAddElement.Text = "Add >>"
         Me.btnAddElement.UseVisualStyleBackColor = False

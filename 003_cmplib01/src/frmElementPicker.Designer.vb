@@ -95,7 +95,7 @@ Partial Class frmElementPicker
         Me.btnRemoveElementOption.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnRemoveElementOption.Location = New System.Drawing.Point(116, 304)
         Me.btnRemoveElementOption.Name = "btnRemoveElementOption"
-        Me.btnRemoveElementOption.Size = New System.Drawing.Size(75, 20)
+        Me.btnRemoveElementOption.Size = New System.Drawing.Size(75, 23)
         Me.btnRemoveElementOption.TabIndex = 25
         Me.btnRemoveElementOption.Text = "Remove"
         Me.btnRemoveElementOption.UseVisualStyleBackColor = False
@@ -116,7 +116,7 @@ Partial Class frmElementPicker
         Me.btnRemoveElement.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnRemoveElement.Location = New System.Drawing.Point(116, 176)
         Me.btnRemoveElement.Name = "btnRemoveElement"
-        Me.btnRemoveElement.Size = New System.Drawing.Size(75, 21)
+        Me.btnRemoveElement.Size = New System.Drawing.Size(75, 23)
         Me.btnRemoveElement.TabIndex = 23
         Me.btnRemoveElement.Text = "Remove"
         Me.btnRemoveElement.UseVisualStyleBackColor = False
@@ -219,7 +219,7 @@ Partial Class frmElementPicker
         Me.btnAddElement.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnAddElement.Location = New System.Drawing.Point(117, 176)
         Me.btnAddElement.Name = "btnAddElement"
-        Me.btnAddElement.Size = New System.Drawing.Size(75, 21)
+        Me.btnAddElement.Size = New System.Drawing.Size(75, 23)
         Me.btnAddElement.TabIndex = 21
         Me.btnAddElement.Text = "Add >>"
         Me.btnAddElement.UseVisualStyleBackColor = False
