@@ -153,6 +153,25 @@ Public Class RunnerTests
     End Sub
 
     <Fact>
+    Public Sub RemoveWaypointTakesItsNodeOutOfTheDetailsTree()
+        Dim game = Campaign()
+        game.selectedPlayer = New Player With {.PlayerName = "<Moderator>"}
+        Dim bg As New BattlegroupChit With {.Name = "1st BG"}
+        For Each x In {300, 400}
+            bg.waypoints.add(New SmartWaypoint With {.LOC = New Point(x, 300)})
+        Next
+        Using props As New ctlSelectedChitProperties
+            props.ShowSelectedChitProperties(bg, game, False)
+            Dim tree = Ctl(Of TreeView)(props, "tvwProperties")
+            Dim waypoints = tree.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text.StartsWith("Waypoint Length"))
+            tree.SelectedNode = waypoints.Nodes(1)
+            Ctl(Of ToolStripMenuItem)(props, "mnuRemoveWaypoint").PerformClick()
+            Assert.Equal(1, bg.waypoints.Count)
+            Assert.Equal({1}, waypoints.Nodes.Cast(Of TreeNode).Select(Function(n) CInt(n.Tag)).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ChitTreeShowsTheUnitsGroupsAndElements()
         Dim unit As New ChitUnitTypeMember With {.Name = "A Coy"}
         For Each name In {"Alpha", "Bravo"}

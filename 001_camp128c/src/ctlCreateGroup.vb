@@ -320,7 +320,7 @@ Public Class ctlCreateGroup
         End If
         selectedBattleGroup.members.remove(selectedUnit)
         '== Fix the treeview
-        tvwBattlegroupView.Nodes.Remove(tvwBattlegroupView.SelectedNode)
+        tvwBattlegroupView.SelectedNode.Remove()
 
         '== Calculate properties
         Me.CalculateProperties(selectedBattleGroup)
@@ -696,7 +696,7 @@ Public Class ctlCreateGroup
             _BaseBattleGroup.members.remove(BG)
 
             '== Remove from the treeview
-            tvwBattlegroupView.Nodes.Remove(tvwBattlegroupView.SelectedNode)
+            tvwBattlegroupView.SelectedNode.Remove()
 
             '== Set the PV for the battlegroups in the panel
             Me.SetCurrentPV()
@@ -720,7 +720,7 @@ Public Class ctlCreateGroup
         End If
 
         selectedBattleGroup.members.remove(Uni.Item)
-        tvwBattlegroupView.Nodes.Remove(Uni)
+        Uni.Remove()
         selectedUnit = Nothing
         Me.SetCurrentPV()
 
@@ -988,7 +988,7 @@ Public Class ctlCreateGroup
             Dim cn As cmplib01.CampaignerItemTreeNode
             cn = tvwBattlegroupView.SelectedNode.Parent
             CType(cn.Item, cmplib01.ChitUnitTypeMember).elements.Remove(CType(tvwBattlegroupView.SelectedNode, cmplib01.CampaignerItemTreeNode).Item)
-            tvwBattlegroupView.Nodes.Remove(tvwBattlegroupView.SelectedNode)
+            tvwBattlegroupView.SelectedNode.Remove()
             Me.SetCurrentPV()
             Me.ListProperties()
         Catch ex As Exception

@@ -791,7 +791,7 @@ Public Class ctlSelectedChitProperties
             Dim cnew As cmplib01.CampaignerItemTreeNode = CType(tvwProperties.SelectedNode, cmplib01.CampaignerItemTreeNode)
             Dim un As cmplib01.BattlegroupChit = DirectCast(ptrSelectedChit, cmplib01.BattlegroupChit)
             un.waypoints.remove(CType(cnew.Item, cmplib01.SmartWaypoint))
-            tvwProperties.Nodes.Remove(tvwProperties.SelectedNode)
+            tvwProperties.SelectedNode.Remove()
             RaiseEvent RedrawRequest()
         Catch ex As Exception
             Call modUnexpectedExceptionHandler.HandleException("mnuRemoveWaypoint", ex)
