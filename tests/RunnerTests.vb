@@ -172,6 +172,41 @@ Public Class RunnerTests
     End Sub
 
     <Fact>
+    Public Sub DeploymentGroupLosesARemovedElementAndUnit()
+        Dim game = Campaign()
+        game.ElementMan.DefinedElementClasses.Add(New ElementClass With {.ElementClassName = "Armour"})
+        game.ElementMan.DefinedElementTypes.Add(New ElementType With {.ElementTypeName = "Tank", .ElementPointValue = 10, .ElementClassName = "Armour"})
+        Dim rifles As New UnitType With {.TypeName = "Rifle Coy", .SuggestedPointValue = 40}
+        Dim bg As New BattlegroupChit With {.Name = "2nd BG"}
+        For Each name In {"A Coy", "B Coy"}
+            bg.members.add(New ChitUnitTypeMember With {.ptrUnitType = rifles, .Name = name})
+        Next
+        Using host As New Form, groups As New ctlCreateGroup
+            host.Controls.Add(groups)
+            host.Show()
+            groups.moveTypeNames = New FlexMapData().OpenMap(SamplePath).MoveTypeLookup
+            groups.Game = game
+            groups.DeploymentZone = game.DeploymentZones_g.Item("West")
+            groups.BaseBattleGroup = bg
+            Dim tree = Ctl(Of TreeView)(groups, "tvwBattlegroupView")
+            Dim menu = Ctl(Of ContextMenuStrip)(groups, "ctxMenu")
+            Dim pv = Ctl(Of Label)(groups, "lblBGPointValue")
+            Dim unitNode = tree.Nodes(0).Nodes(1)
+            tree.SelectedNode = unitNode
+            CType(menu.Items(0), ToolStripMenuItem).DropDownItems(0).PerformClick()
+            Assert.Equal("90", pv.Text)
+            tree.SelectedNode = unitNode.Nodes(0)
+            menu.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Remove element").PerformClick()
+            Assert.Equal(0, unitNode.Nodes.Count)
+            Assert.Equal("80", pv.Text)
+            tree.SelectedNode = tree.Nodes(0).Nodes(0)
+            Ctl(Of ToolStripButton)(groups, "btnRemoveUnit").PerformClick()
+            Assert.Equal({"B Coy"}, tree.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
+            Assert.Equal("40", pv.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ChitTreeShowsTheUnitsGroupsAndElements()
         Dim unit As New ChitUnitTypeMember With {.Name = "A Coy"}
         For Each name In {"Alpha", "Bravo"}

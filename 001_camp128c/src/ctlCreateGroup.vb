@@ -831,7 +831,7 @@ Public Class ctlCreateGroup
     ''' <summary>
     ''' Builds one submenu per element class holding that class's types, labelled "name [points]",
     ''' for example "Rifle [3]". Each item is tagged with its ElementType for ClickElementMenu. The
-    ''' two fixed commands are appended after a separator.
+    ''' three fixed commands are appended after a separator.
     ''' </summary>
     Private Sub BuildPopup()
         '== Add headers for each class of ele
@@ -856,6 +856,7 @@ Public Class ctlCreateGroup
         ctxMenu.Items.Add("-")
         editMultipleEle = ctxMenu.Items.Add("Element Manager", Nothing, AddressOf ClickEditMultipleEle)
         clearAllele = ctxMenu.Items.Add("Remove all elements", Nothing, AddressOf ClickElementClear)
+        ctxMenu.Items.Add("Remove element", Nothing, AddressOf ClickRemoveElement)
     End Sub
     ''' <summary>
     ''' Opens the element picker for the selected unit, or for the unit above a selected element,
@@ -899,6 +900,7 @@ Public Class ctlCreateGroup
                     cn1.SelectedImageIndex = c_SELECTEDTREEITEM
                     cn1.ImageIndex = c_ELEMENTITEM
                     cn1.ItemType = cmplib01.CampaignerItem_cgd.Element
+                    cn1.Item = ele
                     cn.Nodes.Add(cn1)
                 Next
 
