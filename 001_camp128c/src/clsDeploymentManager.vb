@@ -42,9 +42,9 @@ Public Class cDeploymentManager
             ' throw skips the dialog and ends in the catch below, which returns False.
             bg = New BattlegroupChit
             bg.members = New ChitMembers
-            ' The array holds two IDs, filled in the key enumeration order of the faction table.
+            ' The array holds one ID per faction, filled in the key enumeration order of the faction table.
             ' Only the faction at index 0 gets the blue icon; every other faction gets red.
-            Dim factionIDs(1) As Int16
+            Dim factionIDs(game.Faction_g.HT.Count - 1) As Int16
 
             For Each fk In game.Faction_g.HT.Keys
                 factionIDs(i) = game.Faction_g.Item(fk).FactionID
@@ -61,11 +61,13 @@ Public Class cDeploymentManager
             frmDeploy.ShowDialog(ptrCurrentGame, ptrDeploymentZone, bg, ptrFMP.MoveTypeLookup) 'this dialog creates a new bg
 
             If frmDeploy.DeployCancelled Then 'the player changed their mind and pressed cancel
+                frmDeploy.Dispose()
                 Return False
             End If
             If frmDeploy.OOBGroupDeployed Then
                 bg = frmDeploy.OOBDeploy 'this is the dialog's way of getting back at us
             End If
+            frmDeploy.Dispose()
 
             'if we got here - it's okay to deploy the chit.  Add it to the game
             bg.Location = location
@@ -240,10 +242,12 @@ Public Class cDeploymentManager
                 'next logic see if the location is inside the zone
                 reg.Intersect(DZ.BoundaryGraphicsPath)
                 If reg.IsVisible(location.X, location.Y) Then 'we found it!
+                    reg.Dispose()
                     ptrDeploymentZone = DZ
                     Exit Sub
                 End If
             End If
+            reg.Dispose()
         Next key
         ' Reached only when no qualifying zone contains the point.
         Throw New OutOfDeploymentZoneException()
