@@ -90,6 +90,8 @@ Public Class WaypointLine
         ' The shadow is drawn first so the coloured line lies on top of it.
         g.DrawPath(shadow, path)
         g.DrawPath(mPen, path)
+        shadow.Dispose()
+        path.Dispose()
     End Sub
 
 
@@ -142,6 +144,8 @@ Public Class SelectedUnitWaypointLine
         g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         g.DrawPath(shadow, path)
         g.DrawPath(yellowPen, path)
+        shadow.Dispose()
+        path.Dispose()
 
     End Sub
 End Class
@@ -180,6 +184,8 @@ Public Class FriendlyPlayerWaypoint
         g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         g.DrawPath(shadow, path)
         g.DrawPath(bluePen, path)
+        shadow.Dispose()
+        path.Dispose()
 
     End Sub
 End Class
@@ -218,6 +224,8 @@ Public Class InvalidWaypoint
         g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         g.DrawPath(shadow, path)
         g.DrawPath(bluePen, path)
+        shadow.Dispose()
+        path.Dispose()
 
     End Sub
 
