@@ -62,6 +62,9 @@ Public Class ctlAdvantageEditor
             End If
 
             With ptrBG
+                For i = 0 To adv.GetUpperBound(0)
+                    Me.adv(i).Text = ""
+                Next
                 For i = 0 To .Advantages.GetUpperBound(0)
                     If Not .Advantages(i) Is Nothing Then
                         Me.adv(i).Text = .Advantages(i).name
@@ -70,7 +73,9 @@ Public Class ctlAdvantageEditor
             End With
 
             For i = 0 To ptrBG.Advantages.GetUpperBound(0)
-                adv(i).Text = ptrBG.Advantages(i).name
+                If Not ptrBG.Advantages(i) Is Nothing Then
+                    adv(i).Text = ptrBG.Advantages(i).name
+                End If
             Next
 
         Catch ex As Exception
