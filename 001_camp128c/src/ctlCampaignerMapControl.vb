@@ -179,6 +179,7 @@ Public Class ctlCampaignerMapControl
             ' map was already open.
             _mapOpen = True
             _cmapper.MapOpened = True
+            Return True
 
         Catch ex As Exception
             Call HandleException(c_MODULE, ex)
@@ -288,6 +289,7 @@ Public Class ctlCampaignerMapControl
             End If
 
         Catch ex As Exception
+            Call HandleException(c_MODULE, ex)
         End Try
 
     End Sub
@@ -379,8 +381,8 @@ Public Class ctlCampaignerMapControl
                             _offsetX += sc
                         End If
                         If _offsetX < 0 Then _offsetX = 0
-                        If picAcutalMap.Width + _offsetX > _fmp.Width * _zoom Then
-                            _offsetX = CInt(_fmp.Width - picAcutalMap.Width * _zoom)
+                        If picAcutalMap.Width / _zoom + _offsetX > _fmp.Width Then
+                            _offsetX = CInt(_fmp.Width - picAcutalMap.Width / _zoom)
                         End If
                         lp.X = np.X
                     End If
@@ -398,9 +400,9 @@ Public Class ctlCampaignerMapControl
                         End If
                         If _offsetY < 0 Then _offsetY = 0
                         ' Keeps the bottom edge in view: the largest offset is map height minus
-                        ' box height, e.g. 1000 - 340 = 660.
-                        If picAcutalMap.Height + _offsetY > _fmp.Height Then
-                            _offsetY = _fmp.Height - picAcutalMap.Height
+                        ' box height divided by zoom, e.g. 1000 - 340 / 1 = 660.
+                        If picAcutalMap.Height / _zoom + _offsetY > _fmp.Height Then
+                            _offsetY = CInt(_fmp.Height - picAcutalMap.Height / _zoom)
                         End If
 
                         lp.Y = np.Y
@@ -410,7 +412,9 @@ Public Class ctlCampaignerMapControl
                 End If
                 ' Scrolling only moves the source rectangle, so the bitmap is re-rendered without
                 ' being redrawn.
-                Call RenderToDisplay(picAcutalMap.CreateGraphics)
+                Dim dragGraphics As Graphics = picAcutalMap.CreateGraphics
+                Call RenderToDisplay(dragGraphics)
+                dragGraphics.Dispose()
             End If
         End If
         ' Runs on every move, with or without Shift, so the terrain label tracks the pointer in
@@ -469,7 +473,7 @@ Public Class ctlCampaignerMapControl
             Call SelectChit(bestFit, pnt)
 
         Catch ex As Exception
-
+            Call HandleException(c_MODULE, ex)
         End Try
 
     End Function
@@ -798,8 +802,8 @@ Public Class ctlCampaignerMapControl
         _offsetX = 0
         _offsetY = 0
         ' The zoom comes from the designer Tag strings ("1.5" to "0.75"), converted using the
-        ' current culture. The offsets are reset so the view starts at the top-left.
-        _zoom = CType(sender.tag, Single)
+        ' invariant culture. The offsets are reset so the view starts at the top-left.
+        _zoom = Single.Parse(CStr(sender.tag), System.Globalization.CultureInfo.InvariantCulture)
         Call RedrawAndRender()
     End Sub
 
@@ -944,6 +948,7 @@ Public Class ctlCampaignerMapControl
                 Dim msgr As New frmIgnorableMessage
                 Call msgr.ShowDialog()
                 If msgr.IgnoreMessage Then _cmp.selectedPlayer.IgnoreRepositionMessage = True
+                msgr.Dispose()
             End If
 
             ' The next left click on the map moves the selected chit there (see Reposition); a
