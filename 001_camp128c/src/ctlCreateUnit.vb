@@ -159,11 +159,17 @@ Public Class ctlCreateUnit
         Dim rect As New RectangleF(1, 1, picSize.Width * strength - 6, 14)
         Dim img As Image = New Bitmap(target.Width, target.Height)
         Dim g As Graphics = Graphics.FromImage(img)
-        Dim brush As New Drawing2D.LinearGradientBrush(rect, Color.Red, Color.Green, LinearGradientMode.Horizontal)
-
-        g.FillRectangle(brush, rect)
-        g.DrawString(text, Me.Font, New SolidBrush(Color.Yellow), 2, 2)
+        If rect.Width > 0 Then
+            Dim brush As New Drawing2D.LinearGradientBrush(rect, Color.Red, Color.Green, LinearGradientMode.Horizontal)
+            g.FillRectangle(brush, rect)
+            brush.Dispose()
+        End If
+        Dim textBrush As New SolidBrush(Color.Yellow)
+        g.DrawString(text, Me.Font, textBrush, 2, 2)
+        textBrush.Dispose()
+        Dim oldImage As Image = target.Image
         target.Image = img
+        If oldImage IsNot Nothing Then oldImage.Dispose()
         g.Dispose()
 
     End Sub
@@ -179,7 +185,7 @@ Public Class ctlCreateUnit
         If txtCreatedUnitName.Text.Length > 0 Then
             ptrUnit.Name = txtCreatedUnitName.Text
         End If
-        If tvwElements.Nodes.Item(0) Is Nothing Then
+        If tvwElements.Nodes.Count = 0 Then
         Else
             tvwElements.Nodes.Item(0).Text = txtCreatedUnitName.Text
         End If
@@ -200,18 +206,21 @@ Public Class ctlCreateUnit
     End Sub
     Private Sub SetNewIcon(ByRef pic As PictureBox)
         Try
-            Dim dlgfile As OpenFileDialog = New OpenFileDialog
-            dlgfile.Filter = "Picture Files | *.bmp; *.jpg"
+            Using dlgfile As OpenFileDialog = New OpenFileDialog
+                dlgfile.Filter = "Picture Files | *.bmp; *.jpg"
 
-            dlgfile.ShowDialog()
+                dlgfile.ShowDialog()
 
-            ' The file goes into Image, which is drawn over the BackgroundImage that ShowIcons
-            ' sets.
-            pic.Image = Bitmap.FromFile(dlgfile.FileName)
-            If ptrUnit Is Nothing = False Then
-                ' Whichever picture was clicked, the unit's icon is read from picOwner.
-                ptrUnit.icon = picOwner.Image
-            End If
+                ' The file goes into Image, which is drawn over the BackgroundImage that ShowIcons
+                ' sets.
+                Using src As Image = Bitmap.FromFile(dlgfile.FileName)
+                    pic.Image = New Bitmap(src)
+                End Using
+                If ptrUnit Is Nothing = False Then
+                    ' Whichever picture was clicked, the unit's icon is read from picOwner.
+                    ptrUnit.icon = picOwner.Image
+                End If
+            End Using
         Catch ex As Exception
             'obviously no file was selected.... forget it
         End Try
