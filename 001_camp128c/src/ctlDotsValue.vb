@@ -14,10 +14,9 @@ Public Class ctlDotsValue
     End Sub
 
     ''' <summary>
-    ''' This holds sixteen entries (0 to 15) for fifteen panels. Entry 15 has no panel, so
-    ''' ColorDamnedDot ignores it, but DotCount still counts it.
+    ''' This holds fifteen entries (0 to 14), one for each of the fifteen panels.
     ''' </summary>
-    Private Dots(15) As Boolean
+    Private Dots(14) As Boolean
     Private m_startValue As Integer = 5
     Private m_dotValue As Integer = 1
 
