@@ -71,7 +71,11 @@ Public Class ctlMessageCenter
 
     Private Sub btnCompose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCompose.Click
         Dim frmComposeMessage As New frmComposeMessage(ptrCurrentGame)
-        frmComposeMessage.ShowDialog()
+        Try
+            frmComposeMessage.ShowDialog()
+        Finally
+            frmComposeMessage.Dispose()
+        End Try
 
     End Sub
 
