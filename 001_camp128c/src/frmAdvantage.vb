@@ -84,15 +84,15 @@ Public Class frmAdvantage
                     cboExpiry.SelectedIndex = 3
 
                     Dim c As BattleExpiringContract = ptrAdv.contract
-                    optWin.Checked = True
+                    optWin.Checked = Not c.expiresAfterLoss
+                    optLose.Checked = c.expiresAfterLoss
                     Exit Sub
                 Case Else
                     cboExpiry.SelectedIndex = 0
             End Select
         Catch ex As Exception
-                ' Any failure above leaves this text in the name box, and OK would then save it as
-                ' the name.
-                txtName.Text = "Error getting advantage"
+                ' Any failure above is reported, and the name box keeps the loaded name.
+                HandleException("frmAdvantage", ex)
         End Try
     End Sub
 
