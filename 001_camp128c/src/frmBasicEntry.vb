@@ -2,10 +2,10 @@ Imports System.Text.RegularExpressions
 
 Public Class frmBasicEntry
 
-    Private m_Cancelled As Boolean
+    Private m_Cancelled As Boolean = True
 
     Private m_Data As String
-    Private m_pattern As String
+    Private m_pattern As String = ""
 
     Private Reg As Regex
     Sub New()
