@@ -18,6 +18,7 @@ Public Class frmSelectOOB
 		ptrGame = game
 		ptrDepZone = DepZone
 		_moveTypes = moveTypes
+		_actionCancelled = True
 		ListOOB()
 		ListPVs()
 		btnDeploy.Enabled = emptyParent
@@ -65,6 +66,11 @@ Public Class frmSelectOOB
             If tvwOOB.SelectedNode Is Nothing Then Exit Sub
 
 			Dim bg As BattlegroupChit = CType(CType(tvwOOB.SelectedNode, CampaignerItemTreeNode).Item, BattlegroupChit)
+			bg.calculateProperties()
+			' movementClassID indexes moveTypes directly, so the array needs an entry for every
+			' class ID. An out-of-range ID is caught below.
+			Dim mType As String = _moveTypes(bg.movementClassID)
+
 			Dim cm As ChitMember
 			lstUnits.Items.Clear()
 
@@ -72,14 +78,11 @@ Public Class frmSelectOOB
 				lstUnits.Items.Add(cm.Name)
 			Next
 
-			bg.calculateProperties()
 			picBG.BackgroundImage = bg.icon
 
 			lblPointValue.Text = bg.SuggestedPointValue()
 			lblMoveSpeed.Text = bg.movementSpeed
-			' movementClassID indexes moveTypes directly, so the array needs an entry for every
-			' class ID. An out-of-range ID is caught below.
-			lblMType.Text = _moveTypes(bg.movementClassID)
+			lblMType.Text = mType
 
 			' Set last, so if any step above throws, the previously selected group is kept.
 			_selectedBG = bg
