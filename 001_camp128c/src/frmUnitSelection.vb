@@ -92,12 +92,19 @@ Public Class frmUnitSelection
         Dim rect As RectangleF = New RectangleF(1, 1, (Me.picSize.Width * strength) - 6, 14)
         Dim img As Image = New Bitmap(target.Width, target.Height)
         Dim g As Graphics = Graphics.FromImage(img)
-        Dim linGrBrush As New Drawing2D.LinearGradientBrush(rect, Color.Red, Color.Green, Drawing2D.LinearGradientMode.Horizontal)
-        g.FillRectangle(linGrBrush, rect)
+        If rect.Width > 0 Then
+            Using linGrBrush As New Drawing2D.LinearGradientBrush(rect, Color.Red, Color.Green, Drawing2D.LinearGradientMode.Horizontal)
+                g.FillRectangle(linGrBrush, rect)
+            End Using
+        End If
 
-        g.DrawString(text, Me.Font, New SolidBrush(Color.Yellow), 2, 2)
+        Using textBrush As New SolidBrush(Color.Yellow)
+            g.DrawString(text, Me.Font, textBrush, 2, 2)
+        End Using
 
+        Dim oldImg As Image = target.Image
         target.Image = img
+        If oldImg IsNot Nothing Then oldImg.Dispose()
         g.Dispose()
 
     End Sub
