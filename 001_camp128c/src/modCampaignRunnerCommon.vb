@@ -164,11 +164,15 @@ Module modCampaignRunnerCommon
       If enemy Then
         ' The enemy colour overrides the status colour, but the halving for other statuses still
         ' applies. The fill alpha of 100 leaves the map visible underneath.
-        gr.DrawEllipse(New Pen(Color.FromArgb(255, 255, 75, 75)), pnt.X, pnt.Y, radius, radius)
-        gr.FillEllipse(New SolidBrush(Color.FromArgb(100, 255, 75, 75)), pnt.X, pnt.Y, radius, radius)
+        Using zocPen As New Pen(Color.FromArgb(255, 255, 75, 75)), zocBrush As New SolidBrush(Color.FromArgb(100, 255, 75, 75))
+          gr.DrawEllipse(zocPen, pnt.X, pnt.Y, radius, radius)
+          gr.FillEllipse(zocBrush, pnt.X, pnt.Y, radius, radius)
+        End Using
       Else
-        gr.DrawEllipse(New Pen(Color.FromArgb(255, CInt(RGB(0)), CInt(RGB(1)), CInt(RGB(2)))), pnt.X, pnt.Y, radius, radius)
-        gr.FillEllipse(New SolidBrush(Color.FromArgb(100, CInt(RGB(0)), CInt(RGB(1)), CInt(RGB(2)))), pnt.X, pnt.Y, radius, radius)
+        Using zocPen As New Pen(Color.FromArgb(255, CInt(RGB(0)), CInt(RGB(1)), CInt(RGB(2)))), zocBrush As New SolidBrush(Color.FromArgb(100, CInt(RGB(0)), CInt(RGB(1)), CInt(RGB(2))))
+          gr.DrawEllipse(zocPen, pnt.X, pnt.Y, radius, radius)
+          gr.FillEllipse(zocBrush, pnt.X, pnt.Y, radius, radius)
+        End Using
       End If
     Catch ex As Exception
       HandleException(c_Module, ex)
@@ -186,6 +190,8 @@ Module modCampaignRunnerCommon
     gr.DrawEllipse(outterPen, pnt.X, pnt.Y, radius, radius)
     gr.DrawEllipse(innerPen, pnt.X + 1, pnt.Y + 1, radius - 2, radius - 2)
     gr.DrawEllipse(outterPen, pnt.X + 2, pnt.Y + 2, radius - 4, radius - 4)
+    outterPen.Dispose()
+    innerPen.Dispose()
   End Sub
   Sub DrawFilledRectangle(ByVal gr As Graphics, ByVal x As Single, ByVal y As Single, ByVal width As Single, ByVal height As Single)
     gr.FillRectangle(System.Drawing.Brushes.Blue, x, y, width, height)
@@ -345,6 +351,7 @@ Module modCampaignRunnerCommon
   Sub ManageElements(ByRef SelectedChit As ChitMember, ByRef ptrGameData As CampaignerGameData)
     Dim f As New frmElementManager(ptrGameData, SelectedChit, False)
     f.ShowDialog()
+    f.Dispose()
   End Sub
   Sub RenameChit(ByRef SelectedChit As ChitMember)
   End Sub
@@ -383,6 +390,7 @@ Module modCampaignRunnerCommon
     Catch ex As Exception
       HandleException(c_Module, ex)
     End Try
+    f.Dispose()
   End Sub
   Sub ChangeMovementValue(ByRef SelectedChit As ChitMember)
   End Sub
@@ -397,6 +405,7 @@ Module modCampaignRunnerCommon
     If Not f.Cancelled Then
       SelectedChit.CurrentPV = CSng(f.Value)
     End If
+    f.Dispose()
 
   End Sub
 
