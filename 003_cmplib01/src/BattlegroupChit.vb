@@ -450,6 +450,7 @@ Imports System.Drawing
             Next
             ' Two or more distinct classes mark the group as mixed with class ID 8. A single class
             ' is used as is, and none gives 0.
+            Me._mixedMovementClass = False
             If mylist.Count > 1 Then
                 Me._mixedMovementClass = True
                 Me._movementClassID = 8
@@ -548,6 +549,7 @@ Imports System.Drawing
                         has_ZOC = True
                     End If
                     If mytype.LOS > maxLOS Then
+                        LOS_Area_Added = CInt(LOS_Area_Added + Math.PI * (maxLOS * maxLOS) * 0.05)
                         maxLOS = mytype.LOS
                     Else
                         ' A unit that does not raise the maximum LOS adds 5% of its sight circle's
@@ -568,6 +570,7 @@ Imports System.Drawing
                         has_ZOC = True
                     End If
                     If mymem.LOS > maxLOS Then
+                        LOS_Area_Added = CInt(LOS_Area_Added + Math.PI * (maxLOS * maxLOS) * 0.05)
                         maxLOS = mymem.LOS
                     Else
                         LOS_Area_Added = CInt(LOS_Area_Added + Math.PI * (mymem.LOS * mymem.LOS) * 0.05)
