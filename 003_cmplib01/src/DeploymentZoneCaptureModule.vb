@@ -74,9 +74,11 @@ Public Module deploymentZoneCaptureModule
             isWithin = False
             ' Any exception is reported and the chit counts as outside the zone.
             myregion = New Region(dp.BoundaryGraphicsPath)
-            If myregion.IsVisible(chit.PreciseLocation.X, chit.PreciseLocation.Y) Then
-                isWithin = True
-            End If
+            Using myregion
+                If myregion.IsVisible(chit.PreciseLocation.X, chit.PreciseLocation.Y) Then
+                    isWithin = True
+                End If
+            End Using
 
             Return (isWithin)
         Catch ex As Exception
