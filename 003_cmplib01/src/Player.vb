@@ -84,9 +84,9 @@
 
     Public Sub New()
         MyBase.New()
-        ' The seed is the clock's current second, 0 to 59. Players created within the same second
-        ' get the same first random value and so the same PlayerID.
-        Dim rnd As New Random(Date.Now.Second And Integer.MaxValue)
+        ' The seed comes from a new Guid, so players created within the same second
+        ' get different first random values and so different PlayerIDs.
+        Dim rnd As New Random(Guid.NewGuid().GetHashCode())
         mCID += 1
         m_PlayerID = rnd.Next
     End Sub
