@@ -637,7 +637,6 @@ End Class
         ' Each entry is read as a RuleType, so an entry of another type throws
         ' InvalidCastException.
         For Each r As RuleType In mvarObjectiveRules
-            newnode.Nodes.Add("junk")
             newnode.Nodes.Add(r.RuleName)
         Next
         myreturn.Add(newnode)
