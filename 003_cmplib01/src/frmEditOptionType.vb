@@ -29,11 +29,15 @@ Partial Public Class frmEditOptionType
             MessageBox.Show("There are no Element Classes defined. " & _
                             "You must have at least one Element Class defined.", _
                             "No Element Classes")
-            ' This runs before the form is shown, and the lists below are still filled.
+            ' This runs before the form is shown, so the form closes itself on load.
             Me.Hide()
         End If
 
         ListProperties()
+    End Sub
+
+    Private Sub frmEditOptionType_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If ptrElementClasses IsNot Nothing AndAlso ptrElementClasses.Count = 0 Then Me.Close()
     End Sub
 
 
@@ -74,11 +78,11 @@ Partial Public Class frmEditOptionType
                 Exit Sub
             End If
 
+            ' A non-numeric cost throws here, before anything is written to the item.
+            Dim intPointCost As Integer = CType(txtOptionPointValue.Text, Integer)
             ptrNewItem.ElementClassName = cboElementTypeClass.Text
             ptrNewItem.ElementOptionTypeName = txtOptionTypeName.Text
-            ' A non-numeric cost throws here; by then the class and name above are already written
-            ' to the item.
-            ptrNewItem.ElementPointCost = CType(txtOptionPointValue.Text, Integer)
+            ptrNewItem.ElementPointCost = intPointCost
 
         Catch ex As Exception
             MessageBox.Show("Choose a numerical point value for this option.", "Enter Numerical Value", MessageBoxButtons.OK)
