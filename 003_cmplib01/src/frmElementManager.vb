@@ -103,6 +103,7 @@ Public Class frmElementManager
             EC.ElementClassName = "New Element Class"
             Dim frmAEC As New frmAddElementClass(EC)
             frmAEC.ShowDialog()
+            frmAEC.Dispose()
             ' The dialog edits EC in place, and the class is added once the dialog closes.
             ptrCGD.ElementMan.DefinedElementClasses.Add(EC)
         Catch ex As Exception
@@ -136,6 +137,7 @@ Public Class frmElementManager
                 ' and the old name is needed to find references to it afterwards.
                 Dim OriginalName As String = EC.ElementClassName
                 frmAEC.ShowDialog()
+                frmAEC.Dispose()
                 ' Types and options point to their class only through the ElementClassName string,
                 ' so a rename must be copied to every entry that still holds the exact old name,
                 ' or they would drop out of the class filter.
@@ -219,6 +221,7 @@ Public Class frmElementManager
             ET.ElementTypeName = "New Element Type"
             Dim frmET As New frmAddElementType(ET, ptrCGD.ElementMan.DefinedElementClasses)
             frmET.ShowDialog()
+            frmET.Dispose()
             ptrCGD.ElementMan.DefinedElementTypes.Add(ET)
             ListTypes(cboElementClass.Text)
         Catch ex As Exception
@@ -232,6 +235,7 @@ Public Class frmElementManager
                 Dim ET As ElementType = CType(lstElementTypes.SelectedItem, ElementType)
                 Dim frmET As New frmAddElementType(ET, ptrCGD.ElementMan.DefinedElementClasses)
                 frmET.ShowDialog()
+                frmET.Dispose()
                 ListTypes(cboElementClass.Text)
             End If
         Catch ex As Exception
@@ -268,6 +272,7 @@ Public Class frmElementManager
             EO.ElementPointCost = 0
             Dim frmOT As New frmEditOptionType(EO, ptrCGD.ElementMan.DefinedElementClasses)
             frmOT.ShowDialog()
+            frmOT.Dispose()
             ptrCGD.ElementMan.DefinedElementOptions.Add(EO)
             ListTypes(cboElementClass.Text)
         Catch ex As Exception
@@ -281,6 +286,7 @@ Public Class frmElementManager
                 Dim EO As ElementOptionType = CType(lstOptionTypes.SelectedItem, ElementOptionType)
                 Dim frmOT As New frmEditOptionType(EO, ptrCGD.ElementMan.DefinedElementClasses)
                 frmOT.ShowDialog()
+                frmOT.Dispose()
                 ListTypes(cboElementClass.Text)
             End If
         Catch ex As Exception
