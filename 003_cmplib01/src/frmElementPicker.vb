@@ -135,6 +135,8 @@ Public Class frmElementPicker
             newEle.ElementTypeName = elTypo.ElementTypeName
             newEle.ElementBaseCost = elTypo.ElementPointValue
 
+            ApplyOptionsToElement(newEle)
+
             ' Each add appends a new entry, so adding a type already present gives a second row
             ' instead of raising the existing count.
             ptrChitmem.elements.Add(newEle)
