@@ -16,8 +16,8 @@ Module modUnexpectedExceptionHandler
                 = AppDomain.CurrentDomain.BaseDirectory & "CBuilder.log"
 
     ''' <summary>
-    ''' The log entry is appended first, then a modal box is shown. The Try has no Catch, so an
-    ''' error raised here propagates to the caller.
+    ''' The log entry is appended first, then a modal box is shown. A log file that cannot be
+    ''' written is skipped, and the box still appears.
     ''' </summary>
     Friend Sub HandleException(strModule As String, e As System.Exception)
         Try
@@ -30,20 +30,25 @@ Module modUnexpectedExceptionHandler
                        "Module: " & strModule & vbCrLf & _
                        "Method: " & e.TargetSite.Name & vbCrLf
 
-            ' Minor and revision are joined without a separator, and the build number is left out.
-            ' For example, version 1.2 revision 34 gives "Version 1.20034".
+            ' The revision is padded to four digits after a dot. For example, version 1.2
+            ' revision 34 gives "Version 1.2.0034".
             Dim Vr As Version = Assembly.GetExecutingAssembly().GetName().Version
             'The title will be the version of the assembly.
-            strTitle = "Unexpected Exception. Version " & Vr.Major & "." & Vr.Minor & Format(Vr.Revision, "0000")
+            strTitle = "Unexpected Exception. Version " & Vr.Major & "." & Vr.Minor & "." & Format(Vr.Revision, "0000")
             Vr = Nothing
 
             'Write the log file.
-         Dim sw As New StreamWriter(g_ExceptionLogFileName, True)
          ' Only the log file gets the stack trace; the message box shows the shorter text.
          Dim logMessage As String = strMessage & "Stack: " & e.StackTrace & vbCrLf
-            sw.WriteLine(logMessage)
-            sw.Flush()
-            sw.Close()
+            Try
+                Using sw As New StreamWriter(g_ExceptionLogFileName, True)
+                    sw.WriteLine(logMessage)
+                    sw.Flush()
+                    sw.Close()
+                End Using
+            Catch exLog As IOException
+            Catch exLog As UnauthorizedAccessException
+            End Try
 
             'Show the user the message.
             MessageBox.Show(strMessage, strTitle, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
