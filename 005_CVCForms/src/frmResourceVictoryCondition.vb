@@ -6,7 +6,7 @@ Public Class frmResourceVictoryCondition
 
     Private ptrResourceVC As ResourceVictoryCondition
     Private ptrGameData As CampaignerGameData
-    Private m_Cancelled As Boolean = False
+    Private m_Cancelled As Boolean = True
 
     Public Sub New()
         MyBase.New()
@@ -101,16 +101,16 @@ Public Class frmResourceVictoryCondition
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
         If SaveProperties() = True Then
+            m_Cancelled = False
             Me.Close()
-        Else
-            ' False also comes from a caught exception, whose message HandleException has already
-            ' shown.
+        ElseIf cboResourceType.SelectedItem Is Nothing Then
+            ' A False with a resource selected comes from a caught exception, already shown.
             MessageBox.Show("You must select a resource for this objective.", "Select Resource", MessageBoxButtons.OK)
         End If
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
-        ' Only this button sets the flag; OK leaves it False.
+        ' The flag starts True; only a successful OK clears it.
         m_Cancelled = True
         Me.Close()
     End Sub
