@@ -13,8 +13,7 @@ Module modUnexpectedExceptionHandler
         Dim strMessage As String
         Dim strTitle As String
 
-        ' With no Catch, a failure here, such as an unwritable log file, reaches the caller and no
-        ' message box appears.
+        ' A log file that cannot be written is skipped, and the message box still appears.
         Try
             Dim ExceptionLogStream As StreamWriter
             Dim strExceptionText As String
@@ -27,21 +26,27 @@ Module modUnexpectedExceptionHandler
 
             myBuilderVersion = Assembly.GetExecutingAssembly().GetName().Version
 
-            ' Revision is padded after Minor with no dot, so 2.1 with revision 7 gives "2.10007".
-            strTitle = "Unexpected Exception. " & "Version " & myBuilderVersion.Major & "." & myBuilderVersion.Minor & Format(myBuilderVersion.Revision, "0000")
+            ' Revision is padded to four digits after a dot, so 2.1 with revision 7 gives "2.1.0007".
+            strTitle = "Unexpected Exception. " & "Version " & myBuilderVersion.Major & "." & myBuilderVersion.Minor & "." & Format(myBuilderVersion.Revision, "0000")
 
             myBuilderVersion = Nothing
-
-            ExceptionLogStream = New StreamWriter(g_ExceptionLogFileName, True)
 
             strExceptionText = strMessage & _
                                  "Stack: " & e.StackTrace() & vbCrLf
 
-            ExceptionLogStream.WriteLine(strExceptionText)
+            Try
+                ExceptionLogStream = New StreamWriter(g_ExceptionLogFileName, True)
 
-            ExceptionLogStream.Flush()
+                Using ExceptionLogStream
+                    ExceptionLogStream.WriteLine(strExceptionText)
 
-            ExceptionLogStream.Close()
+                    ExceptionLogStream.Flush()
+
+                    ExceptionLogStream.Close()
+                End Using
+            Catch exLog As IOException
+            Catch exLog As UnauthorizedAccessException
+            End Try
 
             ' The dialog leaves out the stack trace, which only the log holds.
             MessageBox.Show(strMessage, strTitle, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
