@@ -145,7 +145,7 @@ Public Class CBuilder
                 If e.Button.Pushed = True Then
                     Me.SelectionMode = SelectMode.SelectDeployment
                 Else
-                    Me.SelectionMode = SelectMode.SelectDeployment
+                    Me.SelectionMode = SelectMode.NoAction
                 End If
             Case "btnboundary"
                 If e.Button.Pushed = True Then
@@ -1045,6 +1045,7 @@ Public Class CBuilder
                 Me.tlbMain.Buttons.Item(11).Enabled = False
                 Me.tlbMain.Buttons.Item(7).Enabled = False
                 Me.tlbMain.Buttons.Item(8).Enabled = False
+                Me.tlbMain.Buttons.Item(13).Enabled = False
                 Me.tlbMain.Buttons.Item(15).Enabled = False
             End If
         End Set
