@@ -56,18 +56,18 @@ End Property
 Public Sub Save(ByVal path As String)
     Try
         Try
-            Dim s As New System.IO.FileStream(path, System.IO.FileMode.CreateNew _
+            Using s As New System.IO.FileStream(path, System.IO.FileMode.CreateNew _
              , System.IO.FileAccess.ReadWrite, FileShare.ReadWrite)
-            Dim b As New BinaryFormatter
-            b.Serialize(s, Me)
-            s.Close()
+                Dim b As New BinaryFormatter
+                b.Serialize(s, Me)
+            End Using
         Catch IOe As System.IO.IOException ' file already exists
             Kill(path)
-            Dim s As New System.IO.FileStream(path, System.IO.FileMode.CreateNew _
+            Using s As New System.IO.FileStream(path, System.IO.FileMode.CreateNew _
                    , System.IO.FileAccess.ReadWrite, FileShare.ReadWrite)
-            Dim b As New BinaryFormatter
-            b.Serialize(s, Me)
-            s.Close()
+                Dim b As New BinaryFormatter
+                b.Serialize(s, Me)
+            End Using
 
         Catch ex As Exception
             Throw ex
@@ -81,7 +81,7 @@ Public Sub Save(ByVal path As String)
 End Sub
 Public Function Load(ByVal path As String) As CampaignerTemplate
     Dim s As New System.IO.FileStream(path, System.IO.FileMode.Open _
-        , System.IO.FileAccess.ReadWrite, System.IO.FileShare.ReadWrite)
+        , System.IO.FileAccess.Read, System.IO.FileShare.ReadWrite)
     Dim b As New BinaryFormatter
     Dim c As New CampaignerTemplate
 
