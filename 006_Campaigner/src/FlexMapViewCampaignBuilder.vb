@@ -265,11 +265,14 @@ Public Class FlexMapViewCampaignBuilder
                 g.FillPath(ltextbrush, myPath)
                 g.SmoothingMode = SmoothingMode.Default
                 ltextbrush.Dispose()
+                myPath.Dispose()
 
             Next
         Catch ex As Exception
             HandleException(c_Module, ex)
         End Try
+        lfont.Dispose()
+        lbrush.Dispose()
     End Sub
 
 
@@ -317,10 +320,13 @@ Public Class FlexMapViewCampaignBuilder
                     Dim p2 As New Pen(Color.Yellow, bndry.BoundaryWidth + 2)
                     p2.DashStyle = DashStyle.Solid
                     g.DrawPath(p2, path)
+                    p2.Dispose()
                     g.DrawPath(p, path)
                 Else
                     g.DrawPath(p, path)
                 End If
+                p.Dispose()
+                path.Dispose()
             Next
         Catch ex As Exception
             HandleException(c_Module, ex)
@@ -385,11 +391,16 @@ Public Class FlexMapViewCampaignBuilder
                 Else
                     g.DrawPath(Pens.Black, path)
                 End If
+                path.Dispose()
 
             Next
         Catch ex As Exception
             HandleException(c_Module, ex)
         End Try
+        beigebrush.Dispose()
+        blackbrush.Dispose()
+        redbrown.Dispose()
+        redgreenS.Dispose()
 
     End Sub
 
