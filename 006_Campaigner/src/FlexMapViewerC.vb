@@ -70,10 +70,8 @@ Public Class FlexMapViewerC
         Dim e2 As MouseEventArgs
 
         Dim lastPt As New Point
-        Dim zoomFact As Single
-        If m_ZoomFactor = 1 Then zoomFact = m_ZoomFactor Else zoomFact = 0
-        lastPt.X = e.X - Me.OffSetX + (e.X - Me.OffSetX) * zoomFact
-        lastPt.Y = e.Y - Me.OffSetY + (e.Y - Me.OffSetY) * zoomFact
+        lastPt.X = e.X - Me.OffSetX
+        lastPt.Y = e.Y - Me.OffSetY
         e2 = New MouseEventArgs(e.Button, e.Clicks, lastPt.X, lastPt.Y, e.Delta)
         RaiseEvent DisplayClick(sender, e2)
     End Sub
@@ -120,14 +118,12 @@ Public Class FlexMapViewerC
             Me.CheckExtents()
 
         End If
-        Dim zoomFact As Single
-        If m_ZoomFactor = 1 Then zoomFact = m_ZoomFactor Else zoomFact = 0
         lastPt.X = e.X
         lastPt.Y = e.Y
 
         Dim lastPt2 As Point
-        lastPt2.X = e.X - Me.OffSetX + (e.X - Me.OffSetX) * zoomFact
-        lastPt2.Y = e.Y - Me.OffSetY + (e.Y - Me.OffSetY) * zoomFact
+        lastPt2.X = e.X - Me.OffSetX
+        lastPt2.Y = e.Y - Me.OffSetY
         ' Button, Clicks and Delta pass through unchanged, and only X and Y are shifted by the
         ' current offset. The MouseUp and MouseDown handlers use the same shift.
         e2 = New MouseEventArgs(e.Button, e.Clicks, lastPt2.X, lastPt2.Y, e.Delta)
@@ -148,10 +144,8 @@ Public Class FlexMapViewerC
         Dim e2 As MouseEventArgs
 
         Dim lastPt As New Point
-        Dim zoomFact As Single
-        If m_ZoomFactor = 1 Then zoomFact = m_ZoomFactor Else zoomFact = 0
-        lastPt.X = e.X - Me.OffSetX + (e.X - Me.OffSetX) * zoomFact
-        lastPt.Y = e.Y - Me.OffSetY + (e.Y - Me.OffSetY) * zoomFact
+        lastPt.X = e.X - Me.OffSetX
+        lastPt.Y = e.Y - Me.OffSetY
         e2 = New MouseEventArgs(e.Button, e.Clicks, lastPt.X, lastPt.Y, e.Delta)
         RaiseEvent DisplayMouseDown(e2)
     End Sub
@@ -185,7 +179,9 @@ Public Class FlexMapViewerC
             Me.DrawLabels(g)
             Me.DrawScale(g)
             Me.DrawRoads(g)
-            Me.picDisplay.BackgroundImage = Image.FromFile("C:\t.bmp")
+            Dim oldBackground As Image = Me.picDisplay.BackgroundImage
+            Me.picDisplay.BackgroundImage = New Bitmap(bmp)
+            If Not oldBackground Is Nothing Then oldBackground.Dispose()
             ' Only the unshifted bitmap is stored here. SetPosition builds the shown image from
             ' it, so RedrawMap is the call that updates the view.
             Me.m_BMP = bmp
@@ -304,6 +300,7 @@ Public Class FlexMapViewerC
         Catch ex As Exception
             HandleException(c_Module, ex)
         End Try
+        f.Dispose()
 
     End Sub
     Public Overridable Sub DrawBridges(ByVal g As Graphics)
@@ -489,7 +486,9 @@ Public Class FlexMapViewerC
 
     Friend Sub DrawSimpleLine(ByVal fromPt As PointF, ByVal toPt As PointF, _
         ByVal lineColor As Color, ByVal width As Integer)
-        DrawSimpleLine(Me.picDisplay.CreateGraphics(), fromPt, toPt, lineColor, width)
+        Dim g As Graphics = Me.picDisplay.CreateGraphics()
+        DrawSimpleLine(g, fromPt, toPt, lineColor, width)
+        g.Dispose()
     End Sub
     Friend Sub DrawSimpleLine(ByVal g As Graphics, ByVal fromPt As PointF, _
            ByVal toPt As PointF, ByVal lineColor As Color, ByVal width As Integer)
@@ -501,6 +500,7 @@ Public Class FlexMapViewerC
             ' picDisplay erases it.
             g.TranslateTransform(Me.OffSetX, Me.OffSetY)
             g.DrawLine(p, fromPt.X, fromPt.Y, toPt.X, toPt.Y)
+            p.Dispose()
         Catch ex As Exception
             HandleException(c_Module, ex)
         End Try
