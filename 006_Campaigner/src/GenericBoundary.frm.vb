@@ -1,7 +1,7 @@
 Option Strict On
 Option Explicit On 
 Public Class frmNewGenericBoundary
-    Private m_Cancelled As Boolean = False
+    Private m_Cancelled As Boolean = True
     Private ptrBoundary As cmplib01.GenericBoundary
     '--this is an empty constructor to keep the win form designer happy
     '--should not be used
@@ -43,6 +43,7 @@ Public Class frmNewGenericBoundary
         End Get
     End Property
     Private Sub btnOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOk.Click
+        m_Cancelled = False
         SaveProperties()
         ' Closing a modal form ends ShowDialog without disposing it, so the caller can check Cancelled.
         Me.Close()
@@ -75,8 +76,9 @@ Public Class frmNewGenericBoundary
     End Sub
 
     Private Sub btnFillColor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFillColor.Click
-        ' The dialog result is ignored, so cancelling still copies cdlFillColor.Color.
-        cdlFillColor.ShowDialog()
-        btnFillColor.BackColor = cdlFillColor.Color
+        ' Only an OK result copies cdlFillColor.Color.
+        If cdlFillColor.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            btnFillColor.BackColor = cdlFillColor.Color
+        End If
     End Sub
 End Class
