@@ -8,7 +8,7 @@ Public Class frmDeploymentZone
     Private ptrCGD As CampaignerGameData
     Private ptrDeploymentZone As DeploymentZone
 
-    Private m_CancelPressed As Boolean
+    Private m_CancelPressed As Boolean = True
 
     Public Sub New()
         MyBase.New()
@@ -70,7 +70,7 @@ Public Class frmDeploymentZone
         '          We need to be sure to catch any errors and not dump it
         '
         'INPUTS  : NONE
-        'RETURNS : False if the values failed validation, True otherwise
+        'RETURNS : False if the values failed validation or could not be applied, True otherwise
 
         Const c_sub As String = "UpdateProperties"
 
@@ -93,6 +93,7 @@ Public Class frmDeploymentZone
             End With
         Catch ex As Exception
             modUnexpectedExceptionHandler.HandleException(c_Module, ex)
+            Return False
         End Try
         Return True
     End Function
@@ -127,9 +128,11 @@ Public Class frmDeploymentZone
     End Property
 
     Private Sub btnOk_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOk.Click
-        m_CancelPressed = False
         ' A modal form is closed, not disposed, so the caller can still read CancelPressed afterwards.
-        If UpdateProperties() Then Me.Close()
+        If UpdateProperties() Then
+            m_CancelPressed = False
+            Me.Close()
+        End If
     End Sub
 
     Private Sub optCapturable_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles optCapturable.CheckedChanged
