@@ -19,6 +19,7 @@ Public Class frmOOBBG
         Call Populate()
         Call BuildPopup()
 
+        _actionCancelled = True
         Me.ShowDialog()
     End Sub
     Private Sub Populate()
@@ -126,6 +127,7 @@ Public Class frmOOBBG
             ' untouched.
             If picIcon.Image Is Nothing Then
                 MessageBox.Show("You must set an icon for the Battlegroup before closing this window.", "Select Icon")
+                _actionCancelled = True
                 Return
             End If
 
