@@ -47,7 +47,6 @@ Public Class frmPrerequisites
             ' that is CInt(97.67) = 98.
             Dim tmploc As New Point(CInt(picClient.Width / 3), 37)
             Dim listLoc As New Point(5, 25)
-            Dim g As Graphics = picClient.CreateGraphics
             'draw the item's rules
             HotPoints = New Collection
             drawLines = New Collection()
@@ -96,7 +95,6 @@ Public Class frmPrerequisites
         Try
             Dim tmploc As New Point(CInt(picClient.Width / 3), 25)
             Dim listLoc As New Point(5, 37)
-            Dim g As Graphics = picClient.CreateGraphics
             'draw the item's rules
             HotPoints = New Collection
             drawLines = New Collection()
@@ -260,7 +258,6 @@ Public Class frmPrerequisites
         Try
             Dim tmploc As New Point(CInt(picClient.Width / 3), 25)
             Dim listLoc As New Point(5, 37)
-            Dim g As Graphics = picClient.CreateGraphics
             'draw the item's resources
             'draw the objectives and units that use this rule
             HotPoints = New Collection
@@ -373,6 +370,7 @@ Public Class frmPrerequisites
             g.FillPath(b, p)
             g.SmoothingMode = Drawing2D.SmoothingMode.Default
             b.Dispose()
+            p.Dispose()
         Catch ex As Exception
             HandleException("frmPrerequisites.Draw", ex)
         End Try
@@ -406,7 +404,9 @@ Public Class frmPrerequisites
         For Each ln In drawLines
             ' The line runs from the dependent box to the selected item's box; its direction does
             ' not change how it looks.
-            g.DrawLine(New Pen(ln.lineColor), ln.endLocation, ln.startLocation)
+            Using linePen As New Pen(ln.lineColor)
+                g.DrawLine(linePen, ln.endLocation, ln.startLocation)
+            End Using
         Next
         Dim h As HotPoint
         For Each h In HotPoints
