@@ -11,19 +11,18 @@ Public Class frmResourceCostPicker
     Private Const c_Module As String = "frmResourceCostPicker"
 
     Private ptrCGD As CampaignerGameData
-    Private m_Cancelpressed As Boolean
+    Private m_Cancelpressed As Boolean = True
 
     Public Sub New()
         InitializeComponent()
     End Sub
 
     Private Sub PopulateResources()
-        ' With no types, the picker hides itself marked as cancelled, so the caller sees it as a
-        ' cancel.
+        ' With no types, the picker is marked as cancelled and closes itself on load, so the
+        ' caller sees it as a cancel.
         If ptrCGD.ResourceTypes_g.Count = 0 Then
             MessageBox.Show("There are no defined resource types. You must create some first.", "No Resources")
             m_Cancelpressed = True
-            Me.Close()
         Else
             ' The list holds the ResourceType objects themselves, which lets SelectedResourceType
             ' cast them back.
@@ -61,6 +60,10 @@ Public Class frmResourceCostPicker
             Return m_Cancelpressed
         End Get
     End Property
+
+    Private Sub frmResourceCostPicker_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If lstResourceTypes.Items.Count = 0 Then Me.Close()
+    End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         m_Cancelpressed = True
