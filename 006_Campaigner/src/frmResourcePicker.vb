@@ -81,7 +81,7 @@ Public Class frmResourcePicker
 
         Try
             ' CShort fails on non-numbers and on values outside -32768 to 32767, so "40000" stores
-            ' DEFAULT_ACCRUE, which is 1.
+            ' DEFAULT_ACCRUE, which is 1, and the dialog then warns and stays open.
             ptrItem.AccrueAmount = CShort(txtAccrueAmount.Text)
         Catch
             ptrItem.AccrueAmount = DEFAULT_ACCRUE
@@ -94,6 +94,11 @@ Public Class frmResourcePicker
             ptrItem.MaxAmount = DEFAULT_MAX
             wasError = True
         End Try
+
+        If wasError Then
+            MsgBox("The accrue amount and max amount must be whole numbers between -32768 and 32767.", MsgBoxStyle.Exclamation, "Invalid Amount")
+            Exit Sub
+        End If
 
         Try
             ' With no selection rt is Nothing, so the failure turns OK into a cancel, though the
