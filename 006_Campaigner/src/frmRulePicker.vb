@@ -90,11 +90,10 @@ Public Class frmRulePicker
         PopulateCoreRuleBox()
 
         ' This check comes before SelectedIndex is set to 0, which would throw on an empty list.
-        ' The caller sees CancelPressed as True.
+        ' The caller sees CancelPressed as True, and the form closes itself on load.
         If Me.ptrCGD.RuleTypes_g.Count = 0 Then
             mCancelPressed = True
             MsgBox("There are no defined rule types. You must define rule types before you assign them.", MsgBoxStyle.Information, "No Rule Types Defined")
-            Me.Close()
             Return
         End If
 
@@ -233,7 +232,7 @@ Public Class frmRulePicker
     Private ptrNewRuleType As cmplib01.ResourceConsumingRuleType
     Private ptrCGD As cmplib01.CampaignerGameData
     Private selectMode As Boolean = True
-    Private mCancelPressed As Boolean = False
+    Private mCancelPressed As Boolean = True
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
@@ -249,6 +248,10 @@ Public Class frmRulePicker
         ' Closing a modal form keeps it alive for the caller to read CancelPressed.
         Me.Close()
 
+    End Sub
+
+    Private Sub frmRulePicker_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If selectMode AndAlso Me.ptrCGD.RuleTypes_g.Count = 0 Then Me.Close()
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
@@ -303,6 +306,8 @@ Public Class frmRulePicker
                 Me.lstResources.Items.Add(rc)
 
             End If
+
+            frm.Dispose()
 
         Catch ex As Exception
 
