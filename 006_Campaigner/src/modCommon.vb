@@ -70,11 +70,15 @@ Module modCommon
         If enemy = True Then
             ' The outline is opaque, while the fill has alpha 100 so the map stays visible
             ' underneath.
-            gr.DrawEllipse(New Pen(Color.FromArgb(255, 255, 75, 75)), pnt.X, pnt.Y, radius, radius)
-            gr.FillEllipse(New SolidBrush(Color.FromArgb(100, 255, 75, 75)), pnt.X, pnt.Y, radius, radius)
+            Using zPen As New Pen(Color.FromArgb(255, 255, 75, 75)), zBrush As New SolidBrush(Color.FromArgb(100, 255, 75, 75))
+                gr.DrawEllipse(zPen, pnt.X, pnt.Y, radius, radius)
+                gr.FillEllipse(zBrush, pnt.X, pnt.Y, radius, radius)
+            End Using
         Else
-            gr.DrawEllipse(New Pen(Color.FromArgb(255, 75, 255, 75)), pnt.X, pnt.Y, radius, radius)
-            gr.FillEllipse(New SolidBrush(Color.FromArgb(100, 75, 255, 75)), pnt.X, pnt.Y, radius, radius)
+            Using zPen As New Pen(Color.FromArgb(255, 75, 255, 75)), zBrush As New SolidBrush(Color.FromArgb(100, 75, 255, 75))
+                gr.DrawEllipse(zPen, pnt.X, pnt.Y, radius, radius)
+                gr.FillEllipse(zBrush, pnt.X, pnt.Y, radius, radius)
+            End Using
         End If
 
     End Sub
@@ -101,6 +105,9 @@ Module modCommon
 
         'Draw Outter Line
         gr.DrawEllipse(aPen, pnt.X + 2, pnt.Y + 2, radius - 4, radius - 4)
+
+        aPen.Dispose()
+        bPen.Dispose()
 
     End Sub
 
