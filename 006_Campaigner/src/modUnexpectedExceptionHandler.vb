@@ -18,8 +18,8 @@ Module modUnexpectedExceptionHandler
     ''' gets raised in a method -- not only the outermost exception in a Catch block.</remarks>
     Friend Sub HandleException(ByVal strModule As String, ByVal e As Exception)
 
-        ' The Try has no Catch. A failure while building the message or writing the log propagates
-        ' to the caller, and no message box is shown.
+        ' A failure while building the message propagates to the caller. A log file that cannot
+        ' be written is skipped, and the message box still appears.
         Try
             ' TargetSite is Nothing for an exception that was never thrown, so e must come from a
             ' Catch.
@@ -31,24 +31,29 @@ Module modUnexpectedExceptionHandler
             Dim strMessageText As String
 
             Dim vrsn As Version = System.Reflection.Assembly.GetExecutingAssembly().GetName().Version()       '1-16-03, from MSDN connection
-            strHeader = "Unexpected Exception. Version " & vrsn.Major & "." & vrsn.Minor & Format(vrsn.Revision, "0000")
+            strHeader = "Unexpected Exception. Version " & vrsn.Major & "." & vrsn.Minor & "." & Format(vrsn.Revision, "0000")
             vrsn = Nothing
 
             Dim t As StreamWriter
-
-            'Create ( or open if one already exists ) log file for tracking error
-            t = New StreamWriter(g_ExceptionLogFileName, True)
 
             ' The log entry includes the stack trace, while the pop-up shows only msg.
             ' StreamWriter with append True creates the file if it is missing.
             strMessageText = msg & "Stack: " & e.StackTrace & vbNewLine
 
-            'Write the exception message & stack trace
-            t.WriteLine(strMessageText)
-            t.Flush()
+            Try
+                'Create ( or open if one already exists ) log file for tracking error
+                t = New StreamWriter(g_ExceptionLogFileName, True)
+                Using t
+                    'Write the exception message & stack trace
+                    t.WriteLine(strMessageText)
+                    t.Flush()
 
-            'close the file
-            t.Close()
+                    'close the file
+                    t.Close()
+                End Using
+            Catch exLog As IOException
+            Catch exLog As UnauthorizedAccessException
+            End Try
 
             MessageBox.Show(msg, strHeader, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
