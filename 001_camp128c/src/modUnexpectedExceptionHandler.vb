@@ -8,8 +8,8 @@ Module modUnexpectedExceptionHandler
   Public g_ExceptionLogFileName As String = System.AppDomain.CurrentDomain.BaseDirectory & "CBuilder.log"
   ''' <summary>
   ''' Appends the message, module, method and stack trace to a log file beside the executable, then
-  ''' shows the same text without the stack. The Try has only a Finally, so an exception thrown here
-  ''' propagates to the caller.
+  ''' shows the same text without the stack. A log file that cannot be written is skipped, and the
+  ''' message still appears.
   ''' </summary>
   Friend Sub HandleException(ByVal strModule As String, ByVal e As Exception)
     Try
@@ -30,12 +30,18 @@ Module modUnexpectedExceptionHandler
       VersionInfo = "Unexpected Exception. Version " & Version.Major & "." & Version.Minor & "." & Format(Version.Revision, "0000")
       Version = Nothing
       Title = VersionInfo
-      'log the exception
-      w = New StreamWriter(g_ExceptionLogFileName, True)
       EText = ExceptionString & "Stack: " & e.StackTrace & ControlChars.CrLf
-      w.WriteLine(EText)
-      w.Flush()
-      w.Close()
+      'log the exception
+      Try
+        w = New StreamWriter(g_ExceptionLogFileName, True)
+        Using w
+          w.WriteLine(EText)
+          w.Flush()
+          w.Close()
+        End Using
+      Catch exLog As IOException
+      Catch exLog As UnauthorizedAccessException
+      End Try
 
       'display message
       MessageBox.Show(ExceptionString, Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
