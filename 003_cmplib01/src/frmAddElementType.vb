@@ -23,8 +23,7 @@ Partial Public Class frmAddElementType
         ptrNewItem = NewItem
         ptrElementClasses = ElClasses
 
-        ' Construction continues after the message, so the list is still filled, holding only the
-        ' placeholder.
+        ' Construction continues after the message, and the form closes itself on load.
         If ptrElementClasses.Count = 0 Then
             'Note - cannot change focus here
             System.Windows.Forms.MessageBox.Show("There are no Element Classes defined. You must have at least one Element Class defined.", "No Element Classes")
@@ -32,6 +31,10 @@ Partial Public Class frmAddElementType
         End If
 
         ListProperties()
+    End Sub
+
+    Private Sub frmAddElementType_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If ptrElementClasses IsNot Nothing AndAlso ptrElementClasses.Count = 0 Then Me.Close()
     End Sub
 
     Private Sub ListProperties()
