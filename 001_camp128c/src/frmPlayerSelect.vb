@@ -16,7 +16,7 @@ Public Class frmPlayerSelect
     End Sub
 
     Private ptrCurrentGame As cmplib01.CampaignerGameData
-    Private m_Cancelled As Boolean = False
+    Private m_Cancelled As Boolean = True
 
 #Region "Player Select Constructor and Code"
     ''' <summary>
@@ -79,7 +79,7 @@ Public Class frmPlayerSelect
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' Cancelled stays False on this path.
+        m_Cancelled = False
         m_SelectedPlayer = Me.lstSelectPlayer.SelectedItem
         Me.Close()
     End Sub
