@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On
 
 Public Class frmDeployment
-    Private _deployCancelled As Boolean
+    Private _deployCancelled As Boolean = True
     Private ptrBaseBG As cmplib01.BattlegroupChit
     Private ptrGame As cmplib01.CampaignerGameData
     Private ptrdepZone As cmplib01.DeploymentZone
