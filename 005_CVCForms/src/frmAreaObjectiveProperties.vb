@@ -21,9 +21,9 @@ Public Class frmAreaObjectiveProperties
     Private ptrAreaObjectiveVC As AreaObjectiveVictoryCondition
     Private ptrChitDestructionVC As ChitDestructionVictoryCondition
     ''' <summary>
-    ''' Set only by Cancel, so it stays False when the form is hidden through OK.
+    ''' Starts True and only a successful OK clears it, so closing the window counts as Cancel.
     ''' </summary>
-    Private bCancelled As Boolean
+    Private bCancelled As Boolean = True
     Private ChitDestructionMode As Boolean = False
 
     Public Sub New()
@@ -185,6 +185,7 @@ Public Class frmAreaObjectiveProperties
             If SaveProperties() = True Then
                 ' Closed from ShowDialog, the form stays undisposed so the caller can still read
                 ' Cancelled and the form's state.
+                bCancelled = False
                 Me.Close()
             Else
                 If Not ChitDestructionMode Then
