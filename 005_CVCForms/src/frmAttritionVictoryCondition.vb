@@ -9,7 +9,7 @@ Public Class frmAttritionVictoryCondition
 
     Private ptrAttritVC As AttritionVictoryCondition
 
-    Private m_Cancelled As Boolean
+    Private m_Cancelled As Boolean = True
 
     Public Sub New()
         MyBase.New()
@@ -102,6 +102,7 @@ Public Class frmAttritionVictoryCondition
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         If SaveProperties() = True Then
+            m_Cancelled = False
             Me.Close()
         End If
     End Sub
@@ -123,8 +124,8 @@ Public Class frmAttritionVictoryCondition
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        ' Closing a modal form keeps it alive so the caller can still read Cancelled; OK
-        ' leaves it False.
+        ' Closing a modal form keeps it alive so the caller can still read Cancelled; only a
+        ' successful OK clears it.
         m_Cancelled = True
         Me.Close()
     End Sub
