@@ -5,7 +5,7 @@ Imports cmplib01
 #Region " frmAddNewResourceType "
 Public Class frmAddNewResourceType
 #Region " CLASS MEMBERS "
-    Private mvarCancelPressed As Boolean = False
+    Private mvarCancelPressed As Boolean = True
     Private ptrItem As ResourceType
     Private numericalCheck As System.Text.RegularExpressions.Regex
 #End Region
