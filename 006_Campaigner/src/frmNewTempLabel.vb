@@ -17,7 +17,7 @@ Public Class frmNewTempLabel
     End Sub
 
     'cancelled
-    Private m_Cancelled As Boolean = False
+    Private m_Cancelled As Boolean = True
     Private ptrMapLab As CampaignerLabel
 
     Public Sub New(ByRef mapL As CampaignerLabel)
