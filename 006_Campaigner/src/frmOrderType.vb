@@ -31,10 +31,10 @@ Public Class frmOrderType
     End Sub
 
     ''' <summary>
-    ''' Closing the window without either button leaves this at its last value, which is False on
+    ''' Closing the window without either button leaves this at its last value, which is True on
     ''' first use.
     ''' </summary>
-    Private mCancelPressed As Boolean = False
+    Private mCancelPressed As Boolean = True
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         mCancelPressed = True
