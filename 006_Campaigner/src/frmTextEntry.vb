@@ -1,18 +1,19 @@
 Public Class frmTextEntry
     ''' <summary>
-    ''' Only Cancel sets this and nothing here clears it, so it stays True if the instance is shown
-    ''' again.
+    ''' Starts True, so closing the window counts as Cancel; OK and Enter clear it.
     ''' </summary>
-    Private _cancelled As Boolean = False
+    Private _cancelled As Boolean = True
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' Closing a modal form keeps it alive so the caller can still read InputText.
+        Me._cancelled = False
         Me.Close()
     End Sub
 
     Private Sub txtInputText_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtInputText.KeyUp
-        ' Enter accepts like OK, leaving Cancelled as it was.
+        ' Enter accepts like OK.
         If (e.KeyCode = Keys.Enter) Then
+            Me._cancelled = False
             Me.Close()
         End If
     End Sub
