@@ -1,7 +1,7 @@
 Imports cmplib01
 Public Class frmNewAreaObjective
     Inherits System.Windows.Forms.Form
-    Dim m_Cancelled As Boolean = False
+    Dim m_Cancelled As Boolean = True
     Private ptrAO As cmplib01.AreaObjective
     Private ptrFacts As Factions
 
@@ -61,6 +61,7 @@ Public Class frmNewAreaObjective
 
     Private Sub btnOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOk.Click
         SaveProperties()
+        m_Cancelled = False
         ' Closing a modal form leaves it undisposed.
         Me.Close()
     End Sub
