@@ -128,4 +128,30 @@ Public Class GameDataTests
             IO.File.Delete(path)
         End Try
     End Sub
+    <Fact>
+    Public Sub GroupSightAndMovementClassFollowItsMembersInAnyOrder()
+        Dim near As New UnitType With {.LOS = 80, .MovementClassID = 1}
+        Dim far As New UnitType With {.LOS = 100, .MovementClassID = 2}
+        Dim groups = {({far, near}), ({near, far})}.Select(Function(types)
+                                                            Dim bg As New BattlegroupChit
+                                                            For Each t In types
+                                                                bg.members.add(New ChitUnitTypeMember With {.ptrUnitType = t})
+                                                            Next
+                                                            bg.calculateProperties()
+                                                            Return bg
+                                                        End Function).ToArray()
+        Assert.Equal(102, groups(0).LOS)
+        Assert.Equal(102, groups(1).LOS)
+        Assert.True(groups(1).mixedMovementClass)
+        groups(1).members.remove(groups(1).members.Item(0))
+        groups(1).calculateProperties()
+        Assert.False(groups(1).mixedMovementClass)
+        Assert.Equal(2, groups(1).movementClassID)
+    End Sub
+
+    <Fact>
+    Public Sub PlayersMadeTogetherHaveTheirOwnKeys()
+        Dim keys = Enumerable.Range(0, 20).Select(Function(i) New Player().Key()).ToArray()
+        Assert.Equal(keys.Length, keys.Distinct().Count())
+    End Sub
 End Class

@@ -35,7 +35,7 @@ Public Class RunnerTests
     <Fact>
     Public Sub MapControlDrawsTheInstallationWhereItStands()
         Using map As New ctlCampaignerMapControl
-            map.OpenFlexMapFromGame(Campaign())
+            Assert.True(map.OpenFlexMapFromGame(Campaign()))
             map.ShowMapOnly = False
             map.RedrawAndRender()
             Dim bmp = CType(map.MapBMP, Bitmap)
@@ -149,6 +149,16 @@ Public Class RunnerTests
             Dim a0 = Ctl(Of Label)(editor, "a0")
             Assert.Equal("Night Vision", a0.Text)
             Assert.InRange(a0.Left, 0, editor.ClientSize.Width - a0.Width)
+            editor.ListAdvantages(New BattlegroupChit With {.Advantages = {New Advantage With {.name = "Scouts"}}})
+            Assert.Equal({"Scouts", ""}, {a0.Text, Ctl(Of Label)(editor, "a1").Text})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DotsCountNoMoreThanTheirFifteenPanels()
+        Using dots As New ctlDotsValue With {.startValue = 0, .dotValue = 1}
+            dots.TotalValue = 40
+            Assert.Equal(15, dots.TotalValue)
         End Using
     End Sub
 

@@ -50,6 +50,21 @@ Public Class TypeTests
     End Sub
 
     <Fact>
+    Public Sub ResourceCostPickerTakesOnlyOKAsAPick()
+        Dim game As New CampaignerGameData
+        Dim fuel As New ResourceType With {.ResourceName = "Fuel"}
+        game.ResourceTypes_g.Add(fuel, fuel.ResourceName)
+        For Each confirm In {True, False}
+            Using f As New frmResourceCostPicker With {.CGD = game}
+                f.Show()
+                Ctl(Of ListBox)(f, "lstResourceTypes").SelectedIndex = 0
+                If confirm Then Click(f, "btnOK") Else f.Close()
+                Assert.Equal(Not confirm, f.CancelPressed)
+            End Using
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ResourceTypeInUseCannotBeDeleted()
         Dim game As New CampaignerGameData
         Dim fuel As New ResourceType With {.ResourceName = "Fuel"}
