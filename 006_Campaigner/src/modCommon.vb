@@ -351,7 +351,7 @@ Module modCommon
 
     Public Sub AddRule(ByRef ptrCGD As CampaignerGameData)
         Dim iRuleType As RuleType
-        Dim sefef As frmRulePicker
+        Dim frm As frmRulePicker
         Dim bFinished As Boolean
         Dim mcidEx As SystemException
         Dim genEx As Exception
@@ -359,10 +359,10 @@ Module modCommon
 
         iRuleType = New ResourceConsumingRuleType
 
-        sefef = New frmRulePicker(ptrCGD, iRuleType, "units", False)
-        sefef.ShowDialog()
+        frm = New frmRulePicker(ptrCGD, iRuleType, "units", False)
+        frm.ShowDialog()
         ' Only a confirmed rule is inserted. On cancel, the new RuleType is simply discarded.
-        If sefef.CancelPressed = False Then
+        If frm.CancelPressed = False Then
             Try
                 bFinished = False
                 Do Until bFinished = True
@@ -389,14 +389,14 @@ Module modCommon
 
     Public Sub AddResource(ByRef ptrCGD As CampaignerGameData)
         Dim iResource As ResourceType
-        Dim sefef As frmAddNewResourceType
+        Dim frm As frmAddNewResourceType
 
         iResource = New ResourceType
-        sefef = New frmAddNewResourceType(iResource, False)
+        frm = New frmAddNewResourceType(iResource, False)
 
-        sefef.ShowDialog()
+        frm.ShowDialog()
 
-        If sefef.CancelPressed = False Then
+        If frm.CancelPressed = False Then
             ' Keyed by name, as every reader looks it up; a duplicate name is asked for again.
             Do
                 Try
@@ -413,18 +413,18 @@ Module modCommon
 
     Public Sub AddOrder(ByRef ptrCGD As CampaignerGameData)
         Dim iOrder As OrderType
-        Dim sefef As frmOrderType
+        Dim frm As frmOrderType
         Dim bFinished As Boolean
         Dim mcidEx As SystemException
         Dim genEx As Exception
         Dim genEx2 As Exception
 
         iOrder = New OrderType
-        sefef = New frmOrderType(iOrder)
-        sefef.ShowDialog()
+        frm = New frmOrderType(iOrder)
+        frm.ShowDialog()
 
         'Insert the new order, boosting the MCID until it is accepted
-        If sefef.CancelPressed = False Then
+        If frm.CancelPressed = False Then
             Try
                 bFinished = False
                 Do Until bFinished = True
