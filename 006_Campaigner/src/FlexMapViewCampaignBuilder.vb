@@ -137,15 +137,15 @@ Public Class FlexMapViewCampaignBuilder
         Dim distance As Short = c_SelectionDistance 'distance in pixels away to qualify for a selection
         Dim Chit As ChitMember
         Dim pnt2 As Point
-        Dim ujd As Short
+        Dim chitDistance As Short
         SelectChit = False
         isChitSelected = False
         For Each Chit In ptrCurrentGameData.Chits
             pnt2 = Chit.Location
-            ujd = XYDistance(pnt2, pnt)
-            If ujd < distance Then
+            chitDistance = XYDistance(pnt2, pnt)
+            If chitDistance < distance Then
                 m_SelectedChit = Chit
-                distance = ujd
+                distance = chitDistance
                 isChitSelected = True
                 SelectChit = True
             End If
@@ -650,16 +650,16 @@ Public Class FlexMapViewCampaignBuilder
         ' Coordinates are shifted by the offsets before the event is raised: a release at (300,
         ' 200) with offsets (100, 50) arrives as (200, 150). Mouse move and mouse down apply the
         ' same shift.
-        Dim args_easting As New MouseEventArgs(e.Button, e.Clicks, e.X - OffSetX, e.Y - OffSetY, e.Delta)
-        RaiseEvent DisplayClick(sender, args_easting)
+        Dim mapArgs As New MouseEventArgs(e.Button, e.Clicks, e.X - OffSetX, e.Y - OffSetY, e.Delta)
+        RaiseEvent DisplayClick(sender, mapArgs)
     End Sub
     Private Sub picDisplay_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picDisplay.MouseMove
-        Dim args_easting As New MouseEventArgs(e.Button, e.Clicks, e.X - OffSetX, e.Y - OffSetY, e.Delta)
-        RaiseEvent DisplayMouseMove(args_easting)
+        Dim mapArgs As New MouseEventArgs(e.Button, e.Clicks, e.X - OffSetX, e.Y - OffSetY, e.Delta)
+        RaiseEvent DisplayMouseMove(mapArgs)
     End Sub
     Private Sub picDisplay_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picDisplay.MouseDown
-        Dim args_easting As New MouseEventArgs(e.Button, e.Clicks, e.X - OffSetX, e.Y - OffSetY, e.Delta)
-        RaiseEvent DisplayMouseDown(args_easting)
+        Dim mapArgs As New MouseEventArgs(e.Button, e.Clicks, e.X - OffSetX, e.Y - OffSetY, e.Delta)
+        RaiseEvent DisplayMouseDown(mapArgs)
     End Sub
 
     Public Property CurrentGameData() As CampaignerGameData
