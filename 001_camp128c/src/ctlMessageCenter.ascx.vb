@@ -38,15 +38,15 @@ Public Class ctlMessageCenter
         'This procedure will load the Messages panel with messages
         ptrCurrentGame = currentGame
         Dim mess As cmplib01.Messagem
-        Dim ablob As String
+        Dim messageKey As String
         ' The list is cleared before it is refilled, so calling this again does not add duplicate
         ' entries.
         ClearData()
         btnCompose.Enabled = True
         btnDeleteSelected.Enabled = True
 
-        For Each ablob In ptrCurrentGame.Messages_g.HT.Keys
-            mess = CType(ptrCurrentGame.Messages_g.Item(ablob), cmplib01.Messagem)
+        For Each messageKey In ptrCurrentGame.Messages_g.HT.Keys
+            mess = CType(ptrCurrentGame.Messages_g.Item(messageKey), cmplib01.Messagem)
             ' Only messages addressed to the selected player that have not been viewed are listed.
             If mess.ReceivingPlayerID = ptrCurrentGame.selectedPlayer.PlayerID Then
                 'SELECTED PLAYER RECEIVED THIS MESSAGE TO ME
