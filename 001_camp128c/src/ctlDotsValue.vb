@@ -25,9 +25,9 @@ Public Class ctlDotsValue
 
     Private Sub ColorizeDots()
         Dim x As Integer
-        Dim BoundAngle1 As Integer = DotCount() - 1
+        Dim lastFilledDot As Integer = DotCount() - 1
         For x = 0 To Dots.GetUpperBound(0)
-            If x <= BoundAngle1 Then
+            If x <= lastFilledDot Then
                 ColorDamnedDot(x, c_ACTIVECOLOR)
             Else
                 ColorDamnedDot(x, c_INACTIVECOLOR)
