@@ -40,7 +40,7 @@ Public Class frmPrerequisites
             DrawForItem(DirectCast(obj, ResourceType))
         End If
     End Sub
-    Private Sub DrawForItem(ByVal unie As UnitType)
+    Private Sub DrawForItem(ByVal unit As UnitType)
 
         Try
             ' The selected item sits at one third of the box width; at the designer width of 293
@@ -50,7 +50,7 @@ Public Class frmPrerequisites
             'draw the item's rules
             HotPoints = New Collection
             drawLines = New Collection()
-            Dim g1 As GroundChitType = unie
+            Dim g1 As GroundChitType = unit
             For Each rul As RuleType In g1.GCRules
                 Dim ky As String
                 ' Rules are matched by name against the game's rule table, so every table entry
@@ -77,8 +77,8 @@ Public Class frmPrerequisites
                 .backcolor = Color.Yellow
                 .forecolor = Color.Black
                 .location = tmploc
-                .name = unie.Name
-                .obj = unie
+                .name = unit.Name
+                .obj = unit
             End With
             ' The selected item is added last so the paint loop draws it on top of any overlapping
             ' box.
