@@ -71,11 +71,8 @@ Public Class ctlMessageCenter
 
     Private Sub btnCompose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCompose.Click
         Dim frmComposeMessage As New frmComposeMessage(ptrCurrentGame)
-        Try
-            frmComposeMessage.ShowDialog()
-        Finally
-            frmComposeMessage.Dispose()
-        End Try
+        frmComposeMessage.ShowDialog()
+        frmComposeMessage.Dispose()
 
     End Sub
 
