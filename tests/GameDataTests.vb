@@ -58,10 +58,26 @@ Public Class GameDataTests
             Assert.Equal(New PointF(40, 60), c.PreciseLocation)
             Assert.Equal(backSides(1).FactionID, c.OwningFaction.FactionID)
             Assert.Equal(30S, back.ReinforcementRange)
+
+            ' A file that holds some other type is refused before that type is made.
+            Using s = IO.File.Create(path)
+                Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(s, New NotACampaign)
+            End Using
+            Assert.Throws(Of Runtime.Serialization.SerializationException)(Function() New CampaignerGameData().Open(path))
+            Assert.False(NotACampaign.Made)
         Finally
             If IO.File.Exists(path) Then IO.File.Delete(path)
         End Try
     End Sub
+
+    <Serializable>
+    Private Class NotACampaign
+        Friend Shared Made As Boolean
+        <Runtime.Serialization.OnDeserialized>
+        Private Sub Done(context As Runtime.Serialization.StreamingContext)
+            Made = True
+        End Sub
+    End Class
 
     ' A game as the runner has it: saved by the builder and loaded again.
     Private Shared Function Reloaded(game As CampaignerGameData) As CampaignerGameData

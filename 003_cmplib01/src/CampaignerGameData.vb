@@ -796,6 +796,7 @@ Public Class CampaignerGameData
         Dim formatter As BinaryFormatter
         Dim sstream As New FileStream(Filepath, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite)
         formatter = New BinaryFormatter
+        formatter.Binder = New CampaignerFileBinder
         Dim holdgame As New CampaignerGameData
 
         holdgame = CType(formatter.Deserialize(sstream), CampaignerGameData)

@@ -83,6 +83,7 @@ Public Function Load(ByVal path As String) As CampaignerTemplate
     Dim s As New System.IO.FileStream(path, System.IO.FileMode.Open _
         , System.IO.FileAccess.Read, System.IO.FileShare.ReadWrite)
     Dim b As New BinaryFormatter
+    b.Binder = New CampaignerFileBinder(GetType(CampaignerTemplate).Assembly)
     Dim c As New CampaignerTemplate
 
     Try
