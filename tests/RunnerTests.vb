@@ -116,6 +116,69 @@ Public Class RunnerTests
         End Using
     End Sub
     <Fact>
+    Public Sub ChangeOwnerSwapsTheCheckedInstallationsOfBothSides()
+        Dim game = Campaign()
+        Dim ours = CType(game.Chits(0), InstallationChit)
+        Dim theirs = GameDataTests.Installation(game.Faction_g.Item("FACT2"), 300, 500)
+        theirs.Icon = ours.Icon
+        game.Chits.add(theirs)
+        Dim battle As New Battle_2 With {.BattleName = "Ford", .AttackingFactionID = 1, .DefendingFactionID = 2}
+        battle.InvolvedChits.add(ours)
+        battle.InvolvedChits.add(theirs)
+        game.Battles_g.Add(battle, battle.Key)
+        Using host As New Form, resolution As New ctlCombatResolution
+            host.Controls.Add(resolution)
+            host.Show()
+            resolution.ListBattles(game, New FlexMapData().OpenMap(SamplePath))
+            Ctl(Of ListView)(resolution, "lstBattles").Items(0).Selected = True
+            Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            GetType(ctlCombatResolution).GetMethod("Populate", flags).Invoke(resolution, {battle})
+            Dim tree = Ctl(Of TreeView)(resolution, "tvwChits")
+            tree.Nodes(0).Nodes(0).Checked = True
+            tree.Nodes(1).Nodes(0).Checked = True
+            GetType(ctlCombatResolution).GetMethod("mnuOwner_Click", flags).Invoke(resolution, {Nothing, EventArgs.Empty})
+            Assert.Equal(2S, ours.OwningFaction.FactionID)
+            Assert.Equal(1S, theirs.OwningFaction.FactionID)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ResourceRuleIsPaidAndRefundedByTheSelectedFactionOnly()
+        Dim game = Campaign()
+        Dim fuel As New ResourceType With {.ResourceName = "Fuel"}
+        Dim pools As New List(Of ResourcePoolItem)
+        For Each owner In {game.Faction_g.Item("FACT1"), game.Faction_g.Item("FACT2")}
+            Dim depot = GameDataTests.Installation(owner, 0, 0)
+            pools.Add(New ResourcePoolItem With {.resourceTypeptr = fuel, .maxAmount = 10, .localAmount = 5})
+            depot.Resources.add(pools.Last())
+            game.Chits.add(depot)
+        Next
+        Dim barrage As New ResourceConsumingRuleType
+        barrage.Costs.Add(New ResourceCost With {.ResourceTypeID = fuel.ResourceTypeID, .ResourceCost = 3})
+        Dim rule As New Rule With {.ptrRule = barrage}
+        Dim battle As New Battle_2 With {.AttackingFactionID = 1, .DefendingFactionID = 2}
+        Using combats As New ctlCombats
+            combats.Game = game
+            Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            GetType(ctlCombats).GetField("ptrSelectedBattle", flags).SetValue(combats, battle)
+            Dim node As New ChitRuleTreeNode("Barrage", CType(game.Chits(1), ChitMember), barrage, rule)
+            GetType(ctlCombats).GetMethod("SelectRule", flags).Invoke(combats, {node})
+            Assert.Equal({2, 5}, pools.Select(Function(p) p.localAmount).ToArray())
+            GetType(ctlCombats).GetMethod("DeselectRule", flags).Invoke(combats, {node})
+            Assert.Equal({5, 5}, pools.Select(Function(p) p.localAmount).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReplayShowsAChitAsItsEntryHadIt()
+        Dim mapper As New cCampaignerMapMaker With {.CampaignerImages = New CampaignerImageLibrary With {.disbanded = New Bitmap(1, 1)}}
+        Dim chit As ChitMember = New BattlegroupChit With {.Status = GroundUnitStatus_cgd.disbanded, .icon = New Bitmap(2, 2)}
+        Dim entry As New HistoricalEntry With {.unitStatus = GroundUnitStatus_cgd.OK, .detectionStatus = ChitDetectionLevel_cdl.Detected}
+        Assert.Same(chit.icon, Iconographer.ChitIcon(chit, mapper, True, entry))
+        Assert.Same(mapper.CampaignerImages.disbanded, Iconographer.ChitIcon(chit, mapper))
+    End Sub
+
+    <Fact>
     Public Sub ElementManagerAddsGroupsAndElementsToTheUnit()
         Dim game = Campaign()
         game.ElementMan.DefinedElementTypes.Add(New ElementType With {.ElementTypeName = "Tank", .ElementPointValue = 10})
@@ -209,6 +272,12 @@ Public Class RunnerTests
             menu.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Remove element").PerformClick()
             Assert.Equal(0, unitNode.Nodes.Count)
             Assert.Equal("80", pv.Text)
+            ' Selecting the group after a unit leaves no unit to remove or to empty.
+            tree.SelectedNode = unitNode
+            tree.SelectedNode = tree.Nodes(0)
+            Assert.False(Ctl(Of ToolStripButton)(groups, "btnRemoveUnit").Enabled)
+            menu.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Remove all elements").PerformClick()
+            Assert.Equal(2, tree.Nodes(0).Nodes.Count)
             tree.SelectedNode = tree.Nodes(0).Nodes(0)
             Ctl(Of ToolStripButton)(groups, "btnRemoveUnit").PerformClick()
             Assert.Equal({"B Coy"}, tree.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())

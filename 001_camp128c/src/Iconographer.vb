@@ -27,9 +27,8 @@ Public Class Iconographer
                 End If
             End If
 
-            ' The live status is checked even in replay, so a chit disbanded now shows as
-            ' disbanded at every replay step.
-            If chit.Status = GroundUnitStatus_cgd.disbanded Then
+            ' In replay only the entry's status counts, so a chit disbanded now shows as it was.
+            If Not forReplay AndAlso chit.Status = GroundUnitStatus_cgd.disbanded Then
                 Dim t As Image = mapper.CampaignerImages.disbanded
                 Return t
             End If

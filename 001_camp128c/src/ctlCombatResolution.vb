@@ -495,12 +495,13 @@ Public Class ctlCombatResolution
     End Sub
     ''' <summary>
     ''' Runs on both faction roots. Only their direct children are examined, which is where Populate
-    ''' places installations.
+    ''' places installations. The roots are taken before the first swap rebuilds the tree, so the
+    ''' second root's check marks are still read.
     ''' </summary>
     Private Sub mnuOwner_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOwner.Click
         Try
             Dim cnm As CampaignerItemTreeNode
-            For Each cnm In Me.tvwChits.Nodes
+            For Each cnm In Me.tvwChits.Nodes.Cast(Of CampaignerItemTreeNode)().ToArray()
                 SwapInstallationOwnership(cnm)
             Next
         Catch ex As Exception

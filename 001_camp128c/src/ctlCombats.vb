@@ -392,14 +392,14 @@ Public Class ctlCombats
         Dim breakLoop As Boolean
         Dim actualAmount As Integer
         Try
-            ' Resources are taken one unit per matching pool per pass, cycling over every
-            ' installation until amount units are gone. For example, amount 3 with pools of 5 and
-            ' 1 takes one from each on the first pass and one more from the first pool on the
-            ' second. The loop only ends when exactly amount units are taken, so amount must be at
-            ' least 1 and the total must already be known to cover it.
+            ' Resources are taken one unit per matching pool per pass, cycling over the selected
+            ' faction's installations until amount units are gone. For example, amount 3 with pools
+            ' of 5 and 1 takes one from each on the first pass and one more from the first pool on
+            ' the second. The loop only ends when exactly amount units are taken, so amount must be
+            ' at least 1 and the total must already be known to cover it.
             Do Until breakLoop
                 For Each chit As ChitMember In ptrCurrentGame.Chits
-                    If chit.UnitType = GroundChitClass_cgd.Objective Then
+                    If chit.OwningFaction.Equals(ptrCurrentGame.selectedFaction) AndAlso chit.UnitType = GroundChitClass_cgd.Objective Then
                         Dim inst As InstallationChit = chit
                         For Each res As ResourcePoolItem In inst.Resources
                             If res.resourceTypeptr.ResourceTypeID = resID Then
@@ -435,18 +435,21 @@ Public Class ctlCombats
         Dim breakLoop As Boolean
         Dim actualAmount As Integer = amount
         Try
-            ' Units are refunded one per pass into each matching pool still below its maxAmount,
-            ' until amount units are placed. The loop only ends when they are all placed, so
-            ' amount must be at least 1 and the pools together need that much headroom.
+            ' Units are refunded one per pass into each matching pool of the selected faction still
+            ' below its maxAmount, until amount units are placed or a pass finds no headroom, so
+            ' amount must be at least 1.
+            Dim placedThisPass As Boolean
             Do Until breakLoop
+                placedThisPass = False
                 For Each chit As ChitMember In ptrCurrentGame.Chits
-                    If chit.UnitType = GroundChitClass_cgd.Objective Then
+                    If chit.OwningFaction.Equals(ptrCurrentGame.selectedFaction) AndAlso chit.UnitType = GroundChitClass_cgd.Objective Then
                         Dim inst As InstallationChit = chit
                         For Each res As ResourcePoolItem In inst.Resources
                             If res.resourceTypeptr.ResourceTypeID = resID Then
                                 If res.localAmount < res.maxAmount Then
                                     actualAmount -= 1
                                     res.localAmount += 1
+                                    placedThisPass = True
                                     If actualAmount = 0 Then
                                         breakLoop = True
                                         Exit Do
@@ -456,6 +459,7 @@ Public Class ctlCombats
                         Next
                     End If
                 Next
+                breakLoop = Not placedThisPass
             Loop
         Catch ex As Exception
             HandleException("modCampaignerCommon", ex)

@@ -748,6 +748,8 @@ Public Class ctlCreateGroup
                 '== If it is a battlegroup, set the battlegroup properties
                 selectedBattleGroup = CType(tvwBattlegroupView.SelectedNode, cmplib01.CampaignerItemTreeNode).Item
                 selectedBattleGroupNode = tvwBattlegroupView.SelectedNode
+                selectedUnit = Nothing
+                btnRemoveUnit.Enabled = False
                 '== Can't add units if he's in forceOOB
                 If _forceOOB = False Then btnAddUnit.Enabled = True
             ElseIf (CType(tvwBattlegroupView.SelectedNode, cmplib01.CampaignerItemTreeNode).ItemType = cmplib01.CampaignerItem_cgd.Unit) Then
@@ -969,6 +971,9 @@ Public Class ctlCreateGroup
     ''' </summary>
     Private Sub ClickElementClear(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
+            If selectedUnit Is Nothing Then
+                Exit Sub
+            End If
             '== Remove all elements from the unit
             selectedUnit.elements.Clear()
             Me.CalculateProperties(selectedBattleGroup)
