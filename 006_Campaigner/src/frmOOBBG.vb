@@ -4,12 +4,14 @@ Public Class frmOOBBG
     Private ptrBG As BattlegroupChit
     Private ptrGame As CampaignerGameData
     Private _actionCancelled As Boolean
+    Private _elementsAtStart As New Dictionary(Of ChitUnitTypeMember, GroupableElements)
 
 
     ''' <summary>
     ''' Shows the dialog modally. Unit types must be listed before Populate, because tree icons are
     ''' looked up by position in lstUnitTypes and imlIcons. The form closes undisposed from ShowDialog,
-    ''' so the caller can read ActionCancelled afterwards.
+    ''' so the caller can read ActionCancelled afterwards. A cancel gives each member back the
+    ''' elements it had when the dialog opened.
     ''' </summary>
     Public Overloads Sub ShowDialog(ByRef _bg As BattlegroupChit, ByRef game As CampaignerGameData)
 
@@ -21,6 +23,11 @@ Public Class frmOOBBG
 
         _actionCancelled = True
         Me.ShowDialog()
+        If _actionCancelled Then
+            For Each kept In _elementsAtStart
+                kept.Key.elements = kept.Value
+            Next
+        End If
     End Sub
     Private Sub Populate()
 
@@ -34,6 +41,7 @@ Public Class frmOOBBG
                 ' Only ground unit-type members become nodes. OK rebuilds ptrBG.members from the
                 ' top-level nodes alone.
                 If mbr.UnitType = GroundChitClass_cgd.Unit Then
+                    _elementsAtStart(CType(mbr, ChitUnitTypeMember)) = CType(mbr, ChitUnitTypeMember).elements.Clone()
                     node = New CampaignerItemTreeNode
                     node.Item = mbr
                     node.ItemType = CampaignerItem_cgd.ElementGroup
