@@ -238,6 +238,8 @@ Public Class frmRulePicker
 
         If Me.selectMode Then
             Me.PopulateSelectMode()
+            ' Without a selected type the message has been shown, and the dialog stays open.
+            If Me.lstRuleTypes.SelectedItem Is Nothing Then Return
         Else
             Me.PopulateAddMode()
         End If
