@@ -24,9 +24,7 @@ Public Class CampaignerFileBinder
     End Function
 
     Private Function IsAllowed(ByVal t As Type) As Boolean
-        If t.IsArray Then Return IsAllowed(t.GetElementType())
-        If ownAssemblies.Contains(t.Assembly) OrElse t.IsPrimitive OrElse t.IsEnum _
-            OrElse t Is GetType(Hashtable) OrElse t Is GetType(ArrayList) _
+        If ownAssemblies.Contains(t.Assembly) OrElse t Is GetType(Hashtable) OrElse t Is GetType(ArrayList) _
             OrElse t Is GetType(Microsoft.VisualBasic.Collection) OrElse t Is GetType(TreeNode) Then Return True
         Return t.Namespace IsNot Nothing AndAlso t.Namespace.StartsWith("System.Drawing") AndAlso t.Assembly Is GetType(Bitmap).Assembly
     End Function
