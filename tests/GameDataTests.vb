@@ -65,6 +65,12 @@ Public Class GameDataTests
             End Using
             Assert.Throws(Of Runtime.Serialization.SerializationException)(Function() New CampaignerGameData().Open(path))
             Assert.False(NotACampaign.Made)
+
+            ' A save that fails part-way still lets go of the file.
+            IO.File.Delete(path)
+            game.SystemValue("unsaved") = New ComponentModel.Component
+            Assert.Throws(Of Runtime.Serialization.SerializationException)(Sub() game.Save(path))
+            IO.File.Open(path, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None).Close()
         Finally
             If IO.File.Exists(path) Then IO.File.Delete(path)
         End Try

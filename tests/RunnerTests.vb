@@ -170,6 +170,36 @@ Public Class RunnerTests
     End Sub
 
     <Fact>
+    Public Sub CombatsShowOnlyTheSelectedBattlesChitsAndRules()
+        Dim game = Campaign()
+        Dim depot = CType(game.Chits(0), ChitMember)
+        depot.Name = "Depot"
+        Dim ford As New Battle_2 With {.BattleName = "Ford", .BattleLocation = New Point(100, 500), .AttackingFactionID = 1, .DefendingFactionID = 2}
+        Dim hill As New Battle_2 With {.BattleName = "Hill", .BattleLocation = New Point(100, 500), .AttackingFactionID = 1, .DefendingFactionID = 2}
+        For Each battle In {ford, hill}
+            battle.InvolvedChits.add(depot)
+            game.Battles_g.Add(battle, battle.Key)
+        Next
+        ' Both rules are used up: Smoke on the Ford, Barrage on the Hill.
+        depot.chitRules.add(New Rule With {.ptrRule = New RuleType With {.RuleName = "Smoke"}, .battleAssignedTo = ford})
+        depot.chitRules.add(New Rule With {.ptrRule = New RuleType With {.RuleName = "Barrage"}, .battleAssignedTo = hill})
+        Using host As New Form, combats As New ctlCombats
+            host.Controls.Add(combats)
+            host.Show()
+            combats.MapBMP = New Bitmap(800, 600)
+            combats.Game = game
+            Dim list = Ctl(Of ListBox)(combats, "lstCombats")
+            list.SelectedItem = hill
+            list.SelectedItem = ford
+            Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            Assert.Equal(1, CType(GetType(ctlCombats).GetField("chitsAvailable", flags).GetValue(combats), ChitMembers).Count)
+            Dim rules = Ctl(Of TreeView)(combats, "tvwAssignedRules").Nodes
+            Assert.Equal({"[Depot] Smoke"}, rules.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
+            Assert.True(rules(0).Checked)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ReplayShowsAChitAsItsEntryHadIt()
         Dim mapper As New cCampaignerMapMaker With {.CampaignerImages = New CampaignerImageLibrary With {.disbanded = New Bitmap(1, 1)}}
         Dim chit As ChitMember = New BattlegroupChit With {.Status = GroundUnitStatus_cgd.disbanded, .icon = New Bitmap(2, 2)}
@@ -282,6 +312,13 @@ Public Class RunnerTests
             Ctl(Of ToolStripButton)(groups, "btnRemoveUnit").PerformClick()
             Assert.Equal({"B Coy"}, tree.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
             Assert.Equal("40", pv.Text)
+            ' A group whose unit already has elements shows them under the unit.
+            Dim oob As New BattlegroupChit With {.Name = "OOB"}
+            Dim unit As New ChitUnitTypeMember With {.ptrUnitType = rifles, .Name = "C Coy"}
+            unit.elements.Add(New GroupableElement(game.ElementMan.DefinedElementTypes(0), 2))
+            oob.members.add(unit)
+            groups.BaseBattleGroup = oob
+            Assert.Equal("2x Tank (20)", tree.Nodes(0).Nodes(0).Nodes(0).Text)
         End Using
     End Sub
 

@@ -102,17 +102,23 @@ Public Class TypeTests
     End Sub
 
     <Fact>
-    Public Sub DefinedItemsListTheTokenTypes()
+    Public Sub DefinedItemsListTheTokenTypesAndOrders()
         Dim game As New CampaignerGameData
         For Each name In {"Smoke", "Mines"}
             Dim token As New TokenType With {.TypeName = name}
             game.TokenTypes.Add(token.Key, token)
         Next
+        Dim hold As New OrderType With {.OrderName = "Hold"}
+        game.Orders_g.Add(hold, hold.Key)
         Using obd As New ctlObjectDisplay
             obd.campaignerGameData = game
             obd.ListItems()
-            Dim listed = Ctl(Of ListView)(obd, "lstObjects").Items.Cast(Of CampaignerListViewItem)().Where(Function(i) i.CampaignerObjectType = CampaignerObjectType_cot.token)
-            Assert.Equal({"Mines", "Smoke"}, listed.Select(Function(i) i.Text).OrderBy(Function(t) t).ToArray())
+            Dim listed = Function(kind As CampaignerObjectType_cot) Ctl(Of ListView)(obd, "lstObjects").Items.Cast(Of CampaignerListViewItem)().Where(Function(i) i.CampaignerObjectType = kind).Select(Function(i) i.Text).OrderBy(Function(t) t).ToArray()
+            Assert.Equal({"Mines", "Smoke"}, listed(CampaignerObjectType_cot.token))
+            Assert.Equal({"Hold"}, listed(CampaignerObjectType_cot.order))
+            Ctl(Of CheckBox)(obd, "chkFilterOrders").Checked = False
+            Assert.Empty(listed(CampaignerObjectType_cot.order))
+            Assert.Equal(2, listed(CampaignerObjectType_cot.token).Length)
         End Using
     End Sub
 End Class

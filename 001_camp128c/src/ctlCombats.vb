@@ -44,6 +44,7 @@ Public Class ctlCombats
         If ptrSelectedBattle Is Nothing Or ptrCurrentGame.selectedPlayer Is Nothing Then Exit Sub
 
         tvwInvolvedChits.Nodes.Clear()
+        chitsAvailable.Clear()
         For Each mem As ChitMember In ptrSelectedBattle.InvolvedChits
             Dim chNode As New TreeNode
 
@@ -302,7 +303,7 @@ Public Class ctlCombats
             ' ignoreReduction is a one-shot flag: when it is set, the next deselect skips the
             ' refund and clears the flag.
             If Not ignoreReduction Then
-                ReturnResources(chRule)
+                If TypeOf chRule.Ru.ptrRule Is ResourceConsumingRuleType Then ReturnResources(chRule)
             Else
                 ignoreReduction = False
             End If
@@ -491,6 +492,7 @@ Public Class ctlCombats
                                     addChit = False
                                     ' A rule with no uses left stays listed, pre-checked, only
                                     ' when it is assigned to this battle, so it can be released.
+                                    assignedThisRule = False
                                     If ru.battleAssignedTo.Equals(ptrSelectedBattle) Then assignedThisRule = True
                                 End If
 

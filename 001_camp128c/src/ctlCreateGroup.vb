@@ -133,7 +133,7 @@ Public Class ctlCreateGroup
     End Sub
     ''' <summary>
     ''' Builds bg's node recursively: battlegroup members become child group nodes and every other
-    ''' member becomes a unit leaf. On any exception the partly built node is dropped and a node
+    ''' member becomes a unit node. On any exception the partly built node is dropped and a node
     ''' with an error text is returned instead.
     ''' </summary>
     Private Function PopulateBattlegroup(ByRef bg As cmplib01.BattlegroupChit) As cmplib01.CampaignerItemTreeNode
@@ -160,7 +160,7 @@ Public Class ctlCreateGroup
 
     End Function
     ''' <summary>
-    ''' Adds one unit leaf under bgNode; on failure nothing is added.
+    ''' Adds one unit node, with its elements below it, under bgNode.
     ''' </summary>
     Private Sub PopulateUnits(ByRef bgNode As cmplib01.CampaignerItemTreeNode, ByRef un As cmplib01.ChitUnitTypeMember)
         Try
@@ -171,6 +171,7 @@ Public Class ctlCreateGroup
             unNode.Item = un
             unNode.Text = un.Name
             bgNode.Nodes.Add(unNode)
+            ListElements(un, unNode)
         Catch ex As Exception
             Dim gpNode As New cmplib01.CampaignerItemTreeNode
             gpNode.Text = "Error - item not populated properly"
@@ -181,7 +182,7 @@ Public Class ctlCreateGroup
     ''' Adds element nodes under node in three passes: group headers, then ungrouped elements, then
     ''' grouped elements placed under their header.
     ''' </summary>
-    Private Sub ListElements(ByRef unit As cmplib01.UnitType, ByRef node As cmplib01.CampaignerItemTreeNode)
+    Private Sub ListElements(ByRef unit As cmplib01.ChitUnitTypeMember, ByRef node As cmplib01.CampaignerItemTreeNode)
         Try
             Dim grpNode As cmplib01.CampaignerItemTreeNode
             Dim elnode As cmplib01.CampaignerItemTreeNode
@@ -194,9 +195,9 @@ Public Class ctlCreateGroup
             Dim eleopt As cmplib01.ElementOption
             Dim elements As cmplib01.GroupableElements
 
-            elements = unit.ChitElements
+            elements = unit.elements
             '== If the unit has no elements, there's nothing to do
-            If unit.ChitElements.count() = 0 Then
+            If unit.elements.count() = 0 Then
                 Exit Sub
             End If
 
@@ -214,9 +215,9 @@ Public Class ctlCreateGroup
             Next elegrp
             '== Add any ungrouped elements
             For Each ele In elements
-                ' Elements whose GroupName is the literal "<Ungrouped>" hang directly under node;
-                ' all others are placed in the pass below.
-                If ele.GroupName = "<Ungrouped>" Then
+                ' Elements whose GroupName is Nothing (added from the element menu) or the literal
+                ' "<Ungrouped>" hang directly under node; all others are placed in the pass below.
+                If ele.GroupName Is Nothing OrElse ele.GroupName = "<Ungrouped>" Then
                     elnode = New cmplib01.CampaignerItemTreeNode
                     strElelist = " "
                     For Each eleopt In ele.Options
@@ -431,7 +432,7 @@ Public Class ctlCreateGroup
                 newBG.ImageIndex = c_BATTLEGROUPITEM
                 newBG.Text = OOBG.SelectedBG.Name
                 tvwBattlegroupView.Nodes(0).Nodes.Add(newBG)
-                ' Members of the picked group are shown as unit leaves under its new node.
+                ' Members of the picked group are shown as unit nodes under its new node.
                 For Each u As cmplib01.ChitUnitTypeMember In OOBG.SelectedBG.members
                     populateUnits(newBG, u)
                 Next

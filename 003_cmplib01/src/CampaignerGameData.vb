@@ -755,6 +755,7 @@ Public Class CampaignerGameData
             sstream.Close()
         Catch ex As IO.IOException
             Dim er As System.IO.IOException = ex
+            If sstream IsNot Nothing Then sstream.Close()
             Kill(Filepath)
             sstream = New FileStream(Filepath, FileMode.CreateNew, FileAccess.ReadWrite, FileShare.ReadWrite)
             serializer = New BinaryFormatter
@@ -766,6 +767,8 @@ Public Class CampaignerGameData
         Catch ex As Exception
             Dim er As System.Exception = ex
             Throw ex
+        Finally
+            If sstream IsNot Nothing Then sstream.Close()
         End Try
     End Sub
     ''' <summary>

@@ -29,6 +29,7 @@ Public Class ctlObjectDisplay
        Private Const SHOWTOKENS As Short = 4
        Private Const SHOWRULES As Short = 8
        Private Const SHOWRESOURCES As Short = 16
+       Private Const SHOWORDERS As Short = 32
        Private Const RULESICON As Short = 0
        Private Const RESOURCESICON As Short = 1
        Private Const ORDERSICON As Short = 2
@@ -92,6 +93,11 @@ Public Class ctlObjectDisplay
                'RESOURCES
                If chkFilterResources.Checked Then
                    ListResources()
+               End If
+
+               'ORDERS
+               If chkFilterOrders.Checked Then
+                   ListOrders()
                End If
            Catch ex As Exception
 
@@ -392,6 +398,16 @@ Public Class ctlObjectDisplay
                filterParam = CShort(filterParam + SHOWRESOURCES)
            Else
                filterParam = CShort(filterParam - SHOWRESOURCES)
+           End If
+
+           ListItems()
+       End Sub
+
+       Private Sub chkFilterOrders_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkFilterOrders.CheckedChanged
+           If chkFilterOrders.Checked Then
+               filterParam = CShort(filterParam + SHOWORDERS)
+           Else
+               filterParam = CShort(filterParam - SHOWORDERS)
            End If
 
            ListItems()

@@ -301,8 +301,7 @@ Public Class frmNewEmptyCampaign
     End Sub
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Try
-            ' SaveGameProperties reports its own errors, so a failed conversion there does not
-            ' stop the form from closing below.
+            ' A failed conversion in SaveGameProperties is reported here and keeps the form open.
             SaveGameProperties()
         Catch ex As Exception
             modUnexpectedExceptionHandler.HandleException("modCampaignerCommon", ex)
@@ -319,8 +318,8 @@ Public Class frmNewEmptyCampaign
     Private Sub SaveGameProperties()
         Try
             ptrCGD.GameName = txtNewCampaign.Text
-            ' CInt throws on non-numeric text. The handler below then reports it, and every field
-            ' after this line keeps its old value.
+            ' CInt throws on non-numeric text. The handler below passes it to btnOK_Click, and every
+            ' field after this line keeps its old value until OK succeeds.
             ptrCGD.MaxTurns = CInt(txtMaxTurns.Text)
             ptrCGD.AllowPlayerManageChits = chkAllowPlayerManageChits.Checked
             ptrCGD.ForceOOB = chkOOBOnly.Checked
@@ -350,7 +349,7 @@ Public Class frmNewEmptyCampaign
 
 
         Catch ex As Exception
-            modUnexpectedExceptionHandler.HandleException("modCampaignerCommon", ex)
+            Throw
         End Try
     End Sub
 
